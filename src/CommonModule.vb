@@ -1,0 +1,2 @@
+Module CommonModule
+End Module

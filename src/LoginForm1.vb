@@ -1,0 +1,4 @@
+Public Class LoginForm1
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class account_add
+    Inherits System.Windows.Forms.Form
+
+End Class

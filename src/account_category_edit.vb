@@ -1,0 +1,4 @@
+Public Class account_category_edit
+    Inherits System.Windows.Forms.Form
+
+End Class

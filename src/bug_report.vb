@@ -1,0 +1,4 @@
+Public Class bug_report
+    Inherits System.Windows.Forms.Form
+
+End Class

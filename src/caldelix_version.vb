@@ -1,0 +1,4 @@
+Public Class caldelix_version
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class cdn_splash_screen
+    Inherits System.Windows.Forms.Form
+    Friend WithEvents ProgressBar1 As New System.Windows.Forms.ProgressBar
+End Class

@@ -1,0 +1,4 @@
+Public Class csv_import
+    Inherits System.Windows.Forms.Form
+
+End Class

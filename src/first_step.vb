@@ -1,0 +1,4 @@
+Public Class first_step
+    Inherits System.Windows.Forms.Form
+
+End Class

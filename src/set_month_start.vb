@@ -1,0 +1,4 @@
+Public Class set_month_start
+    Inherits System.Windows.Forms.Form
+
+End Class
