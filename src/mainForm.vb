@@ -1001,6 +1001,12 @@ Public Class mainForm
     Private Sub CsvデータのインポートToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CsvデータのインポートToolStripMenuItem.Click
         Dim csv_import_form As New csv_import()
         csv_import_form.ShowDialog()
+        ' 取り込んだ収支を各タブに反映する
+        If csv_import_form.DialogResult = Windows.Forms.DialogResult.OK Then
+            cst.set_home_tab()
+            InputControl.refresh_input_grid()
+            yosan_need_refresh = True
+        End If
     End Sub
 
     Private Sub 印刷プレビューToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 印刷プレビューToolStripMenuItem.Click
@@ -1081,7 +1087,7 @@ Public Class mainForm
 
                 ' The file is downloaded into the data folder, overwriting the last copy. Only the
                 ' first field of its first line is read.
-                wc.DownloadFile("https://www.pelrolio.example/download/cdn-01-latest-version.txt", pathStr & "cdn-01-latest-version.txt")
+                wc.DownloadFile(My.Settings.latest_version_url, pathStr & "cdn-01-latest-version.txt")
 
                 wc.Dispose()
 
