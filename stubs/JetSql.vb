@@ -27,7 +27,7 @@ Namespace Global.System.Data.OleDb
             s = TopToLimit(s)
             s = DateFunctions(s, texts)
             s = MidOfDateComparedWithDate(s, texts)
-            s = Regex.Replace(s, "#([^#]*)#", Function(m) DateText(Date.Parse(m.Groups(1).Value.Trim(), ja), texts))
+            s = Regex.Replace(s, "#([^#]*)#", Function(m) DateText(JetDate(m.Groups(1).Value), texts))
             s = ReplaceCalls(s, "isnull", Function(a) "((" & a & ") IS NULL)")
             s = ReplaceCalls(s, "year", Function(a) "CAST(substr(" & a & ",1,4) AS INTEGER)")
             s = ReplaceCalls(s, "month", Function(a) "CAST(substr(" & a & ",6,2) AS INTEGER)")
@@ -50,6 +50,15 @@ Namespace Global.System.Data.OleDb
         Private Function Keep(ByVal literal As String, ByVal texts As List(Of String)) As String
             texts.Add(literal)
             Return Mark & (texts.Count - 1) & Mark
+        End Function
+
+        ''' <summary>#...# の日付。時刻だけなら Jet と同じく 1899/12/30 のその時刻</summary>
+        Private Function JetDate(ByVal literal As String) As Date
+            Dim d As Date = Date.Parse(literal.Trim(), ja, DateTimeStyles.NoCurrentDateDefault)
+            If d.Date = Date.MinValue Then
+                Return #12/30/1899#.Add(d.TimeOfDay)
+            End If
+            Return d
         End Function
 
         Private Function DateText(ByVal d As Date, ByVal texts As List(Of String)) As String
@@ -86,7 +95,7 @@ Namespace Global.System.Data.OleDb
         Private Function MidOfDateComparedWithDate(ByVal s As String, ByVal texts As List(Of String)) As String
             Return Regex.Replace(s, "\bmid\((\w+),1,10\)\s*(<=|>=|<>|<|>|=)\s*#([^#]*)#",
                                  Function(m) "(substr(" & m.Groups(1).Value & ",1,10) || " & Keep("' 00:00:00'", texts) & ") " & m.Groups(2).Value & " " &
-                                     DateText(Date.Parse(m.Groups(3).Value.Trim(), ja), texts), Ic)
+                                     DateText(JetDate(m.Groups(3).Value), texts), Ic)
         End Function
 
         ''' <summary>name(引数) の呼び出しを、括弧の対応を見て rewrite(引数) に置き換える</summary>
