@@ -49,11 +49,10 @@ Public Class csv_import
                 End While
             End Using
 
-            Dim cmd As OleDbCommand = mainForm.cdc.cn.CreateCommand()
-            cmd.CommandText = "INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)"
             mainForm.cdc.cn.Open()
             For Each r As Object() In rows
-                cmd.Parameters.Clear()
+                Dim cmd As OleDbCommand = mainForm.cdc.cn.CreateCommand()
+                cmd.CommandText = "INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)"
                 For Each v As Object In r
                     cmd.Parameters.AddWithValue("?", v)
                 Next

@@ -1099,6 +1099,7 @@ Public Class mainForm
                 tfp.SetDelimiters(",")
                 'データを読み込む
                 Dim fields() As String = tfp.ReadFields
+                tfp.Close()
                 Dim ver_temp As String() = Split(fields(0), ".")
                 Dim ver_int As Integer = Convert.ToInt32(ver_temp(0) & ver_temp(1) & ver_temp(2) & ver_temp(3))
 

@@ -58,6 +58,15 @@ Public Class FileMenuTests
                           End Sub)
     End Sub
 
+    ''' <summary>csvデータのインポートでファイルを取り込む (結果の知らせはダイアログの中で出るので BeginInvoke で押す)</summary>
+    Private Sub Import(ByVal csv As String)
+        OnDialog(Of caldelix.csv_import)(Sub(f) f.BeginInvoke(Sub()
+                                                                  f.tx_file_path.Text = csv
+                                                                  f.bt_import.PerformClick()
+                                                              End Sub))
+        Main.CsvデータのインポートToolStripMenuItem.PerformClick()
+    End Sub
+
     Private Function TempFile(ByVal name As String) As String
         Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & "-" & name)
     End Function
@@ -117,11 +126,7 @@ Public Class FileMenuTests
 
         NewUserData()
         StartMain()
-        OnDialog(Of caldelix.csv_import)(Sub(f)
-                                             f.tx_file_path.Text = csv
-                                             f.bt_import.PerformClick()
-                                         End Sub)
-        Main.CsvデータのインポートToolStripMenuItem.PerformClick()
+        Import(csv)
         Assert.That(Messages, [Is].EqualTo({"4件のデータをインポートしました。"}))
         Assert.That(EntryRows(), [Is].EqualTo(exported))
         ' 入力タブの一覧に出る
@@ -136,11 +141,7 @@ Public Class FileMenuTests
         Dim csv As String = TempFile("bad.csv")
         File.WriteAllLines(csv, {"入力日,費目,内訳,口座名称,収支,備考", Entries(0), "2026/13/40 12:00:00,01 食費,昼食,財布,-800,月が無い", day & " 12:00:00,01 食費,昼食,財布,八百,金額が字", Entries(1)},
                            Text.Encoding.GetEncoding("Shift_JIS"))
-        OnDialog(Of caldelix.csv_import)(Sub(f)
-                                             f.tx_file_path.Text = csv
-                                             f.bt_import.PerformClick()
-                                         End Sub)
-        Main.CsvデータのインポートToolStripMenuItem.PerformClick()
+        Import(csv)
         Assert.That(Messages.Count, [Is].EqualTo(1))
         Assert.That(Messages(0), Does.StartWith("2件のデータをインポートしました。"))
         Assert.That(Messages(0), Does.Contain("3行目：2026/13/40 12:00:00,01 食費,昼食,財布,-800,月が無い"))

@@ -91,7 +91,8 @@ Public Class HelpMenuTests
         OnDialog(Of caldelix.cdn_version_check)(Sub(f)
                                                     message = f.lb_message.Text
                                                     offer = f.Button2.Visible
-                                                    f.Button2.PerformClick()
+                                                    ' 新しい版の案内は いいえ、最新の知らせは OK で閉じる
+                                                    If offer Then f.Button2.PerformClick() Else f.Button1.PerformClick()
                                                 End Sub)
         Main.最新バージョンのチェックToolStripMenuItem.PerformClick()
         Return Tuple.Create(message, offer)
@@ -127,12 +128,12 @@ Public Class HelpMenuTests
 
     <Test>
     Public Sub BugReportArrivesWithTextAndVersion()
-        ' 空のレポートは送らない
-        OnDialog(Of caldelix.bug_report)(Sub(f)
-                                             f.bt_send.PerformClick()
-                                             f.tx_report.Text = "メモを保存すると" & vbCrLf & "文字が消えます"
-                                             f.bt_send.PerformClick()
-                                         End Sub)
+        ' 空のレポートは送らない (送信の後の確認は開いているダイアログの中で出るので BeginInvoke で押す)
+        OnDialog(Of caldelix.bug_report)(Sub(f) f.BeginInvoke(Sub()
+                                                                  f.bt_send.PerformClick()
+                                                                  f.tx_report.Text = "メモを保存すると" & vbCrLf & "文字が消えます"
+                                                                  f.bt_send.PerformClick()
+                                                              End Sub))
         Main.バグレポートToolStripMenuItem1.PerformClick()
         Assert.That(Messages, [Is].EqualTo({"レポートの内容を入力してください。", "バグレポートを送信しました。ご協力ありがとうございます。"}))
         Dim received As String = File.ReadAllText(SiteForAllTests.site.Reports)
