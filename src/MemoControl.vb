@@ -94,9 +94,10 @@ Public Class MemoControl
         Try
             If lv_index.SelectedItems.Count > 0 Then
                 Me.memo_file_name = lv_index.SelectedItems(0).Text
-                ' Encoding.Default is the system ANSI code page. Every save uses the same
+                ' Shift_JIS (the code page of the Japanese system the memos were written on; Mono's
+                ' Encoding.Default is ASCII without the ja_JP C locale). Every save uses the same
                 ' encoding, so text round-trips.
-                Dim sr As New StreamReader(My.Forms.mainForm.pathStr & "memo/" & Me.memo_file_name & ".txt", System.Text.Encoding.Default)
+                Dim sr As New StreamReader(My.Forms.mainForm.pathStr & "memo/" & Me.memo_file_name & ".txt", System.Text.Encoding.GetEncoding("Shift_JIS"))
                 Dim the_txt As String = sr.ReadToEnd()
                 sr.Close()
                 ' Must be set before the box text at 612. Then TextChanged sees equal text and
@@ -160,7 +161,7 @@ Public Class MemoControl
             ' Saves only in edit mode, which is when the save button is enabled.
             If bt_save_memo.Enabled = True Then
                 Try
-                    Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name + ".txt", False, System.Text.Encoding.Default)
+                    Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name + ".txt", False, System.Text.Encoding.GetEncoding("Shift_JIS"))
                         sw.Write(tx_memo_area.Text)
                     End Using
                     bt_save_memo.Enabled = False
@@ -379,7 +380,7 @@ Public Class MemoControl
     Private Sub bt_save_memo_Click(sender As Object, e As EventArgs) Handles bt_save_memo.Click
         Try
             'ファイルの書き込み
-            Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name + ".txt", False, System.Text.Encoding.Default)
+            Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name + ".txt", False, System.Text.Encoding.GetEncoding("Shift_JIS"))
                 sw.Write(tx_memo_area.Text)
             End Using
             bt_save_memo.Enabled = False
@@ -501,7 +502,7 @@ Public Class MemoControl
     Private Sub 保存ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 保存ToolStripMenuItem.Click
         Try
             'ファイルの書き込み
-            Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name & ".txt", False, System.Text.Encoding.Default)
+            Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name & ".txt", False, System.Text.Encoding.GetEncoding("Shift_JIS"))
                 sw.Write(tx_memo_area.Text)
             End Using
             bt_save_memo.Enabled = False
@@ -558,8 +559,9 @@ Public Class MemoControl
 
         'クリップボードにテキストがある場合、かつReadOnlyでない場合は有効
         Dim data As IDataObject = Clipboard.GetDataObject()
-        ' And evaluates both sides. Paste needs clipboard text and an editable box.
-        If data.GetDataPresent(DataFormats.Text) = True And Me.tx_memo_area.ReadOnly = False Then
+        ' And evaluates both sides. Paste needs clipboard text and an editable box. Mono gives
+        ' Nothing for an empty clipboard.
+        If data IsNot Nothing AndAlso data.GetDataPresent(DataFormats.Text) = True And Me.tx_memo_area.ReadOnly = False Then
             memoRightTextClick.Items(2).Enabled = True
         Else
             memoRightTextClick.Items(2).Enabled = False

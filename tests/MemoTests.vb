@@ -8,8 +8,14 @@ Public Class MemoTests
         End Get
     End Property
 
+    Private ReadOnly sjis As Text.Encoding = Text.Encoding.GetEncoding("Shift_JIS")
+
     Private Function MemoFile(ByVal name As String) As String
         Return Path.Combine(Main.pathStr, "memo", name & ".txt")
+    End Function
+
+    Private Function ReadMemo(ByVal name As String) As String
+        Return File.ReadAllText(MemoFile(name), sjis)
     End Function
 
     ''' <summary>data/memo に名前と本文の組でメモを置いてから起動し、メモタブを開く</summary>
@@ -17,7 +23,7 @@ Public Class MemoTests
         NewUserData()
         Directory.CreateDirectory(Path.Combine("data", "memo"))
         For i As Integer = 0 To memos.Length - 1 Step 2
-            File.WriteAllText(Path.Combine("data", "memo", memos(i) & ".txt"), memos(i + 1), Text.Encoding.Default)
+            File.WriteAllText(Path.Combine("data", "memo", memos(i) & ".txt"), memos(i + 1), sjis)
         Next
         StartMain()
         ' メモのタブをクリックする
@@ -47,7 +53,7 @@ Public Class MemoTests
         Memo.tx_memo_area.Text = "一つ目のメモ"
         Assert.That(Memo.lv_index.Enabled, [Is].False)
         Memo.bt_save_memo.PerformClick()
-        Assert.That(File.ReadAllText(MemoFile(today)), [Is].EqualTo("一つ目のメモ"))
+        Assert.That(ReadMemo(today), [Is].EqualTo("一つ目のメモ"))
 
         Memo.bt_new_memo.PerformClick()
         Assert.That(Memo.lb_filename.Text, [Is].EqualTo(today & "(0)"))
@@ -78,7 +84,7 @@ Public Class MemoTests
         Assert.That(Memo.bt_cancel_memo.Enabled, [Is].False)
         Assert.That(Memo.lv_index.Enabled, [Is].True)
         Assert.That(Messages, [Is].EqualTo({"メモの変更内容を破棄して編集前に戻します。よろしいですか？", "メモの変更内容を破棄して編集前に戻します。よろしいですか？"}))
-        Assert.That(File.ReadAllText(MemoFile("買い物")), [Is].EqualTo("牛乳"))
+        Assert.That(ReadMemo("買い物"), [Is].EqualTo("牛乳"))
     End Sub
 
     <Test>
@@ -86,7 +92,6 @@ Public Class MemoTests
         StartWithMemos("買い物", "牛乳")
         Open("買い物")
         Memo.tx_memo_area.Text = "牛乳とパン"
-        Dim file As String = MemoFile("買い物")
         ' キャンセルなら閉じない
         OnMessage(DialogResult.Cancel)
         Main.Close()
@@ -94,7 +99,7 @@ Public Class MemoTests
         OnMessage(DialogResult.Yes)
         CloseMain()
         Assert.That(Messages, [Is].EqualTo({"編集中のメモがあります。変更を保存しますか？", "編集中のメモがあります。変更を保存しますか？"}))
-        Assert.That(IO.File.ReadAllText(file), [Is].EqualTo("牛乳とパン"))
+        Assert.That(File.ReadAllText(Path.Combine("data", "memo", "買い物.txt"), sjis), [Is].EqualTo("牛乳とパン"))
     End Sub
 
     <Test>
@@ -144,7 +149,7 @@ Public Class MemoTests
         Assert.That(Messages, [Is].EqualTo({"旅行は既に存在しています。別の名前に変更してください。"}))
         Assert.That(File.Exists(MemoFile("買い物")), [Is].True)
         Rename("買い物リスト")
-        Assert.That(File.ReadAllText(MemoFile("買い物リスト")), [Is].EqualTo("牛乳"))
+        Assert.That(ReadMemo("買い物リスト"), [Is].EqualTo("牛乳"))
         Assert.That(File.Exists(MemoFile("買い物")), [Is].False)
 
         Open("旅行")
@@ -154,14 +159,13 @@ Public Class MemoTests
         Assert.That(Memo.lv_index.Items.Cast(Of ListViewItem)().Select(Function(it) it.Text), [Is].EqualTo({"買い物リスト"}))
     End Sub
 
-    ''' <summary>一覧の右クリックメニューの名前の変更で開いた編集欄に名前を入れて Enter で確定する</summary>
+    ''' <summary>一覧の右クリックメニューの名前の変更で開いた編集欄 (Mono では ListView の ItemControl が持つ) に名前を入れて Enter で確定する</summary>
     Private Sub Rename(ByVal newName As String)
         Memo.名前の変更ToolStripMenuItem.PerformClick()
-        Pump(100)
-        Dim box As TextBox = Memo.lv_index.Controls.OfType(Of TextBox)().First(Function(t) t.Visible)
+        Dim items As Object = GetType(ListView).GetField("item_control", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Memo.lv_index)
+        Dim box As TextBox = CType(items.GetType().GetField("edit_text_box", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(items), TextBox)
         box.Text = newName
-        box.GetType().GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {Keys.Enter})
-        Pump(100)
+        box.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Enter)})
     End Sub
 
     <Test>
@@ -188,6 +192,6 @@ Public Class MemoTests
         Assert.That(menu.Items(caldelix.elementData.SAVE).Enabled, [Is].True)
         Assert.That(menu.Items(caldelix.elementData.CANCEL).Enabled, [Is].True)
         menu.Items(caldelix.elementData.SAVE).PerformClick()
-        Assert.That(File.ReadAllText(MemoFile("予定")), [Is].EqualTo("defabc "))
+        Assert.That(ReadMemo("予定"), [Is].EqualTo("defabc "))
     End Sub
 End Class
