@@ -59,7 +59,7 @@ Public Class MemoTests
         Assert.That(Memo.lb_filename.Text, [Is].EqualTo(today & "(0)"))
         Memo.tx_memo_area.Text = "二つ目のメモ"
         Press(ChrW(19))
-        Assert.That(File.ReadAllText(MemoFile(today & "(0)")), [Is].EqualTo("二つ目のメモ"))
+        Assert.That(ReadMemo(today & "(0)"), [Is].EqualTo("二つ目のメモ"))
         Assert.That(Memo.bt_save_memo.Enabled, [Is].False)
 
         Open(today)
@@ -185,13 +185,17 @@ Public Class MemoTests
         menu.Items(caldelix.elementData.CUT).PerformClick()
         Assert.That(Memo.tx_memo_area.Text, [Is].EqualTo("def"))
         Memo.tx_memo_area.Select(3, 0)
+        menu.Show(Memo.tx_memo_area, New Point(5, 5))
+        Assert.That(menu.Items(caldelix.elementData.PASTE).Enabled, [Is].True)
         menu.Items(caldelix.elementData.PASTE).PerformClick()
-        Assert.That(Memo.tx_memo_area.Text, [Is].EqualTo("defabc "))
+        ' Mono の RichTextBox は貼り付けの後に改行を足す
+        Assert.That(Memo.tx_memo_area.Text, Does.StartWith("defabc "))
 
         menu.Show(Memo.tx_memo_area, New Point(5, 5))
         Assert.That(menu.Items(caldelix.elementData.SAVE).Enabled, [Is].True)
         Assert.That(menu.Items(caldelix.elementData.CANCEL).Enabled, [Is].True)
         menu.Items(caldelix.elementData.SAVE).PerformClick()
-        Assert.That(ReadMemo("予定"), [Is].EqualTo("defabc "))
+        Assert.That(ReadMemo("予定"), [Is].EqualTo(Memo.tx_memo_area.Text))
+        Assert.That(Memo.bt_save_memo.Enabled, [Is].False)
     End Sub
 End Class
