@@ -1,4 +1,6 @@
+''' <summary>
+''' 起動中に表示するスプラッシュ画面。ProgressBar1 は mainForm のロード処理が進める
+''' </summary>
 Public Class cdn_splash_screen
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents ProgressBar1 As New System.Windows.Forms.ProgressBar
+
 End Class
