@@ -221,6 +221,7 @@ Public Class mainForm
                     Me.Activate()
                 Else
                     Me.Close()
+                    Exit Sub
                 End If
             End If
 
@@ -936,6 +937,7 @@ Public Class mainForm
         ' A saved position is applied only when x is positive and y is nonzero. Otherwise the
         ' CenterScreen start position from the designer stays.
         If window_x > 0 And window_y <> 0 Then
+            Me.StartPosition = FormStartPosition.Manual
             Me.Location = New Point(Convert.ToInt32(window_x), Convert.ToInt32(window_y))
         End If
         ' At startup the check runs only when update_confirm is 1 and a network is available.

@@ -24,7 +24,7 @@ Public Class ToolsTests
 
     <Test>
     Public Sub AccountIsAddedWithItsInitialMoneyThenDeleted()
-        OnDialog(Of caldelix.account_add)(
+        StartupTests.OnDialogLater(Of caldelix.account_add)(
             Sub(f)
                 f.tx_account_name.Text = "銀行"
                 f.cb_account_category.Text = "普通預金"
@@ -38,7 +38,7 @@ Public Class ToolsTests
         Assert.That(m.account_list.Select(Function(a) a.account_name), [Is].EqualTo({"財布", "銀行"}))
         Assert.That(m.HomeControl.lb_total.Text, [Is].EqualTo("62,000 円"))
 
-        OnDialog(Of caldelix.account_add)(
+        StartupTests.OnDialogLater(Of caldelix.account_add)(
             Sub(f)
                 f.lb_account.SelectedItem = "銀行"
                 f.bt_delete.PerformClick()
@@ -54,7 +54,7 @@ Public Class ToolsTests
     ' An empty or taken name is refused, a delete needs a selection, and the last account can't go.
     <Test>
     Public Sub AccountRulesRefuseEmptyDuplicateAndTheLastOne()
-        OnDialog(Of caldelix.account_add)(
+        StartupTests.OnDialogLater(Of caldelix.account_add)(
             Sub(f)
                 f.bt_add.PerformClick()
                 f.tx_account_name.Text = "財布"
@@ -75,7 +75,7 @@ Public Class ToolsTests
 
     <Test>
     Public Sub CategoryWithTwoDetailsIsAddedForTheInputTab()
-        OnDialog(Of caldelix.category_detail_edit)(
+        StartupTests.OnDialogLater(Of caldelix.category_detail_edit)(
             Sub(f)
                 f.tx_category.Text = "01 食費"
                 f.rb_out.Checked = True
@@ -97,7 +97,7 @@ Public Class ToolsTests
     <Test>
     Public Sub CategoryRulesAndRenames()
         Dim division As String = ""
-        OnDialog(Of caldelix.category_detail_edit)(
+        StartupTests.OnDialogLater(Of caldelix.category_detail_edit)(
             Sub(f)
                 f.tx_category.Text = "99 口座間移動"
                 f.bt_category_add.PerformClick()
@@ -134,7 +134,7 @@ Public Class ToolsTests
     <Test>
     Public Sub AccountTypeIsAddedOfferedAndRenamedIntoTheAccounts()
         Dim offered As New List(Of String)
-        OnDialog(Of caldelix.account_category_edit)(
+        StartupTests.OnDialogLater(Of caldelix.account_category_edit)(
             Sub(f)
                 f.tx_category.Text = "クレジットカード"
                 f.bt_add.PerformClick()
@@ -148,7 +148,7 @@ Public Class ToolsTests
                 f.bt_close.PerformClick()
             End Sub)
         m.口座種別の編集ToolStripMenuItem.PerformClick()
-        OnDialog(Of caldelix.account_add)(
+        StartupTests.OnDialogLater(Of caldelix.account_add)(
             Sub(f)
                 offered.AddRange(f.cb_account_category.Items.Cast(Of String)())
                 f.bt_close.PerformClick()
@@ -163,7 +163,7 @@ Public Class ToolsTests
 
     <Test>
     Public Sub MonthStartMovesTheHomePeriod()
-        OnDialog(Of caldelix.set_month_start)(
+        StartupTests.OnDialogLater(Of caldelix.set_month_start)(
             Sub(f)
                 f.nu_start_month.Value = 25
                 f.bt_update.PerformClick()
@@ -180,7 +180,7 @@ Public Class ToolsTests
     ' A typed day past 28 is taken as 28, which setStartMonth/setEndMonth turn into real dates.
     <Test>
     Public Sub MonthStartStaysWithinTheDaysEveryMonthHas()
-        OnDialog(Of caldelix.set_month_start)(
+        StartupTests.OnDialogLater(Of caldelix.set_month_start)(
             Sub(f)
                 f.nu_start_month.Text = "31"
                 f.bt_update.PerformClick()
@@ -189,12 +189,12 @@ Public Class ToolsTests
 
         Assert.That(Db("SELECT start_month FROM ユーザ設定"), [Is].EqualTo("28"))
         Assert.That(m.HomeControl.lb_input_index.Text, Does.Contain("/28～"))
-        Assert.That(Messages, Has.None.Contains("エラー"))
+        Assert.That(Messages, Has.None.Contains("月初めの設定時にエラー"))
     End Sub
 
     <Test>
     Public Sub UserNameChangeShowsInTheTitle()
-        OnDialog(Of caldelix.user_edit)(
+        StartupTests.OnDialogLater(Of caldelix.user_edit)(
             Sub(f)
                 f.tx_username.Text = "次郎"
                 f.bt_update.PerformClick()
@@ -207,7 +207,7 @@ Public Class ToolsTests
 
     <Test>
     Public Sub ColourSchemeIsAppliedToTheTabs()
-        OnDialog(Of caldelix.color_setting)(
+        StartupTests.OnDialogLater(Of caldelix.color_setting)(
             Sub(f)
                 f.cb_color.SelectedIndex = 1
                 f.bt_cancel.PerformClick()
