@@ -67,7 +67,6 @@ Partial Class account_add
         'lb_account
         '
         Me.lb_account.FormattingEnabled = True
-        Me.lb_account.ItemHeight = 12
         Me.lb_account.Location = New System.Drawing.Point(12, 56)
         Me.lb_account.Name = "lb_account"
         Me.lb_account.Size = New System.Drawing.Size(160, 148)
@@ -125,7 +124,6 @@ Partial Class account_add
         Me.nu_initial_money.Name = "nu_initial_money"
         Me.nu_initial_money.Size = New System.Drawing.Size(136, 19)
         Me.nu_initial_money.TabIndex = 2
-        Me.nu_initial_money.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nu_initial_money.ThousandsSeparator = True
         '
         'bt_add

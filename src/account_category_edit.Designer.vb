@@ -53,7 +53,6 @@ Partial Class account_category_edit
         'lb_category
         '
         Me.lb_category.FormattingEnabled = True
-        Me.lb_category.ItemHeight = 12
         Me.lb_category.Location = New System.Drawing.Point(12, 38)
         Me.lb_category.Name = "lb_category"
         Me.lb_category.Size = New System.Drawing.Size(150, 148)

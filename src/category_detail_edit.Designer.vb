@@ -35,6 +35,7 @@ Partial Class category_detail_edit
         Me.bt_detail_rename = New System.Windows.Forms.Button()
         Me.bt_detail_delete = New System.Windows.Forms.Button()
         Me.bt_close = New System.Windows.Forms.Button()
+        Me.Label4 = New System.Windows.Forms.Label()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -70,7 +71,6 @@ Partial Class category_detail_edit
         'lb_category
         '
         Me.lb_category.FormattingEnabled = True
-        Me.lb_category.ItemHeight = 12
         Me.lb_category.Location = New System.Drawing.Point(12, 50)
         Me.lb_category.Name = "lb_category"
         Me.lb_category.Size = New System.Drawing.Size(140, 148)
@@ -158,7 +158,6 @@ Partial Class category_detail_edit
         'lb_detail
         '
         Me.lb_detail.FormattingEnabled = True
-        Me.lb_detail.ItemHeight = 12
         Me.lb_detail.Location = New System.Drawing.Point(246, 50)
         Me.lb_detail.Name = "lb_detail"
         Me.lb_detail.Size = New System.Drawing.Size(140, 148)
@@ -225,6 +224,15 @@ Partial Class category_detail_edit
         Me.bt_close.Text = "閉じる"
         Me.bt_close.UseVisualStyleBackColor = False
         '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(12, 268)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(281, 12)
+        Me.Label4.TabIndex = 16
+        Me.Label4.Text = "※費目は最初の内訳と一緒に追加します"
+        '
         'category_detail_edit
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
@@ -232,6 +240,7 @@ Partial Class category_detail_edit
         Me.BackColor = System.Drawing.Color.WhiteSmoke
         Me.CancelButton = Me.bt_close
         Me.ClientSize = New System.Drawing.Size(476, 300)
+        Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.bt_close)
         Me.Controls.Add(Me.bt_detail_delete)
         Me.Controls.Add(Me.bt_detail_rename)
@@ -279,4 +288,5 @@ Partial Class category_detail_edit
     Friend WithEvents bt_detail_rename As System.Windows.Forms.Button
     Friend WithEvents bt_detail_delete As System.Windows.Forms.Button
     Friend WithEvents bt_close As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
 End Class

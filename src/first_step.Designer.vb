@@ -178,7 +178,6 @@ Partial Class first_step
         Me.nu_initial_money.Name = "nu_initial_money"
         Me.nu_initial_money.Size = New System.Drawing.Size(100, 19)
         Me.nu_initial_money.TabIndex = 6
-        Me.nu_initial_money.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nu_initial_money.ThousandsSeparator = True
         '
         'bt_start

@@ -66,7 +66,6 @@ Partial Class set_month_start
         Me.nu_start_month.Name = "nu_start_month"
         Me.nu_start_month.Size = New System.Drawing.Size(60, 19)
         Me.nu_start_month.TabIndex = 0
-        Me.nu_start_month.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nu_start_month.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label3
