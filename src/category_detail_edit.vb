@@ -6,12 +6,14 @@ Public Class category_detail_edit
     End Sub
 
     ''' <summary>
-    ''' 費目の一覧(口座間移動を除く)を読み込み、指定の費目を選択する
+    ''' 費目の一覧(口座間移動を除く)を読み込み、指定の費目(指定が無い時は先頭)を選択する
     ''' </summary>
     Private Sub set_category_list(ByVal select_name As String)
         lb_category.DisplayMember = "category_name"
         lb_category.DataSource = mainForm.cdc.fill_dataset("SELECT category_name,category_division FROM 費目設定テーブル WHERE category_division <> '口座間移動' ORDER BY category_name").Tables(0)
-        lb_category.SelectedIndex = lb_category.FindStringExact(select_name)
+        If select_name <> "" Then
+            lb_category.SelectedIndex = lb_category.FindStringExact(select_name)
+        End If
         set_detail_list()
     End Sub
 
