@@ -28,9 +28,66 @@ Public Class cdn_datagrid_class
 
     '---------------------------------------------------- 入力タブ
     Public Sub dg_input_inout_design()
+        Dim dg As DataGridView = mainForm.InputControl.dgInputIndex
+
+        '見出しラベル設定
+        dg.Columns(0).HeaderText = "日付"
+        dg.Columns(1).HeaderText = "費目"
+        dg.Columns(2).HeaderText = "内訳"
+        dg.Columns(3).HeaderText = "口座"
+        dg.Columns(4).HeaderText = "収支"
+        dg.Columns(5).HeaderText = "備考"
+        '見出し列位置
+        dg.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dg.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dg.Columns(2).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dg.Columns(3).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dg.Columns(4).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dg.Columns(5).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        '要素位置
+        dg.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        dg.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        dg.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        dg.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        dg.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dg.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+
+        'id列は隠す
+        dg.Columns(6).Visible = False
     End Sub
 
     Public Sub dg_input_inout_color()
+        Dim dg As DataGridView = mainForm.InputControl.dgInputIndex
+        Dim ccd As cdn_table_definition = mainForm.ccd
+        Dim i As Integer
+        Dim today As Date
+
+        '翌日より後(未来の予定)は表示色を変える
+        today = Date.Today.AddDays(1)
+        dg.ForeColor = ccd.table_text
+        dg.BackgroundColor = ccd.table_background
+        dg.DefaultCellStyle.BackColor = ccd.table_row
+        dg.AlternatingRowsDefaultCellStyle.BackColor = ccd.table_row_alt
+        dg.GridColor = ccd.table_border
+        dg.CellBorderStyle = ccd.table_cell_style
+
+        For i = 0 To dg.Rows.Count - 1
+            dg.Rows(i).Height = ccd.row_height
+            '収支列 マイナスは支出色、それ以外は収入色、口座間移動は移動色
+            If Convert.ToDecimal(dg.Rows(i).Cells(4).Value) < 0 Then
+                dg.Rows(i).Cells(4).Style.ForeColor = ccd.table_text_out
+            Else
+                dg.Rows(i).Cells(4).Style.ForeColor = ccd.table_text_in
+            End If
+            If dg.Rows(i).Cells(1).Value.ToString = "99 口座間移動" Then
+                dg.Rows(i).Cells(4).Style.ForeColor = ccd.table_text_move
+            End If
+
+            If Convert.ToDateTime(dg.Rows(i).Cells(0).Value) >= today Then
+                dg.Rows(i).DefaultCellStyle.ForeColor = ccd.table_text_disable
+                dg.Rows(i).Cells(4).Style.ForeColor = ccd.table_text_disable
+            End If
+        Next i
     End Sub
 
     '---------------------------------------------------- 検索タブ
