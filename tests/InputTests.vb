@@ -11,6 +11,7 @@ Public Class InputTests
     <SetUp>
     Public Sub SetUp()
         NewDataFolder()
+        File.WriteAllText("data/cdn_setting.ini", "[system]" & vbCrLf & "update_confirm=0" & vbCrLf)
         Exec("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(?,?,?,?,?,?,?)", 1, "テスト", False, "", 0, 1, "")
         Exec("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "銀行", "普通預金", 10000)
         Exec("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "財布", "現金", 5000)
@@ -32,7 +33,7 @@ Public Class InputTests
     End Sub
 
     Private Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
-        Dim cm As System.Data.OleDb.OleDbCommand = Main.cdc.cn.CreateCommand()
+        Dim cm = Main.cdc.cn.CreateCommand()
         cm.CommandText = sql
         For Each v As Object In values
             cm.Parameters.AddWithValue("?", v)
@@ -166,6 +167,7 @@ Public Class InputTests
         Record("01 食費", "食料品", "財布", "900")
         ' 一覧は新しい順: 0 が食料品、1 が外食
         SelectGridRows(1)
+        Dim shown As Integer = Messages.Count
         OnDialog(Of caldelix.inputedUpdate)(
             Sub(f)
                 Assert.That(f.tx_money.Text, [Is].EqualTo("800"))
@@ -180,7 +182,7 @@ Public Class InputTests
         ic.修正ToolStripMenuItem.PerformClick()
 
         Assert.That(Rows(), [Is].EqualTo({"銀行|50 給与|給料|750|収入|返金", "財布|01 食費|食料品|-900|支出|"}))
-        Assert.That(Messages.Where(Function(m) m.Contains("エラー")), [Is].Empty)
+        Assert.That(Messages.Skip(shown), [Is].Empty)
     End Sub
 
     <Test>
@@ -190,6 +192,7 @@ Public Class InputTests
         Record("01 食費", "食料品", "財布", "900")
         ' 新しい順: 0 食料品, 1 給料, 2 外食。 食料品と給料を一括修正
         SelectGridRows(0, 1)
+        Dim shown As Integer = Messages.Count
         OnDialog(Of caldelix.inputedUpdate)(
             Sub(f)
                 Assert.That(f.chCat.Visible And Not f.bt_update.Enabled, [Is].True)
@@ -218,7 +221,7 @@ Public Class InputTests
             End Sub)
         ic.修正ToolStripMenuItem.PerformClick()
         Assert.That(Rows().Select(Function(r) r.Split("|"c)(3)), [Is].EqualTo({"-500", "-1000", "-500"}))
-        Assert.That(Messages.Where(Function(m) m.Contains("エラー")), [Is].Empty)
+        Assert.That(Messages.Skip(shown), [Is].Empty)
     End Sub
 
     <Test>
