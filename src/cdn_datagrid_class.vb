@@ -62,17 +62,11 @@ Public Class cdn_datagrid_class
         Dim i As Integer
         Dim today As Date
 
+        '表の地の色・罫線・行の高さは set_datagrid が設定する
         '翌日より後(未来の予定)は表示色を変える
         today = Date.Today.AddDays(1)
-        dg.ForeColor = ccd.table_text
-        dg.BackgroundColor = ccd.table_background
-        dg.DefaultCellStyle.BackColor = ccd.table_row
-        dg.AlternatingRowsDefaultCellStyle.BackColor = ccd.table_row_alt
-        dg.GridColor = ccd.table_border
-        dg.CellBorderStyle = ccd.table_cell_style
 
         For i = 0 To dg.Rows.Count - 1
-            dg.Rows(i).Height = ccd.row_height
             '収支列 マイナスは支出色、それ以外は収入色、口座間移動は移動色
             If Convert.ToDecimal(dg.Rows(i).Cells(4).Value) < 0 Then
                 dg.Rows(i).Cells(4).Style.ForeColor = ccd.table_text_out
