@@ -246,6 +246,14 @@ Public Class InputTests
     '--------------------------------------------------------------- 規則
 
     <Test>
+    Public Sub CombosListTheSettings()
+        Assert.That(ic.cb_category.Items.Cast(Of String)(), [Is].EqualTo({"01 食費", "02 日用品", "50 給与", "99 口座間移動"}))
+        Assert.That(ic.cb_account.Items.Cast(Of String)(), [Is].EqualTo({"財布", "銀行"}))
+        ' 予算タブの費目は支出の費目だけ
+        Assert.That(Main.YosanControl.cb_yosan_cat.Items.Cast(Of String)(), [Is].EqualTo({"01 食費", "02 日用品"}))
+    End Sub
+
+    <Test>
     Public Sub EmptyOrZeroAmountIsNotRecorded()
         ic.money_field.Text = "5"
         Assert.That(ic.bt_insert.Enabled, [Is].True)
