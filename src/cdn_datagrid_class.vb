@@ -4,26 +4,121 @@
 Public Class cdn_datagrid_class
 
     '---------------------------------------------------- 共通
+    ''' <summary>
+    ''' SQLの結果を表に設定し、表の配色(mainForm.ccd)を当てる
+    ''' </summary>
     Public Sub set_datagrid(ByVal sqlStr As String, ByVal targetDg As DataGridView)
+        set_table_color(targetDg)
+        targetDg.RowTemplate.Height = mainForm.ccd.row_height
+        targetDg.DataSource = mainForm.cdc.fill_dataset(sqlStr).Tables(0)
     End Sub
 
     Public Sub setDatagrid(ByVal sqlStr As String, ByVal targetDg As DataGridView)
+        set_datagrid(sqlStr, targetDg)
     End Sub
 
+    ''' <summary>
+    ''' 1列目の日付が土曜・日曜の行は、日付を曜日の色にする
+    ''' </summary>
     Public Sub dg_sunday_saturday(ByVal targetDg As DataGridView)
+        Dim clm_str As Date
+
+        For i As Integer = 0 To targetDg.Rows.Count - 1
+            clm_str = Convert.ToDateTime(targetDg.Rows(i).Cells(0).Value)
+            If clm_str.DayOfWeek = DayOfWeek.Saturday Then
+                targetDg.Rows(i).Cells(0).Style.ForeColor = mainForm.ccd.table_text_saturday
+            ElseIf clm_str.DayOfWeek = DayOfWeek.Sunday Then
+                targetDg.Rows(i).Cells(0).Style.ForeColor = mainForm.ccd.table_text_sunday
+            End If
+        Next
+    End Sub
+
+    '表の文字色・背景色・罫線
+    Private Sub set_table_color(ByVal targetDg As DataGridView)
+        targetDg.BackgroundColor = mainForm.ccd.table_background
+        targetDg.DefaultCellStyle.ForeColor = mainForm.ccd.table_text
+        targetDg.DefaultCellStyle.BackColor = mainForm.ccd.table_row
+        targetDg.AlternatingRowsDefaultCellStyle.BackColor = mainForm.ccd.table_row_alt
+        targetDg.GridColor = mainForm.ccd.table_border
+        targetDg.CellBorderStyle = mainForm.ccd.table_cell_style
     End Sub
 
     '---------------------------------------------------- ホームタブ
+    ''' <summary>
+    ''' 口座ごとの今日までの残高を表にする。月末までの予定で残高が変わる口座は月末の残高を括弧で添える
+    ''' </summary>
     Public Sub set_account_grid(ByVal accounts As List(Of cdn_account), ByVal targetDg As DataGridView)
+        If targetDg.Columns.Count = 0 Then
+            targetDg.Columns.Add("account_name", "口座")
+            targetDg.Columns.Add("balance", "残高")
+        End If
+        targetDg.Rows.Clear()
+
+        For Each ac As cdn_account In accounts
+            Dim balance As String = (ac.account_initial + ac.account_current_total).ToString("#,##0") & " 円"
+            If ac.account_current_total <> ac.account_future_total Then
+                balance = balance & vbCrLf & "(" & (ac.account_initial + ac.account_future_total).ToString("#,##0") & " 円)"
+            End If
+            Dim r As Integer = targetDg.Rows.Add(ac.account_name, balance)
+            'マイナスの残高は赤
+            If ac.account_initial + ac.account_current_total < 0 Then
+                targetDg.Rows(r).Cells(1).Style.ForeColor = mainForm.ccd.table_text_red
+            End If
+        Next
     End Sub
 
+    ''' <summary>
+    ''' ホームタブの収支一覧の見出しと配色(日付・費目・内訳・口座・収支・備考)
+    ''' </summary>
     Public Sub dg_design_home_inout()
+        Dim dg As DataGridView = mainForm.HomeControl.dg_inout
+        Dim titles() As String = {"日付", "費目", "内訳", "口座", "収支", "備考"}
+
+        For i As Integer = 0 To titles.Length - 1
+            dg.Columns(i).HeaderText = titles(i)
+            dg.Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Next
+        dg.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+
+        dg_dash_inout_color()
+        dg_sunday_saturday(dg)
+        dg.ClearSelection()
     End Sub
 
+    ''' <summary>
+    ''' 収支列を収入・支出・口座間移動の色にし、翌日以降の予定の行は無効色にする
+    ''' </summary>
     Public Sub dg_dash_inout_color()
+        Dim dg As DataGridView = mainForm.HomeControl.dg_inout
+        Dim tomorrow As Date = Date.Today.AddDays(1)
+
+        For i As Integer = 0 To dg.Rows.Count - 1
+            If Convert.ToDecimal(dg.Rows(i).Cells(4).Value) < 0 Then
+                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_out
+            Else
+                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_in
+            End If
+            If dg.Rows(i).Cells(1).Value.ToString = "99 口座間移動" Then
+                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_move
+            End If
+            If Convert.ToDateTime(dg.Rows(i).Cells(0).Value) >= tomorrow Then
+                dg.Rows(i).DefaultCellStyle.ForeColor = mainForm.ccd.table_text_disable
+                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_disable
+            End If
+        Next
     End Sub
 
+    ''' <summary>
+    ''' ホームタブの口座一覧の見出しと配色
+    ''' </summary>
     Public Sub dg_design_account()
+        Dim dg As DataGridView = mainForm.HomeControl.dg_account
+
+        set_table_color(dg)
+        dg.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dg.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dg.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dg.ClearSelection()
     End Sub
 
     '---------------------------------------------------- 入力タブ
