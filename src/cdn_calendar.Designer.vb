@@ -39,15 +39,15 @@ Namespace cdn_calendar
             Me.pl_title.Dock = System.Windows.Forms.DockStyle.Top
             Me.pl_title.Location = New System.Drawing.Point(0, 0)
             Me.pl_title.Name = "pl_title"
-            Me.pl_title.Size = New System.Drawing.Size(150, 22)
+            Me.pl_title.Size = New System.Drawing.Size(150, 20)
             Me.pl_title.TabIndex = 0
             '
             'lb_title
             '
             Me.lb_title.Dock = System.Windows.Forms.DockStyle.Fill
-            Me.lb_title.Location = New System.Drawing.Point(22, 0)
+            Me.lb_title.Location = New System.Drawing.Point(20, 0)
             Me.lb_title.Name = "lb_title"
-            Me.lb_title.Size = New System.Drawing.Size(106, 22)
+            Me.lb_title.Size = New System.Drawing.Size(110, 20)
             Me.lb_title.TabIndex = 0
             Me.lb_title.Text = "yyyy年M月"
             Me.lb_title.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -60,7 +60,7 @@ Namespace cdn_calendar
             Me.bt_prev.FlatStyle = System.Windows.Forms.FlatStyle.Flat
             Me.bt_prev.Location = New System.Drawing.Point(0, 0)
             Me.bt_prev.Name = "bt_prev"
-            Me.bt_prev.Size = New System.Drawing.Size(22, 22)
+            Me.bt_prev.Size = New System.Drawing.Size(20, 20)
             Me.bt_prev.TabIndex = 1
             Me.bt_prev.TabStop = False
             Me.bt_prev.Text = "<"
@@ -72,9 +72,9 @@ Namespace cdn_calendar
             Me.bt_next.Dock = System.Windows.Forms.DockStyle.Right
             Me.bt_next.FlatAppearance.BorderSize = 0
             Me.bt_next.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-            Me.bt_next.Location = New System.Drawing.Point(128, 0)
+            Me.bt_next.Location = New System.Drawing.Point(130, 0)
             Me.bt_next.Name = "bt_next"
-            Me.bt_next.Size = New System.Drawing.Size(22, 22)
+            Me.bt_next.Size = New System.Drawing.Size(20, 20)
             Me.bt_next.TabIndex = 2
             Me.bt_next.TabStop = False
             Me.bt_next.Text = ">"
@@ -88,19 +88,25 @@ Namespace cdn_calendar
             Me.dg_calendar.AllowUserToResizeRows = False
             Me.dg_calendar.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
             Me.dg_calendar.BorderStyle = System.Windows.Forms.BorderStyle.None
-            Me.dg_calendar.ColumnHeadersHeight = 17
+            Me.dg_calendar.ColumnHeadersHeight = 19
             Me.dg_calendar.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
             DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+            DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Window
+            DataGridViewCellStyle1.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+            DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.ControlText
+            DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+            DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+            DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
             Me.dg_calendar.DefaultCellStyle = DataGridViewCellStyle1
             Me.dg_calendar.Dock = System.Windows.Forms.DockStyle.Fill
-            Me.dg_calendar.Location = New System.Drawing.Point(0, 22)
+            Me.dg_calendar.Location = New System.Drawing.Point(0, 20)
             Me.dg_calendar.Name = "dg_calendar"
             Me.dg_calendar.ReadOnly = True
             Me.dg_calendar.RowHeadersVisible = False
             Me.dg_calendar.RowTemplate.Height = 22
             Me.dg_calendar.ScrollBars = System.Windows.Forms.ScrollBars.None
             Me.dg_calendar.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-            Me.dg_calendar.Size = New System.Drawing.Size(150, 149)
+            Me.dg_calendar.Size = New System.Drawing.Size(150, 151)
             Me.dg_calendar.TabIndex = 1
             Me.dg_calendar.TabStop = False
             '

@@ -191,7 +191,7 @@ Namespace cdn_calendar
                 e.CellStyle.ForeColor = Me.ForeColor
             End If
             If ShowToday And d = Date.Today Then
-                e.CellStyle.Font = New Font(e.CellStyle.Font, FontStyle.Bold)
+                e.CellStyle.Font = New Font(dg_calendar.Font, FontStyle.Bold)
             End If
         End Sub
 
