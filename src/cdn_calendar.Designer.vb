@@ -23,8 +23,8 @@ Namespace cdn_calendar
             Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
             Me.pl_title = New System.Windows.Forms.Panel()
             Me.lb_title = New System.Windows.Forms.Label()
-            Me.bt_prev = New System.Windows.Forms.Button()
-            Me.bt_next = New System.Windows.Forms.Button()
+            Me.lb_prev = New System.Windows.Forms.Label()
+            Me.lb_next = New System.Windows.Forms.Label()
             Me.dg_calendar = New System.Windows.Forms.DataGridView()
             Me.lb_today = New System.Windows.Forms.Label()
             Me.pl_title.SuspendLayout()
@@ -34,12 +34,12 @@ Namespace cdn_calendar
             'pl_title
             '
             Me.pl_title.Controls.Add(Me.lb_title)
-            Me.pl_title.Controls.Add(Me.bt_prev)
-            Me.pl_title.Controls.Add(Me.bt_next)
+            Me.pl_title.Controls.Add(Me.lb_prev)
+            Me.pl_title.Controls.Add(Me.lb_next)
             Me.pl_title.Dock = System.Windows.Forms.DockStyle.Top
             Me.pl_title.Location = New System.Drawing.Point(0, 0)
             Me.pl_title.Name = "pl_title"
-            Me.pl_title.Size = New System.Drawing.Size(150, 20)
+            Me.pl_title.Size = New System.Drawing.Size(150, 18)
             Me.pl_title.TabIndex = 0
             '
             'lb_title
@@ -47,38 +47,34 @@ Namespace cdn_calendar
             Me.lb_title.Dock = System.Windows.Forms.DockStyle.Fill
             Me.lb_title.Location = New System.Drawing.Point(20, 0)
             Me.lb_title.Name = "lb_title"
-            Me.lb_title.Size = New System.Drawing.Size(110, 20)
+            Me.lb_title.Size = New System.Drawing.Size(110, 18)
             Me.lb_title.TabIndex = 0
             Me.lb_title.Text = "yyyy年M月"
             Me.lb_title.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
             '
-            'bt_prev
+            'lb_prev
             '
-            Me.bt_prev.BackColor = System.Drawing.Color.Transparent
-            Me.bt_prev.Dock = System.Windows.Forms.DockStyle.Left
-            Me.bt_prev.FlatAppearance.BorderSize = 0
-            Me.bt_prev.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-            Me.bt_prev.Location = New System.Drawing.Point(0, 0)
-            Me.bt_prev.Name = "bt_prev"
-            Me.bt_prev.Size = New System.Drawing.Size(20, 20)
-            Me.bt_prev.TabIndex = 1
-            Me.bt_prev.TabStop = False
-            Me.bt_prev.Text = "<"
-            Me.bt_prev.UseVisualStyleBackColor = False
+            Me.lb_prev.BackColor = System.Drawing.Color.WhiteSmoke
+            Me.lb_prev.Cursor = System.Windows.Forms.Cursors.Hand
+            Me.lb_prev.Dock = System.Windows.Forms.DockStyle.Left
+            Me.lb_prev.Location = New System.Drawing.Point(0, 0)
+            Me.lb_prev.Name = "lb_prev"
+            Me.lb_prev.Size = New System.Drawing.Size(20, 18)
+            Me.lb_prev.TabIndex = 1
+            Me.lb_prev.Text = "<"
+            Me.lb_prev.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
             '
-            'bt_next
+            'lb_next
             '
-            Me.bt_next.BackColor = System.Drawing.Color.Transparent
-            Me.bt_next.Dock = System.Windows.Forms.DockStyle.Right
-            Me.bt_next.FlatAppearance.BorderSize = 0
-            Me.bt_next.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-            Me.bt_next.Location = New System.Drawing.Point(130, 0)
-            Me.bt_next.Name = "bt_next"
-            Me.bt_next.Size = New System.Drawing.Size(20, 20)
-            Me.bt_next.TabIndex = 2
-            Me.bt_next.TabStop = False
-            Me.bt_next.Text = ">"
-            Me.bt_next.UseVisualStyleBackColor = False
+            Me.lb_next.BackColor = System.Drawing.Color.WhiteSmoke
+            Me.lb_next.Cursor = System.Windows.Forms.Cursors.Hand
+            Me.lb_next.Dock = System.Windows.Forms.DockStyle.Right
+            Me.lb_next.Location = New System.Drawing.Point(130, 0)
+            Me.lb_next.Name = "lb_next"
+            Me.lb_next.Size = New System.Drawing.Size(20, 18)
+            Me.lb_next.TabIndex = 2
+            Me.lb_next.Text = ">"
+            Me.lb_next.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
             '
             'dg_calendar
             '
@@ -99,7 +95,7 @@ Namespace cdn_calendar
             DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
             Me.dg_calendar.DefaultCellStyle = DataGridViewCellStyle1
             Me.dg_calendar.Dock = System.Windows.Forms.DockStyle.Fill
-            Me.dg_calendar.Location = New System.Drawing.Point(0, 20)
+            Me.dg_calendar.Location = New System.Drawing.Point(0, 18)
             Me.dg_calendar.Name = "dg_calendar"
             Me.dg_calendar.ReadOnly = True
             Me.dg_calendar.RowHeadersVisible = False
@@ -113,16 +109,15 @@ Namespace cdn_calendar
             'lb_today
             '
             Me.lb_today.Dock = System.Windows.Forms.DockStyle.Bottom
-            Me.lb_today.Location = New System.Drawing.Point(0, 171)
+            Me.lb_today.Location = New System.Drawing.Point(0, 169)
             Me.lb_today.Name = "lb_today"
-            Me.lb_today.Size = New System.Drawing.Size(150, 16)
+            Me.lb_today.Size = New System.Drawing.Size(150, 18)
             Me.lb_today.TabIndex = 2
             Me.lb_today.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
             '
             'cdn_calendar
             '
-            Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-            Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+            Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
             Me.Controls.Add(Me.dg_calendar)
             Me.Controls.Add(Me.lb_today)
             Me.Controls.Add(Me.pl_title)
@@ -135,8 +130,8 @@ Namespace cdn_calendar
         End Sub
         Friend WithEvents pl_title As System.Windows.Forms.Panel
         Friend WithEvents lb_title As System.Windows.Forms.Label
-        Friend WithEvents bt_prev As System.Windows.Forms.Button
-        Friend WithEvents bt_next As System.Windows.Forms.Button
+        Friend WithEvents lb_prev As System.Windows.Forms.Label
+        Friend WithEvents lb_next As System.Windows.Forms.Label
         Friend WithEvents dg_calendar As System.Windows.Forms.DataGridView
         Friend WithEvents lb_today As System.Windows.Forms.Label
     End Class

@@ -22,11 +22,11 @@ Namespace cdn_calendar
 
         Public Property ButtonForeColor As Color
             Get
-                Return bt_prev.ForeColor
+                Return lb_prev.ForeColor
             End Get
             Set(ByVal value As Color)
-                bt_prev.ForeColor = value
-                bt_next.ForeColor = value
+                lb_prev.ForeColor = value
+                lb_next.ForeColor = value
             End Set
         End Property
 
@@ -169,12 +169,12 @@ Namespace cdn_calendar
         End Sub
 
         '前月
-        Private Sub bt_prev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_prev.Click
+        Private Sub lb_prev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lb_prev.Click
             set_month(show_month.AddMonths(-1))
         End Sub
 
         '翌月
-        Private Sub bt_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_next.Click
+        Private Sub lb_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lb_next.Click
             set_month(show_month.AddMonths(1))
         End Sub
 

@@ -9,7 +9,6 @@ Public Class cdn_datagrid_class
     ''' </summary>
     Public Sub set_datagrid(ByVal sqlStr As String, ByVal targetDg As DataGridView)
         set_table_color(targetDg)
-        targetDg.RowTemplate.Height = mainForm.ccd.row_height
         targetDg.DataSource = mainForm.cdc.fill_dataset(sqlStr).Tables(0)
     End Sub
 
@@ -33,8 +32,9 @@ Public Class cdn_datagrid_class
         Next
     End Sub
 
-    '表の文字色・背景色・罫線
+    '表の文字色・背景色・罫線・行の高さ
     Private Sub set_table_color(ByVal targetDg As DataGridView)
+        targetDg.RowTemplate.Height = mainForm.ccd.row_height
         targetDg.BackgroundColor = mainForm.ccd.table_background
         targetDg.DefaultCellStyle.ForeColor = mainForm.ccd.table_text
         targetDg.DefaultCellStyle.BackColor = mainForm.ccd.table_row
@@ -45,25 +45,25 @@ Public Class cdn_datagrid_class
 
     '---------------------------------------------------- ホームタブ
     ''' <summary>
-    ''' 口座ごとの今日までの残高を表にする。月末までの予定で残高が変わる口座は月末の残高を括弧で添える
+    ''' 口座ごとの今日の残高と、月末までの予定を含めた残高を表にする
     ''' </summary>
     Public Sub set_account_grid(ByVal accounts As List(Of cdn_account), ByVal targetDg As DataGridView)
         If targetDg.Columns.Count = 0 Then
             targetDg.Columns.Add("account_name", "口座")
             targetDg.Columns.Add("balance", "残高")
+            targetDg.Columns.Add("future_balance", "月末残高")
         End If
+        set_table_color(targetDg)
         targetDg.Rows.Clear()
 
         For Each ac As cdn_account In accounts
-            Dim balance As String = (ac.account_initial + ac.account_current_total).ToString("#,##0") & " 円"
-            If ac.account_current_total <> ac.account_future_total Then
-                balance = balance & vbCrLf & "(" & (ac.account_initial + ac.account_future_total).ToString("#,##0") & " 円)"
-            End If
-            Dim r As Integer = targetDg.Rows.Add(ac.account_name, balance)
+            Dim r As Integer = targetDg.Rows.Add(ac.account_name, ac.account_initial + ac.account_current_total, ac.account_initial + ac.account_future_total)
             'マイナスの残高は赤
-            If ac.account_initial + ac.account_current_total < 0 Then
-                targetDg.Rows(r).Cells(1).Style.ForeColor = mainForm.ccd.table_text_red
-            End If
+            For c As Integer = 1 To 2
+                If targetDg.Rows(r).Cells(c).Value < 0 Then
+                    targetDg.Rows(r).Cells(c).Style.ForeColor = mainForm.ccd.table_text_red
+                End If
+            Next
         Next
     End Sub
 
@@ -114,10 +114,13 @@ Public Class cdn_datagrid_class
     Public Sub dg_design_account()
         Dim dg As DataGridView = mainForm.HomeControl.dg_account
 
-        set_table_color(dg)
-        dg.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dg.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dg.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        For i As Integer = 0 To 2
+            dg.Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Next
+        For i As Integer = 1 To 2
+            dg.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            dg.Columns(i).DefaultCellStyle.Format = "N0"
+        Next
         dg.ClearSelection()
     End Sub
 

@@ -49,7 +49,7 @@ Public Class HomeTests
     <Test>
     Public Sub Dashboard_ShowsThisPeriodsFiguresAndRefreshes()
         SeedEntries()
-        StartMain()
+        StartHome()
         Dim h As HomeControl = Main.HomeControl
 
         Assert.That(Main.Text, [Is].EqualTo("テストさんの家計簿 - シンプルな家計簿（仮）"))
@@ -74,8 +74,8 @@ Public Class HomeTests
         Dim move_row As DataGridViewRow = h.dg_inout.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(1).Value.ToString = "99 口座間移動")
         Assert.That(move_row.Cells(4).Style.ForeColor, [Is].EqualTo(Main.ccd.table_text_move))
 
-        '口座ごとの今日の残高と、括弧で月末の残高
-        Assert.That(AccountRows(), [Is].EqualTo({"財布 33,000 円" & vbCrLf & "(34,000 円)", "銀行 525,000 円" & vbCrLf & "(522,000 円)"}))
+        '口座ごとの今日の残高と月末の残高
+        Assert.That(AccountRows(), [Is].EqualTo({"財布 33000 34000", "銀行 525000 522000"}))
 
         '総資産額推移は前の期間の月から今日の総資産額まで、棒グラフは今期の支出・収入の費目
         Assert.That(Main.line_graph_list.First().total, [Is].EqualTo(310000))
@@ -89,7 +89,7 @@ Public Class HomeTests
         h.home_refresh.PerformClick()
         Assert.That(h.lb_out.Text, [Is].EqualTo("-2,500 円"))
         Assert.That(h.dg_inout.Rows.Count, [Is].EqualTo(8))
-        Assert.That(AccountRows()(1), [Is].EqualTo("銀行 524,500 円" & vbCrLf & "(521,500 円)"))
+        Assert.That(AccountRows()(1), [Is].EqualTo("銀行 524500 521500"))
         Assert.That(BarItems(), [Is].EqualTo({"日用品 1300", "食費 1200", "給料 250000"}))
         Assert.That(Messages, [Is].Empty)
     End Sub
@@ -97,7 +97,7 @@ Public Class HomeTests
     <Test>
     Public Sub CalendarDrag_ShowsOnlyThoseDays()
         SeedEntries()
-        StartMain()
+        StartHome()
         Dim h As HomeControl = Main.HomeControl
 
         Drag(T, T, T.AddDays(2))
@@ -114,7 +114,7 @@ Public Class HomeTests
     <Test>
     Public Sub SummaryInfo_ShowsTheSummaryLabels()
         SeedEntries()
-        StartMain()
+        StartHome()
         Dim h As HomeControl = Main.HomeControl
         Dim shown As New List(Of String)
         OnDialog(Of summary_info)(Sub(f)
@@ -134,11 +134,11 @@ Public Class HomeTests
         Entry(firstOfMonth, -300, "財布", "食費", "支出")
         Entry(firstOfMonth.AddDays(-1), -700, "財布", "食費", "支出")
         Entry(firstOfMonth.AddDays(-2), -9000, "財布", "食費", "支出")
-        StartMain()
+        StartHome()
         Dim h As HomeControl = Main.HomeControl
 
         '前月を表示して、前月の末日から翌月(今月)の1日までをなぞる
-        h.Cdn_calendar1.bt_prev.PerformClick()
+        Mouse(h.Cdn_calendar1.lb_prev, "OnClick", EventArgs.Empty)
         Drag(firstOfMonth.AddMonths(-1), firstOfMonth.AddDays(-1), firstOfMonth)
 
         Assert.That(h.lb_input_index.Text, [Is].EqualTo(Ymd(firstOfMonth.AddDays(-1)) & "～" & Ymd(firstOfMonth) & "（件数：2件、収支合計：-1000円）"))
@@ -149,7 +149,7 @@ Public Class HomeTests
     <Test>
     Public Sub CalendarDrag_OverDaysWithoutEntries_ShowsZero()
         Entry(T.AddDays(-1), -300, "財布", "食費", "支出")
-        StartMain()
+        StartHome()
         Dim h As HomeControl = Main.HomeControl
 
         Drag(T, T, T.AddDays(2))
@@ -166,7 +166,7 @@ Public Class HomeTests
         Entry(sat, -100, "財布", "食費", "支出")
         Entry(sat.AddDays(1), -200, "財布", "食費", "支出")
         Entry(sat.AddDays(2), -300, "財布", "食費", "支出")
-        StartMain()
+        StartHome()
         Dim dg As DataGridView = Main.HomeControl.dg_inout
 
         dg.Sort(dg.Columns(4), System.ComponentModel.ListSortDirection.Ascending)
@@ -177,12 +177,18 @@ Public Class HomeTests
 
     '---------------------------------------------------- 補助
 
+    '起動してホームタブを表示する。起動時のメッセージは他のタブのものも含むので、ここからの操作で出たものだけを見る
+    Private Shared Sub StartHome()
+        StartMain()
+        Messages.Clear()
+    End Sub
+
     Private Shared Function Ymd(ByVal d As Date) As String
         Return d.ToString("yyyy/MM/dd")
     End Function
 
     Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
-        Dim cm As OleDb.OleDbCommand = Main.cdc.cn.CreateCommand()
+        Dim cm = Main.cdc.cn.CreateCommand()
         cm.CommandText = sql
         For Each v As Object In values
             cm.Parameters.AddWithValue("?", v)
@@ -203,7 +209,7 @@ Public Class HomeTests
     End Sub
 
     Private Shared Function AccountRows() As String()
-        Return Main.HomeControl.dg_account.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString & " " & r.Cells(1).Value.ToString).ToArray()
+        Return Main.HomeControl.dg_account.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value & " " & r.Cells(1).Value & " " & r.Cells(2).Value)).ToArray()
     End Function
 
     Private Shared Function BarItems() As String()
@@ -230,8 +236,8 @@ Public Class HomeTests
         Return New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2)
     End Function
 
-    Private Shared Sub Mouse(ByVal g As DataGridView, ByVal name As String, ByVal e As MouseEventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {e})
+    Private Shared Sub Mouse(ByVal target As Control, ByVal name As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
     End Sub
 
 End Class
