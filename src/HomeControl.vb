@@ -682,18 +682,18 @@ Public Class HomeControl
             .lb_out_future.Text = lb_out_future.Text
             .lb_inout.Text = lb_inout.Text
             .lb_inout_future.Text = lb_inout_future.Text
-            If lb_inout.ForeColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)) Then
+            If lb_inout.ForeColor.ToArgb = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)).ToArgb Then
                 .lb_inout.ForeColor = Color.Red
             End If
             .lb_yosan.Text = lb_yosan.Text
             .lb_yosan_future.Text = lb_yosan_future.Text
-            If lb_yosan.ForeColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)) Then
+            If lb_yosan.ForeColor.ToArgb = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)).ToArgb Then
                 .lb_yosan.ForeColor = Color.Red
             End If
 
             .lb_total.Text = lb_total.Text
             .lb_total_future.Text = lb_total_future.Text
-            If lb_total.ForeColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)) Then
+            If lb_total.ForeColor.ToArgb = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)).ToArgb Then
                 .lb_total.ForeColor = Color.Red
             End If
             .ShowDialog()

@@ -129,6 +129,22 @@ Public Class HomeTests
     End Sub
 
     <Test>
+    Public Sub SummaryInfo_NegativeFiguresStayRed()
+        Entry(T, -400000, "財布", "食費", "支出")
+        StartHome()
+        Dim colours As New List(Of Color)
+        OnDialog(Of summary_info)(Sub(f)
+                                     colours.AddRange({f.lb_inout.ForeColor, f.lb_yosan.ForeColor, f.lb_total.ForeColor})
+                                     f.bt_close.PerformClick()
+                                 End Sub)
+
+        Main.HomeControl.bt_info.PerformClick()
+
+        '予算は未設定なので赤にしない
+        Assert.That(colours, [Is].EqualTo({Color.Red, SystemColors.ControlText, Color.Red}))
+    End Sub
+
+    <Test>
     Public Sub CalendarDrag_AcrossMonths_ShowsBothMonthsInDateOrder()
         Dim firstOfMonth As New Date(T.Year, T.Month, 1)
         Entry(firstOfMonth, -300, "財布", "食費", "支出")
