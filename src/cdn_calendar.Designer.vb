@@ -109,6 +109,7 @@ Namespace cdn_calendar
             'lb_today
             '
             Me.lb_today.Dock = System.Windows.Forms.DockStyle.Bottom
+            Me.lb_today.ForeColor = System.Drawing.SystemColors.ControlText
             Me.lb_today.Location = New System.Drawing.Point(0, 169)
             Me.lb_today.Name = "lb_today"
             Me.lb_today.Size = New System.Drawing.Size(150, 18)
