@@ -4,8 +4,13 @@ Public Class account_add
 
     '口座登録・削除用フォーム読み込み
     Private Sub account_add_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        set_list_items(lb_account.Items, "SELECT account_name FROM 口座 ORDER BY account_name")
+        set_account_items()
         set_account_category_items(cb_account_category.Items)
+    End Sub
+
+    '登録済みの口座の一覧を読み込む
+    Private Sub set_account_items()
+        set_list_items(lb_account.Items, "SELECT account_name FROM 口座 ORDER BY account_name")
     End Sub
 
     '口座の登録
@@ -13,7 +18,7 @@ Public Class account_add
         Try
             If is_new_name(lb_account, tx_account_name.Text, "口座名") Then
                 add_account(tx_account_name.Text, cb_account_category, nu_initial_money.Value)
-                set_list_items(lb_account.Items, "SELECT account_name FROM 口座 ORDER BY account_name")
+                set_account_items()
                 tx_account_name.Text = ""
                 nu_initial_money.Value = 0
             End If
@@ -45,6 +50,7 @@ Public Class account_add
     Public Shared Sub add_account(ByVal name As String, ByVal cb_category As ComboBox, ByVal initial_money As Decimal)
         If cb_category.Text <> "" And cb_category.FindStringExact(cb_category.Text) < 0 Then
             exec_param_sql("INSERT INTO 口座種別 (account_category) VALUES (?)", cb_category.Text)
+            cb_category.Items.Add(cb_category.Text)
         End If
         exec_param_sql("INSERT INTO 口座 (account_name,account_category,initial_money) VALUES (?,?,?)", name, cb_category.Text, Decimal.ToInt32(initial_money))
     End Sub

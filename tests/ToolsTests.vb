@@ -37,6 +37,7 @@ Public Class ToolsTests
         Assert.That(Db("SELECT account_name,account_category,initial_money FROM 口座 WHERE account_name = '銀行'"), [Is].EqualTo("銀行,普通預金,50000"))
         Assert.That(m.account_list.Select(Function(a) a.account_name), [Is].EqualTo({"財布", "銀行"}))
         Assert.That(m.HomeControl.lb_total.Text, [Is].EqualTo("62,000 円"))
+        Assert.That(m.InputControl.cb_account.Items, Has.Member("銀行"))
 
         StartupTests.OnDialogLater(Of caldelix.account_add)(
             Sub(f)
@@ -51,7 +52,8 @@ Public Class ToolsTests
         Assert.That(m.HomeControl.lb_total.Text, [Is].EqualTo("12,000 円"))
     End Sub
 
-    ' An empty or taken name is refused, a delete needs a selection, and the last account can't go.
+    ' An empty or taken name is refused, a delete needs a selection, the last account can't go, and a
+    ' typed new account type joins the list once.
     <Test>
     Public Sub AccountRulesRefuseEmptyDuplicateAndTheLastOne()
         StartupTests.OnDialogLater(Of caldelix.account_add)(
@@ -62,6 +64,11 @@ Public Class ToolsTests
                 f.bt_delete.PerformClick()
                 f.lb_account.SelectedItem = "財布"
                 f.bt_delete.PerformClick()
+                For Each name As String In {"銀行A", "銀行B"}
+                    f.tx_account_name.Text = name
+                    f.cb_account_category.Text = "普通預金"
+                    f.bt_add.PerformClick()
+                Next
                 f.bt_close.PerformClick()
             End Sub)
         m.口座の登録削除ToolStripMenuItem.PerformClick()
@@ -70,7 +77,8 @@ Public Class ToolsTests
         Assert.That(Messages, Has.Member("同じ口座名が既に登録されています"))
         Assert.That(Messages, Has.Member("削除する口座を選択してください"))
         Assert.That(Messages, Has.Member("口座が1つも無いと家計簿を付けられないため、最後の口座は削除できません"))
-        Assert.That(Db("SELECT count(*) FROM 口座"), [Is].EqualTo("1"))
+        Assert.That(Db("SELECT count(*) FROM 口座"), [Is].EqualTo("3"))
+        Assert.That(Db("SELECT count(*) FROM 口座種別 WHERE account_category = '普通預金'"), [Is].EqualTo("1"))
     End Sub
 
     <Test>
@@ -89,7 +97,8 @@ Public Class ToolsTests
 
         Assert.That(Db("SELECT category_name,category_division FROM 費目設定テーブル WHERE category_name = '01 食費'"), [Is].EqualTo("01 食費,支出"))
         Assert.That(Db("SELECT count(*) FROM 内訳設定テーブル WHERE category_slave = '01 食費'"), [Is].EqualTo("2"))
-        Assert.That(m.category_list.Select(Function(c) c.category_name), Has.Member("01 食費"))
+        m.InputControl.cb_category.SelectedItem = "01 食費"
+        Assert.That(m.InputControl.cb_detail.Items.Cast(Of String)(), [Is].EquivalentTo({"外食", "自炊"}))
     End Sub
 
     ' Names: empty, taken (the transfer category too) and a category without its first detail are
