@@ -1,11 +1,20 @@
 Imports System.Xml
 
-''' <summary>
-''' 起動に要るデータを新しいデータフォルダに入れる (first_step が main に入るまでの代わり)：
-''' ユーザ設定 (id 1、パスワード無し、月初め 1 日)、口座 2 つ、費目 2 つ、内訳 2 つ。
-''' </summary>
-Friend Module StartData
-    Friend Sub NewUserData()
+Public Class FileMenuTests
+
+    ' 収入・支出・口座間移動 (二行) の入力を数日前の日付で
+    Private ReadOnly day As String = Today.AddDays(-2).ToString("yyyy/MM/dd")
+    Private ReadOnly Entries As String() = {
+        day & " 12:00:00,01 食費,昼食,財布,-800,ランチ",
+        day & " 0:00:00,02 給料,本給,銀行,200000,",
+        day & " 9:30:00,99 口座間移動,銀行から財布へ,銀行,-5000,おろす",
+        day & " 9:30:00,99 口座間移動,銀行から財布へ,財布,5000,おろす"}
+    Private ReadOnly Divisions As String() = {"支出", "収入", "口座間移動", "口座間移動"}
+
+    ''' <summary>
+    ''' 新しいデータフォルダに起動に要るデータを入れる：ユーザ設定 (id 1、パスワード無し、月初め 1 日)、口座 2 つ、費目 2 つ、内訳 2 つ
+    ''' </summary>
+    Private Sub NewUserData()
         NewDataFolder()
         For Each sql As String In {
             "INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,'テスト',False,'',0,1,'')",
@@ -18,18 +27,6 @@ Friend Module StartData
             Main.cdc.exec_sql(sql)
         Next
     End Sub
-End Module
-
-Public Class FileMenuTests
-
-    ' 収入・支出・口座間移動 (二行) の入力を数日前の日付で
-    Private ReadOnly day As String = Today.AddDays(-2).ToString("yyyy/MM/dd")
-    Private ReadOnly Entries As String() = {
-        day & " 12:00:00,01 食費,昼食,財布,-800,ランチ",
-        day & " 0:00:00,02 給料,本給,銀行,200000,",
-        day & " 9:30:00,99 口座間移動,銀行から財布へ,銀行,-5000,おろす",
-        day & " 9:30:00,99 口座間移動,銀行から財布へ,財布,5000,おろす"}
-    Private ReadOnly Divisions As String() = {"支出", "収入", "口座間移動", "口座間移動"}
 
     Private Sub StartWithEntries()
         NewUserData()
@@ -58,12 +55,12 @@ Public Class FileMenuTests
                           End Sub)
     End Sub
 
-    ''' <summary>csvデータのインポートでファイルを取り込む (結果の知らせはダイアログの中で出るので BeginInvoke で押す)</summary>
+    ''' <summary>csvデータのインポートでファイルを取り込む (結果の知らせはダイアログの中で出る)</summary>
     Private Sub Import(ByVal csv As String)
-        OnDialog(Of caldelix.csv_import)(Sub(f) f.BeginInvoke(Sub()
-                                                                  f.tx_file_path.Text = csv
-                                                                  f.bt_import.PerformClick()
-                                                              End Sub))
+        StartupTests.OnDialogLater(Of caldelix.csv_import)(Sub(f)
+                                                               f.tx_file_path.Text = csv
+                                                               f.bt_import.PerformClick()
+                                                           End Sub)
         Main.CsvデータのインポートToolStripMenuItem.PerformClick()
     End Sub
 

@@ -61,8 +61,8 @@ Public Class HelpMenuTests
 
     <SetUp>
     Public Sub SetUp()
-        NewUserData()
-        StartMain()
+        NewDataFolder()
+        StartupTests.FirstStart()
     End Sub
 
     <TearDown>
@@ -128,12 +128,12 @@ Public Class HelpMenuTests
 
     <Test>
     Public Sub BugReportArrivesWithTextAndVersion()
-        ' 空のレポートは送らない (送信の後の確認は開いているダイアログの中で出るので BeginInvoke で押す)
-        OnDialog(Of caldelix.bug_report)(Sub(f) f.BeginInvoke(Sub()
-                                                                  f.bt_send.PerformClick()
-                                                                  f.tx_report.Text = "メモを保存すると" & vbCrLf & "文字が消えます"
-                                                                  f.bt_send.PerformClick()
-                                                              End Sub))
+        ' 空のレポートは送らない
+        StartupTests.OnDialogLater(Of caldelix.bug_report)(Sub(f)
+                                                               f.bt_send.PerformClick()
+                                                               f.tx_report.Text = "メモを保存すると" & vbCrLf & "文字が消えます"
+                                                               f.bt_send.PerformClick()
+                                                           End Sub)
         Main.バグレポートToolStripMenuItem1.PerformClick()
         Assert.That(Messages, [Is].EqualTo({"レポートの内容を入力してください。", "バグレポートを送信しました。ご協力ありがとうございます。"}))
         Dim received As String = File.ReadAllText(SiteForAllTests.site.Reports)

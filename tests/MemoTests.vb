@@ -20,12 +20,12 @@ Public Class MemoTests
 
     ''' <summary>data/memo に名前と本文の組でメモを置いてから起動し、メモタブを開く</summary>
     Private Sub StartWithMemos(ByVal ParamArray memos As String())
-        NewUserData()
+        NewDataFolder()
         Directory.CreateDirectory(Path.Combine("data", "memo"))
         For i As Integer = 0 To memos.Length - 1 Step 2
             File.WriteAllText(Path.Combine("data", "memo", memos(i) & ".txt"), memos(i + 1), sjis)
         Next
-        StartMain()
+        StartupTests.FirstStart()
         ' メモのタブをクリックする
         GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.tab_memo, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
