@@ -94,10 +94,9 @@ Public Class MemoControl
         Try
             If lv_index.SelectedItems.Count > 0 Then
                 Me.memo_file_name = lv_index.SelectedItems(0).Text
-                ' Shift_JIS (the code page of the Japanese system the memos were written on; Mono's
-                ' Encoding.Default is ASCII without the ja_JP C locale). Every save uses the same
+                ' Encoding.Default is the system ANSI code page. Every save uses the same
                 ' encoding, so text round-trips.
-                Dim sr As New StreamReader(My.Forms.mainForm.pathStr & "memo/" & Me.memo_file_name & ".txt", System.Text.Encoding.GetEncoding("Shift_JIS"))
+                Dim sr As New StreamReader(My.Forms.mainForm.pathStr & "memo/" & Me.memo_file_name & ".txt", System.Text.Encoding.Default)
                 Dim the_txt As String = sr.ReadToEnd()
                 sr.Close()
                 ' Must be set before the box text at 612. Then TextChanged sees equal text and
@@ -161,7 +160,7 @@ Public Class MemoControl
             ' Saves only in edit mode, which is when the save button is enabled.
             If bt_save_memo.Enabled = True Then
                 Try
-                    Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name + ".txt", False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+                    Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name + ".txt", False, System.Text.Encoding.Default)
                         sw.Write(tx_memo_area.Text)
                     End Using
                     bt_save_memo.Enabled = False
@@ -380,7 +379,7 @@ Public Class MemoControl
     Private Sub bt_save_memo_Click(sender As Object, e As EventArgs) Handles bt_save_memo.Click
         Try
             'ファイルの書き込み
-            Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name + ".txt", False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name + ".txt", False, System.Text.Encoding.Default)
                 sw.Write(tx_memo_area.Text)
             End Using
             bt_save_memo.Enabled = False
@@ -502,7 +501,7 @@ Public Class MemoControl
     Private Sub 保存ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 保存ToolStripMenuItem.Click
         Try
             'ファイルの書き込み
-            Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name & ".txt", False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            Using sw As New StreamWriter(My.Forms.mainForm.pathStr & "/memo/" & Me.memo_file_name & ".txt", False, System.Text.Encoding.Default)
                 sw.Write(tx_memo_area.Text)
             End Using
             bt_save_memo.Enabled = False

@@ -808,9 +808,9 @@ Public Class mainForm
                     ' written. The window stays open and the memo stays unsaved.
                     Dim msg_result As MsgBoxResult = MsgBox("編集中のメモがあります。変更を保存しますか？", MsgBoxStyle.YesNoCancel)
                     If msg_result = MsgBoxResult.Yes Then
-                        ' The memo goes to data/memo under its current file name, in Shift_JIS as
-                        ' MemoControl reads it.
-                        Using sw As System.IO.StreamWriter = New System.IO.StreamWriter(pathStr & "/memo/" & MemoControl.memo_file_name & ".txt", False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+                        ' The memo goes to data/memo under its current file name, in the system
+                        ' default encoding.
+                        Using sw As System.IO.StreamWriter = New System.IO.StreamWriter(pathStr & "/memo/" & MemoControl.memo_file_name & ".txt", False, System.Text.Encoding.Default)
                             sw.Write(MemoControl.tx_memo_area.Text)
                         End Using
                     ElseIf msg_result = MsgBoxResult.No Then

@@ -8,14 +8,14 @@ Public Class MemoTests
         End Get
     End Property
 
-    Private ReadOnly sjis As Text.Encoding = Text.Encoding.GetEncoding("Shift_JIS")
+    Private ReadOnly memoEncoding As Text.Encoding = Text.Encoding.Default
 
     Private Function MemoFile(ByVal name As String) As String
         Return Path.Combine(Main.pathStr, "memo", name & ".txt")
     End Function
 
     Private Function ReadMemo(ByVal name As String) As String
-        Return File.ReadAllText(MemoFile(name), sjis)
+        Return File.ReadAllText(MemoFile(name), memoEncoding)
     End Function
 
     ''' <summary>data/memo に名前と本文の組でメモを置いてから起動し、メモタブを開く</summary>
@@ -23,7 +23,7 @@ Public Class MemoTests
         NewDataFolder()
         Directory.CreateDirectory(Path.Combine("data", "memo"))
         For i As Integer = 0 To memos.Length - 1 Step 2
-            File.WriteAllText(Path.Combine("data", "memo", memos(i) & ".txt"), memos(i + 1), sjis)
+            File.WriteAllText(Path.Combine("data", "memo", memos(i) & ".txt"), memos(i + 1), memoEncoding)
         Next
         StartupTests.FirstStart()
         ' メモのタブをクリックする
@@ -99,7 +99,7 @@ Public Class MemoTests
         OnMessage(DialogResult.Yes)
         CloseMain()
         Assert.That(Messages, [Is].EqualTo({"編集中のメモがあります。変更を保存しますか？", "編集中のメモがあります。変更を保存しますか？"}))
-        Assert.That(File.ReadAllText(Path.Combine("data", "memo", "買い物.txt"), sjis), [Is].EqualTo("牛乳とパン"))
+        Assert.That(File.ReadAllText(Path.Combine("data", "memo", "買い物.txt"), memoEncoding), [Is].EqualTo("牛乳とパン"))
     End Sub
 
     <Test>
