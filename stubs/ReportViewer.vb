@@ -1,3 +1,7 @@
+' Microsoft.Reporting.WinForms (ReportViewer) の代わり。
+' 本物の帳票描画部品(Microsoft Report Viewer)は手に入らないので、呼ばれるメンバーだけを持つ簡単な代替。
+' .rdlc の帳票は描かず、LocalReport.DataSources の最初のデータソースの値(抽出結果の表)を
+' 読み取り専用の表でそのまま見せる。
 Namespace Global.Microsoft.Reporting.WinForms
     Public Enum ZoomMode
         FullPage
@@ -29,7 +33,20 @@ Namespace Global.Microsoft.Reporting.WinForms
         Public Property ShowRefreshButton As Boolean
         Public Property ShowStopButton As Boolean
         Public Property ZoomMode As ZoomMode
+
+        '帳票の代わりにデータソースを見せる表
+        Friend ReadOnly Grid As New System.Windows.Forms.DataGridView With {
+            .Dock = System.Windows.Forms.DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
+            .AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill,
+            .BindingContext = New System.Windows.Forms.BindingContext()}
+
+        Public Sub New()
+            Controls.Add(Grid)
+        End Sub
+
+        '最初のデータソースの値を表に表示し直す
         Public Sub RefreshReport()
+            Grid.DataSource = LocalReport.DataSources(0).Value
         End Sub
     End Class
 End Namespace
