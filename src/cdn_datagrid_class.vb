@@ -73,13 +73,7 @@ Public Class cdn_datagrid_class
     Public Sub dg_search_inout_color2()
         'グループ化の合計列(1列目)：マイナスは支出の色、それ以外は収入の色
         Dim dg As DataGridView = mainForm.SearchControl.dgSearchIndex
-        dg.ForeColor = mainForm.ccd.table_text
-        dg.DefaultCellStyle.BackColor = mainForm.ccd.table_row
-        dg.AlternatingRowsDefaultCellStyle.BackColor = mainForm.ccd.table_row_alt
-        dg.GridColor = mainForm.ccd.table_border
-        dg.CellBorderStyle = mainForm.ccd.table_cell_style
         For i As Integer = 0 To dg.Rows.Count - 1
-            dg.Rows(i).Height = mainForm.ccd.row_height
             If Convert.ToDecimal(dg.Rows(i).Cells(1).Value) < 0 Then
                 dg.Rows(i).Cells(1).Style.ForeColor = mainForm.ccd.table_text_out
             Else
@@ -91,13 +85,7 @@ Public Class cdn_datagrid_class
     Public Sub dg_search_inout_color4()
         '明細の収支列(4列目)：マイナスは支出の色、それ以外は収入の色、口座間移動は移動の色
         Dim dg As DataGridView = mainForm.SearchControl.dgSearchIndex
-        dg.ForeColor = mainForm.ccd.table_text
-        dg.DefaultCellStyle.BackColor = mainForm.ccd.table_row
-        dg.AlternatingRowsDefaultCellStyle.BackColor = mainForm.ccd.table_row_alt
-        dg.GridColor = mainForm.ccd.table_border
-        dg.CellBorderStyle = mainForm.ccd.table_cell_style
         For i As Integer = 0 To dg.Rows.Count - 1
-            dg.Rows(i).Height = mainForm.ccd.row_height
             If dg.Rows(i).Cells(1).Value.ToString = "99 口座間移動" Then
                 dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_move
             ElseIf Convert.ToDecimal(dg.Rows(i).Cells(4).Value) < 0 Then
@@ -127,7 +115,6 @@ Public Class cdn_datagrid_class
     Public Sub dg_search_sum_color()
         '収支合計：マイナスは支出の色、それ以外は収入の色(0件の時は合計が空なので色を付けない)
         Dim cell As DataGridViewCell = mainForm.SearchControl.dgSearchSum.Rows(0).Cells(1)
-        mainForm.SearchControl.dgSearchSum.Rows(0).Height = mainForm.ccd.row_height
         If IsDBNull(cell.Value) Then
             Exit Sub
         End If
