@@ -554,6 +554,7 @@ Public Class SearchControl
             ' Re-queries only when mainForm.updatedTrueFalse is True after the dialog closes.
             If mainForm.updatedTrueFalse = True Then
                 mainForm.dc.set_datagrid(mainForm.sqlStr, dgSearchIndex)
+                mainForm.dc.set_datagrid("select '収支合計',sum(in_out_money) from (" & mainForm.sqlStr & ")", dgSearchSum)
 
                 If dgSearchIndex.Columns.Count > 3 Then
                     mainForm.dc.dg_search_design()

@@ -46,6 +46,8 @@ Public Class cdn_datagrid_class
         Next
         dg.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         dg.Columns(6).Visible = False
+        '列幅の配分をやり直す(Mono は列の非表示・FillWeight の変更では配分し直さない)
+        dg.PerformLayout()
     End Sub
 
     Public Sub dg_search_design2()

@@ -19,7 +19,7 @@ Namespace Global.Microsoft.Reporting.WinForms
     End Class
 
     Public Class ReportViewer
-        Inherits System.Windows.Forms.UserControl
+        Inherits System.Windows.Forms.Panel
         Public ReadOnly Property LocalReport As New LocalReport
         Public Property ShowBackButton As Boolean
         Public Property ShowContextMenu As Boolean
@@ -47,6 +47,45 @@ Namespace Global.Microsoft.Reporting.WinForms
         '最初のデータソースの値を表に表示し直す
         Public Sub RefreshReport()
             Grid.DataSource = LocalReport.DataSources(0).Value
+        End Sub
+
+        ' Mono は非表示のコントロールをアンカーで親の大きさに追従させないので、
+        ' 非表示の間は親との右・下の間隔を自分で保つ(表示中は Mono が保つ)。
+        ' 自分の位置・大きさが他から変えられた時(親の拡大縮小)は間隔を測り直すだけにする
+        Private shown As Boolean = True
+        Private distRight As Integer = -1
+        Private distBottom As Integer
+        Private lastBounds As System.Drawing.Rectangle
+
+        Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+            If Not value And Parent IsNot Nothing Then
+                keepDistance()
+            End If
+            shown = value
+            MyBase.SetVisibleCore(value)
+        End Sub
+
+        Protected Overrides Sub OnParentChanged(ByVal e As System.EventArgs)
+            MyBase.OnParentChanged(e)
+            If Parent IsNot Nothing Then
+                AddHandler Parent.Layout, AddressOf Parent_Layout
+            End If
+        End Sub
+
+        Private Sub Parent_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs)
+            If shown Then
+                Exit Sub
+            End If
+            If distRight >= 0 And Bounds = lastBounds Then
+                SetBounds(Left, Top, Parent.ClientSize.Width - distRight - Left, Parent.ClientSize.Height - distBottom - Top)
+            End If
+            keepDistance()
+        End Sub
+
+        Private Sub keepDistance()
+            distRight = Parent.ClientSize.Width - Right
+            distBottom = Parent.ClientSize.Height - Bottom
+            lastBounds = Bounds
         End Sub
     End Class
 End Namespace

@@ -69,6 +69,8 @@ Public Class SearchTests
         sc = Main.SearchControl
         '検索タブを開く(タブのクリック)
         Main.GetType().GetMethod("tab_search_MouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Main.tab_search, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        '起動時の表示(更新の確認など)は検索の対象外
+        Messages.Clear()
     End Sub
 
     <TearDown>
