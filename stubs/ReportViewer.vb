@@ -19,7 +19,7 @@ Namespace Global.Microsoft.Reporting.WinForms
     End Class
 
     Public Class ReportViewer
-        Inherits System.Windows.Forms.Panel
+        Inherits System.Windows.Forms.UserControl
         Public ReadOnly Property LocalReport As New LocalReport
         Public Property ShowBackButton As Boolean
         Public Property ShowContextMenu As Boolean
