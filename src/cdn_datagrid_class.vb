@@ -253,6 +253,8 @@ Public Class cdn_datagrid_class
         sc.dgSearchSum.Columns(0).Width = sc.dgSearchIndex.RowHeadersWidth + sc.dgSearchIndex.Columns(0).Width + sc.dgSearchIndex.Columns(1).Width + sc.dgSearchIndex.Columns(2).Width + sc.dgSearchIndex.Columns(3).Width
         sc.dgSearchSum.Columns(1).Width = sc.dgSearchIndex.Columns(4).Width
         sc.dgSearchSum.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        '見出しの無い表では、Mono は24ドットより低い行に日本語を描かないので、行を表の高さにする
+        sc.dgSearchSum.Rows(0).Height = sc.dgSearchSum.Height
     End Sub
 
     Public Sub dg_search_sum_design2()
@@ -261,6 +263,8 @@ Public Class cdn_datagrid_class
         sc.dgSearchSum.Columns(0).Width = sc.dgSearchIndex.RowHeadersWidth + sc.dgSearchIndex.Columns(0).Width
         sc.dgSearchSum.Columns(1).Width = sc.dgSearchIndex.Columns(1).Width
         sc.dgSearchSum.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        '見出しの無い表では、Mono は24ドットより低い行に日本語を描かないので、行を表の高さにする
+        sc.dgSearchSum.Rows(0).Height = sc.dgSearchSum.Height
     End Sub
 
     Public Sub dg_search_sum_color()
