@@ -578,7 +578,7 @@ Public Class inputedUpdate
 
             Dim myDate As Date = cb_date.Value
 
-            For i = 0 To recordIdsSearch.Length - 1
+            For i = 0 To isMultiSelect - 1
                 sqlStr = "UPDATE 収支 SET input_date = #" & myDate & "# WHERE id = " & recordIdsSearch(i)
                 mainForm.cdc.exec_sql(sqlStr)
                 ProgressBar1.PerformStep()
@@ -609,7 +609,7 @@ Public Class inputedUpdate
             Else : myCatDivision = "収入"
             End If
 
-            For i = 0 To recordIdsSearch.Length - 1
+            For i = 0 To isMultiSelect - 1
 
                 Dim my_in_out_money As Decimal
 
@@ -640,7 +640,7 @@ Public Class inputedUpdate
             ProgressBar1.Value = 0
             Dim myAccName As String = cb_account.SelectedItem.ToString.Replace("'", "''")
 
-            For i = 0 To recordIdsSearch.Length - 1
+            For i = 0 To isMultiSelect - 1
                 sqlStr = "UPDATE 収支 SET account_name = '" & myAccName & "' WHERE id = " & recordIdsSearch(i)
                 mainForm.cdc.exec_sql(sqlStr)
                 ProgressBar1.PerformStep()
@@ -653,7 +653,7 @@ Public Class inputedUpdate
             ProgressBar1.Value = 0
             Dim myComText As String = cb_comment.Text.Replace("'", "''")
 
-            For i = 0 To recordIdsSearch.Length - 1
+            For i = 0 To isMultiSelect - 1
                 sqlStr = "UPDATE 収支 SET comment_area = '" & myComText & "' WHERE id = " & recordIdsSearch(i)
                 mainForm.cdc.exec_sql(sqlStr)
                 ProgressBar1.PerformStep()
@@ -668,7 +668,7 @@ Public Class inputedUpdate
             Dim cmd As System.Data.OleDb.OleDbCommand
             cmd = mainForm.cdc.cn.CreateCommand
 
-            For i = 0 To recordIdsSearch.Length - 1
+            For i = 0 To isMultiSelect - 1
 
                 Dim myMoneyValue As Decimal = Convert.ToDecimal(tx_money.Text)
 

@@ -247,6 +247,23 @@ Public Class SearchTests
     End Sub
 
     <Test>
+    Public Sub BulkEditFromTheResultChangesThoseRows()
+        Start()
+        Search(sc.all_range)
+        sc.dgSearchIndex.ClearSelection()
+        RowOf("ランチ").Selected = True
+        RowOf("まとめ買い").Selected = True
+        OnDialog(Of caldelix.inputedUpdate)(Sub(f)
+                                                f.chCat.Checked = True
+                                                f.cb_category.SelectedItem = "給料"
+                                                f.bt_update.PerformClick()
+                                            End Sub)
+        sc.修正ToolStripMenuItem.PerformClick()
+        Assert.That(Messages, [Is].Empty)
+        Assert.That(Main.cdc.get_value("SELECT count(*) FROM 収支 WHERE category_name = '給料' AND in_out_money > 0 AND comment_area IN ('ランチ','まとめ買い')"), [Is].EqualTo("2"))
+    End Sub
+
+    <Test>
     Public Sub PrintPreviewShowsTheResult()
         Start()
         Search(sc.rb_month)
