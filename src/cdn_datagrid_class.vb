@@ -57,21 +57,110 @@ Public Class cdn_datagrid_class
 
     '---------------------------------------------------- 予算タブ
     Public Sub dg_design_yosan_a()
+        '月間の予算と実績(費目,予算,実績,残額,%,備考)と、その下の合計行(合計,予算,実績,残額,%)
+        '列幅・配置は予算設定一覧と同じで、見出しだけ替える
+        dg_design_yosan_b()
+        Dim titles() As String = {"費目", "予算", "実績", "残額", "消化率", "備考"}
+        For i As Integer = 0 To mainForm.YosanControl.dgYosanA.Columns.Count - 1
+            mainForm.YosanControl.dgYosanA.Columns(i).HeaderText = titles(i)
+        Next
+
+        '「%」の列に予算の消化率(実績÷予算)を入れ、実績は支出色、残額がマイナスなら赤にする
+        For Each dg As DataGridView In New DataGridView() {mainForm.YosanControl.dgYosanA, mainForm.YosanControl.dgYosanB}
+            For i As Integer = 0 To dg.Rows.Count - 1
+                '費目が一つもないと合計行の予算は空(Null)になる
+                Dim budget As Decimal = If(IsNumeric(dg.Rows(i).Cells(1).Value), CDec(dg.Rows(i).Cells(1).Value), 0D)
+                If budget = 0 Then
+                    dg.Rows(i).Cells(4).Value = ""
+                Else
+                    dg.Rows(i).Cells(4).Value = Math.Round(-Convert.ToDecimal(dg.Rows(i).Cells(2).Value) * 100 / budget).ToString & "%"
+                End If
+                dg.Rows(i).Cells(2).Style.ForeColor = mainForm.ccd.table_text_out
+                If Convert.ToDecimal(dg.Rows(i).Cells(3).Value) < 0 Then
+                    dg.Rows(i).Cells(3).Style.ForeColor = mainForm.ccd.table_text_red
+                End If
+            Next
+        Next
     End Sub
 
     Public Sub dg_design_yosan_b()
+        '予算設定一覧(費目,月額,3ヶ月,6ヶ月,12ヶ月,備考)と、その下の予算計
+        Dim a As DataGridView = mainForm.YosanControl.dgYosanA
+        Dim b As DataGridView = mainForm.YosanControl.dgYosanB
+        Dim titles() As String = {"費目", "月額", "3ヶ月", "6ヶ月", "12ヶ月", "備考"}
+        Dim widths() As Integer = {130, 80, 80, 80, 80, 100}
+        a.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+        For i As Integer = 0 To a.Columns.Count - 1
+            a.Columns(i).HeaderText = titles(i)
+            a.Columns(i).Width = widths(i)
+            a.Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+            a.Columns(i).DefaultCellStyle.Alignment = If(i = 0 Or i = 5, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
+            If i < b.Columns.Count Then
+                b.Columns(i).Width = widths(i)
+                b.Columns(i).DefaultCellStyle.Alignment = a.Columns(i).DefaultCellStyle.Alignment
+            End If
+        Next
+        a.Columns(5).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
     End Sub
 
     Public Sub dg_design_yosan_year()
+        '年間一覧(費目,[予算,]1月～12月,年間計)と、その下の合計行。収入の一覧には予算の列がない
+        Dim a As DataGridView = mainForm.YosanControl.dgYosanA
+        Dim b As DataGridView = mainForm.YosanControl.dgYosanB
+        Dim first_month As Integer = a.Columns.Count - 13
+        a.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        For i As Integer = 0 To a.Columns.Count - 1
+            If i = 0 Then
+                a.Columns(i).HeaderText = "費目"
+                a.Columns(i).FillWeight = 180
+            ElseIf i < first_month Then
+                a.Columns(i).HeaderText = "予算"
+            ElseIf i < a.Columns.Count - 1 Then
+                a.Columns(i).HeaderText = (i - first_month + 1).ToString & "月"
+            Else
+                a.Columns(i).HeaderText = "年間計"
+                a.Columns(i).FillWeight = 130
+            End If
+            a.Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+            a.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
+            b.Columns(i).FillWeight = a.Columns(i).FillWeight
+            b.Columns(i).DefaultCellStyle.Alignment = a.Columns(i).DefaultCellStyle.Alignment
+        Next
     End Sub
 
     Public Sub dg_design_yosan_year_income()
+        '列の数で予算の列の有無を見分けるので、年間支出と同じ体裁
+        dg_design_yosan_year()
     End Sub
 
     Public Sub dg_yosan_color()
+        '予算タブの表に配色を反映
+        With mainForm.YosanControl
+            For Each dg As DataGridView In New DataGridView() {.dgYosanA, .dgYosanB, .TreeGridView1}
+                dg.BackgroundColor = mainForm.ccd.table_background
+                dg.DefaultCellStyle.ForeColor = mainForm.ccd.table_text
+                dg.DefaultCellStyle.BackColor = mainForm.ccd.table_row
+                dg.DefaultCellStyle.SelectionForeColor = mainForm.ccd.table_text
+                dg.DefaultCellStyle.SelectionBackColor = mainForm.ccd.table_row
+                dg.AlternatingRowsDefaultCellStyle.BackColor = mainForm.ccd.table_row_alt
+                dg.GridColor = mainForm.ccd.table_border
+                dg.CellBorderStyle = mainForm.ccd.table_cell_style
+                dg.RowTemplate.Height = mainForm.ccd.row_height
+            Next
+        End With
     End Sub
 
     Public Sub tg_design()
+        '[Ex]年間一覧: ツリーの下の合計行を、ツリーの列に揃える
+        Dim tg As DataGridView = mainForm.YosanControl.TreeGridView1
+        Dim b As DataGridView = mainForm.YosanControl.dgYosanB
+        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        For i As Integer = 0 To b.Columns.Count - 1
+            b.Columns(i).FillWeight = tg.Columns(i).FillWeight
+            b.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
+        Next
     End Sub
 
 End Class
