@@ -65,7 +65,7 @@ Public Class cdn_datagrid_class
             mainForm.YosanControl.dgYosanA.Columns(i).HeaderText = titles(i)
         Next
 
-        '「%」の列に予算の消化率(実績÷予算)を入れ、実績は支出色、残額がマイナスなら赤にする
+        '「%」の列に予算の消化率(実績÷予算)を入れ、支出の実績は支出色、残額がマイナスなら赤にする
         For Each dg As DataGridView In New DataGridView() {mainForm.YosanControl.dgYosanA, mainForm.YosanControl.dgYosanB}
             For i As Integer = 0 To dg.Rows.Count - 1
                 '費目が一つもないと合計行の予算は空(Null)になる
@@ -75,7 +75,9 @@ Public Class cdn_datagrid_class
                 Else
                     dg.Rows(i).Cells(4).Value = Math.Round(-Convert.ToDecimal(dg.Rows(i).Cells(2).Value) * 100 / budget).ToString & "%"
                 End If
-                dg.Rows(i).Cells(2).Style.ForeColor = mainForm.ccd.table_text_out
+                If Convert.ToDecimal(dg.Rows(i).Cells(2).Value) < 0 Then
+                    dg.Rows(i).Cells(2).Style.ForeColor = mainForm.ccd.table_text_out
+                End If
                 If Convert.ToDecimal(dg.Rows(i).Cells(3).Value) < 0 Then
                     dg.Rows(i).Cells(3).Style.ForeColor = mainForm.ccd.table_text_red
                 End If
@@ -99,9 +101,14 @@ Public Class cdn_datagrid_class
             If i < b.Columns.Count Then
                 b.Columns(i).Width = widths(i)
                 b.Columns(i).DefaultCellStyle.Alignment = a.Columns(i).DefaultCellStyle.Alignment
+            Else
+                a.Columns(i).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             End If
         Next
-        a.Columns(5).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        '合計行は下の表の高さいっぱいに(見出しを隠した表の1行目は、行が低いと Mono では文字が描かれない)
+        For Each r As DataGridViewRow In b.Rows
+            r.Height = b.ClientSize.Height
+        Next
     End Sub
 
     Public Sub dg_design_yosan_year()
@@ -127,6 +134,10 @@ Public Class cdn_datagrid_class
             a.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
             b.Columns(i).FillWeight = a.Columns(i).FillWeight
             b.Columns(i).DefaultCellStyle.Alignment = a.Columns(i).DefaultCellStyle.Alignment
+        Next
+        '合計行は下の表の高さいっぱいに(見出しを隠した表の1行目は、行が低いと Mono では文字が描かれない)
+        For Each r As DataGridViewRow In b.Rows
+            r.Height = b.ClientSize.Height
         Next
     End Sub
 
@@ -160,6 +171,10 @@ Public Class cdn_datagrid_class
         For i As Integer = 0 To b.Columns.Count - 1
             b.Columns(i).FillWeight = tg.Columns(i).FillWeight
             b.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
+        Next
+        '合計行は下の表の高さいっぱいに(見出しを隠した表の1行目は、行が低いと Mono では文字が描かれない)
+        For Each r As DataGridViewRow In b.Rows
+            r.Height = b.ClientSize.Height
         Next
     End Sub
 

@@ -1219,8 +1219,8 @@ Public Class mainForm
                 YosanControl.bt_yosan_next.Enabled = True
                 YosanControl.bt_yosan_preview.Enabled = True
             End If
-            SearchControl.dgSearchIndex.DataSource = ""
-            SearchControl.dgSearchSum.DataSource = ""
+            SearchControl.dgSearchIndex.DataSource = Nothing
+            SearchControl.dgSearchSum.DataSource = Nothing
             印刷プレビューToolStripMenuItem.Enabled = False
             SearchControl.lb_search_result.Text = "抽出結果一覧"
             SearchControl.rb_dggrid.Checked = True
