@@ -118,10 +118,12 @@ Public Class cdn_datagrid_class
         Dim first_month As Integer = a.Columns.Count - 13
         a.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
         b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        '列は表の幅に収まるので、合計行にスクロールバーは要らない(Mono は幅を変えた後に出すことがある)
+        b.ScrollBars = ScrollBars.None
         For i As Integer = 0 To a.Columns.Count - 1
             If i = 0 Then
                 a.Columns(i).HeaderText = "費目"
-                a.Columns(i).FillWeight = 180
+                a.Columns(i).FillWeight = 150
             ElseIf i < first_month Then
                 a.Columns(i).HeaderText = "予算"
             ElseIf i < a.Columns.Count - 1 Then
@@ -167,7 +169,11 @@ Public Class cdn_datagrid_class
         '[Ex]年間一覧: ツリーの下の合計行を、ツリーの列に揃える
         Dim tg As DataGridView = mainForm.YosanControl.TreeGridView1
         Dim b As DataGridView = mainForm.YosanControl.dgYosanB
+        'ツリーは一覧の表と同じ場所・大きさに置かれている(隠れている間に窓の大きさが変わると、Mono はツリーを追従させない)
+        tg.Bounds = mainForm.YosanControl.dgYosanA.Bounds
+        tg.Columns(0).FillWeight = 150
         b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        b.ScrollBars = ScrollBars.None
         For i As Integer = 0 To b.Columns.Count - 1
             b.Columns(i).FillWeight = tg.Columns(i).FillWeight
             b.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
