@@ -19,6 +19,12 @@ Namespace Global.AdvancedDataGridView
             InvalidateRow(e.RowIndex)
         End Sub
 
+        'EditProgrammatically の表は利用者の操作では編集に入らない(Mono はセルのクリックで入ってしまう)
+        Protected Overrides Sub OnCellBeginEdit(ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+            e.Cancel = EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+            MyBase.OnCellBeginEdit(e)
+        End Sub
+
         '先頭セル: 字下げ、子があれば開閉記号、ノードの画像、文字
         Protected Overrides Sub OnCellPainting(ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs)
             MyBase.OnCellPainting(e)

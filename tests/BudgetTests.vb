@@ -1,0 +1,301 @@
+Imports System.Reflection
+Imports caldelix
+
+''' <summary>
+''' 予算タブ: 予算の設定、予算設定一覧、月間支出一覧(一覧・グラフ)、年間支出一覧(一覧・グラフ)、[Ex]年間の収入・支出・収支のツリー
+''' </summary>
+<TestFixture>
+Public Class BudgetTests
+
+    '収支を入れる二つの月(同じ年)。今月はそのどちらか
+    Private m1, m2 As Date
+    Private ReadOnly T As Date = Date.Today
+
+    <SetUp>
+    Public Sub SetUp()
+        NewDataFolder()
+        m1 = New Date(T.Year, If(T.Month = 1, 1, T.Month - 1), 1)
+        m2 = m1.AddMonths(1)
+        Main.cdc.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('財布','現金',0)")
+        For Each c As String() In {({"01 食費", "支出", "外食", "自炊"}), ({"02 日用品", "支出", "洗剤"}), ({"10 給料", "収入", "本給"})}
+            Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('" & c(0) & "','" & c(1) & "')")
+            For Each d As String In c.Skip(2)
+                Main.cdc.exec_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('" & d & "','" & c(0) & "')")
+            Next
+        Next
+    End Sub
+
+    <TearDown>
+    Public Sub TearDown()
+        Try
+            Assert.That(Messages, [Is].Empty)
+        Finally
+            CloseMain()
+        End Try
+    End Sub
+
+    Private Sub Seed(Optional ByVal startDay As Integer = 1)
+        Exec("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,'テスト',?,'',0,?,'')", False, startDay)
+        Entry(m1.AddDays(4), -3000, "01 食費", "外食")
+        Entry(m1.AddDays(19), -2000, "01 食費", "自炊")
+        Entry(m1.AddDays(9), -800, "02 日用品", "洗剤")
+        Entry(m1.AddDays(24), 200000, "10 給料", "本給", "収入")
+        Entry(m1.AddDays(6), -5000, "99 口座間移動", "", "口座間移動")
+        Entry(m2.AddDays(2), -1500, "01 食費", "外食")
+        Entry(m2.AddDays(24), 210000, "10 給料", "本給", "収入")
+        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),10000,'外食込み','01 食費','予算支出')")
+    End Sub
+
+    '---------------------------------------------------- 仕事ごと
+
+    <Test>
+    Public Sub SetBudget_WithKeypad_WritesAndThenUpdatesTheCategorysBudgetRow()
+        Seed()
+        StartMain()
+        OpenTab()
+        Dim y As YosanControl = Main.YosanControl
+        y.rb_yosan_set.Checked = True
+        y.cb_yosan_cat.SelectedItem = "02 日用品"
+        y.bt_y_3.PerformClick()
+        y.bt_y_00.PerformClick()
+        y.tx_yosan_comment.Text = "まとめ買い"
+        Assert.That(y.bt_yosan_set.Enabled, [Is].True)
+        y.bt_yosan_set.PerformClick()
+
+        Assert.That(Budgets(), [Is].EqualTo({"01 食費 10000 外食込み", "02 日用品 300 まとめ買い"}))
+        Assert.That(y.tb_yosan.Text, [Is].EqualTo("0"))
+        Assert.That(y.bt_yosan_set.Enabled, [Is].False)
+        Assert.That(Rows(y.dgYosanA), [Is].EqualTo({"01 食費 10000 30000 60000 120000 外食込み", "02 日用品 300 900 1800 3600 まとめ買い"}))
+
+        '同じ費目にもう一度設定すると行は増えず、金額と備考が替わる
+        y.cb_yosan_cat.SelectedItem = "02 日用品"
+        y.bt_y_5.PerformClick()
+        y.bt_y_0.PerformClick()
+        y.bt_y_0.PerformClick()
+        y.tx_yosan_comment.Text = ""
+        y.bt_yosan_set.PerformClick()
+        Assert.That(Budgets(), [Is].EqualTo({"01 食費 10000 外食込み", "02 日用品 500 "}))
+        Assert.That(Main.home_need_refresh, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub BudgetList_ShowsEachBudgetForOneThreeSixAndTwelveMonthsWithTheTotal()
+        Seed()
+        StartMain()
+        OpenTab()
+        Dim y As YosanControl = Main.YosanControl
+        y.rb_yosan_set.Checked = True
+
+        Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("予算設定一覧"))
+        Assert.That(Headers(y.dgYosanA), [Is].EqualTo({"費目", "月額", "3ヶ月", "6ヶ月", "12ヶ月", "備考"}))
+        '予算のない費目も並ぶ
+        Assert.That(Rows(y.dgYosanA), [Is].EqualTo({"01 食費 10000 30000 60000 120000 外食込み", "02 日用品     "}))
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({"予算計 10000 30000 60000 120000"}))
+
+        '比較に戻すと月間支出一覧に戻る
+        y.rb_yosan_hikaku.Checked = True
+        Assert.That(y.dgYosanA.Columns(2).HeaderText, [Is].EqualTo("実績"))
+        Assert.That(y.tb_yosan.Enabled, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub MonthlyComparison_ShowsBudgetSpendingRemainderAndTotals_PerMonth_AsListOrGraph()
+        Seed()
+        StartMain()
+        OpenTab()
+        Dim y As YosanControl = Main.YosanControl
+        Dim cur As Date = If(T.Month = m1.Month, m1, m2)
+        Dim other As Date = If(cur = m1, m2, m1)
+        Dim expect As New Dictionary(Of Date, String()) From {
+            {m1, {"01 食費 10000 -5000 5000 50%", "02 日用品 0 -800 0 ", "合計 10000 -5000 5000 50%"}},
+            {m2, {"01 食費 10000 -1500 8500 15%", "02 日用品 0 0 0 ", "合計 10000 -1500 8500 15%"}}}
+
+        'タブを開くと今月の一覧。予算のない費目は残額 0 で、合計は予算のある費目だけを数える
+        Assert.That(Headers(y.dgYosanA), [Is].EqualTo({"費目", "予算", "実績", "残額", "消化率", "備考"}))
+        Assert.That(Monthly(), [Is].EqualTo(expect(cur)))
+        Assert.That(y.lb_yosan_index.Text, [Is].EqualTo(Period(cur)))
+
+        'もう一方の月へ移って、戻る
+        If cur = m2 Then y.bt_yosan_preview.PerformClick() Else y.bt_yosan_next.PerformClick()
+        Assert.That(Monthly(), [Is].EqualTo(expect(other)))
+        Assert.That(y.lb_yosan_index.Text, [Is].EqualTo(Period(other)))
+        If cur = m2 Then y.bt_yosan_next.PerformClick() Else y.bt_yosan_preview.PerformClick()
+        Assert.That(Monthly(), [Is].EqualTo(expect(cur)))
+
+        'グラフ: 費目ごとの予算と実績
+        y.rb_yosan_graph.Checked = True
+        Assert.That(y.yosanMonthGraph.Visible And Not y.dgYosanA.Visible, [Is].True)
+        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(cur = m1, -5000, -1500), "02 日用品  " & If(cur = m1, -800, 0)}))
+        If cur = m2 Then y.bt_yosan_preview.PerformClick() Else y.bt_yosan_next.PerformClick()
+        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(other = m1, -5000, -1500), "02 日用品  " & If(other = m1, -800, 0)}))
+        Assert.That(Monthly(), [Is].EqualTo(expect(other)))
+    End Sub
+
+    <Test>
+    Public Sub YearlyList_ShowsEachMonthsSpendingPerCategoryAndTotals_PerYear_AsListOrGraph()
+        Seed()
+        StartMain()
+        OpenTab()
+        Dim y As YosanControl = Main.YosanControl
+        y.cb_yosan_view.SelectedIndex = 1
+        y.bt_yosan_view.PerformClick()
+
+        Assert.That(Headers(y.dgYosanA).Take(3), [Is].EqualTo({"費目", "予算", "1月"}))
+        Assert.That(Rows(y.dgYosanA), [Is].EqualTo({Year("01 食費 10000", -5000, -1500), Year("02 日用品 0", -800, 0)}))
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計 10000", -5800, -1500)}))
+        Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("予算と実績一覧（ 表示期間：" & T.Year & "年 ）"))
+
+        y.bt_yosan_preview.PerformClick()
+        Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("予算と実績一覧（ 表示期間：" & T.Year - 1 & "年 ）"))
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計 10000", 0, 0)}))
+        y.bt_yosan_next.PerformClick()
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計 10000", -5800, -1500)}))
+
+        'グラフ: 月間予算と各月の支出
+        y.rb_yosan_graph.Checked = True
+        Assert.That(y.yosanYearGraph.Visible And Not y.dgYosanA.Visible, [Is].True)
+        Dim months As String() = Graph(y.yosanYearGraph)
+        Assert.That(months(0), [Is].EqualTo("a 月間予算 -10000"))
+        Assert.That(months(m1.Month), [Is].EqualTo(ChrW(AscW("a"c) + m1.Month) & " " & m1.Month & "月 -5800"))
+        Assert.That(months(m2.Month), [Is].EqualTo(ChrW(AscW("a"c) + m2.Month) & " " & m2.Month & "月 -1500"))
+    End Sub
+
+    <Test>
+    Public Sub ExTreeViews_ShowCategoriesByMonthAndOpenIntoTheirDetails_PerYear()
+        Seed()
+        StartMain()
+        OpenTab()
+        Dim y As YosanControl = Main.YosanControl
+        Dim tree As AdvancedDataGridView.TreeGridView = y.TreeGridView1
+
+        '年間収入一覧
+        y.cb_yosan_view.SelectedIndex = 2
+        y.bt_yosan_view.PerformClick()
+        Assert.That(tree.Visible And Not y.dgYosanA.Visible, [Is].True)
+        Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("[Extra] - 年間収入一覧（ 表示期間：" & T.Year & "年 ）"))
+        Assert.That(Shown(tree), [Is].EqualTo({Year("10 給料", 200000, 210000)}))
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 200000, 210000)}))
+
+        '年間支出一覧: 費目の先頭セルのクリックで内訳が開き、もう一度で閉じる。内訳のクリックでは何も起きない
+        y.cb_yosan_view.SelectedIndex = 3
+        y.bt_yosan_view.PerformClick()
+        Dim food As String = Year("01 食費", -5000, -1500), goods As String = Year("02 日用品", -800, 0)
+        Assert.That(Shown(tree), [Is].EqualTo({food, goods}))
+        Click(tree, 0)
+        Assert.That(Shown(tree), [Is].EqualTo({food, Year("外食", -3000, -1500), Year("自炊", -2000, 0), goods}))
+        Click(tree, 1)
+        Click(tree, 3)
+        Assert.That(Shown(tree), [Is].EqualTo({food, Year("外食", -3000, -1500), Year("自炊", -2000, 0), goods, Year("洗剤", -800, 0)}))
+        Click(tree, 0)
+        Assert.That(Shown(tree), [Is].EqualTo({food, goods, Year("洗剤", -800, 0)}))
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", -5800, -1500)}))
+
+        '年間収支一覧と前年・翌年
+        y.cb_yosan_view.SelectedIndex = 4
+        y.bt_yosan_view.PerformClick()
+        Assert.That(Shown(tree), [Is].EqualTo({food, goods, Year("10 給料", 200000, 210000)}))
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 194200, 208500)}))
+        y.bt_yosan_preview.PerformClick()
+        Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("[Extra] - 年間収支一覧（ 表示期間：" & T.Year - 1 & "年 ）"))
+        Assert.That(Shown(tree), [Is].EqualTo({Year("01 食費", 0, 0), Year("02 日用品", 0, 0), Year("10 給料", 0, 0)}))
+        Click(tree, 0)
+        Assert.That(Shown(tree)(1), [Is].EqualTo(Year("外食", 0, 0)))
+        y.bt_yosan_next.PerformClick()
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 194200, 208500)}))
+    End Sub
+
+    '---------------------------------------------------- 規則
+
+    <Test>
+    Public Sub MonthStartDay_PutsEntriesBeforeItIntoThePreviousMonthsColumn()
+        '25日締め: m1 の 5・10・20日の支出は前の月の列に、m2 の 3日の支出は m1 の列に入る(費目の行も内訳の行も)
+        Seed(25)
+        StartMain()
+        OpenTab()
+        Dim y As YosanControl = Main.YosanControl
+        y.cb_yosan_view.SelectedIndex = 1
+        y.bt_yosan_view.PerformClick()
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({YearOf("合計 10000", {m1.Month - 1, -5800}, {m1.Month, -1500})}))
+        y.cb_yosan_view.SelectedIndex = 3
+        y.bt_yosan_view.PerformClick()
+        Click(y.TreeGridView1, 0)
+        Assert.That(Shown(y.TreeGridView1)(1), [Is].EqualTo(YearOf("外食", {m1.Month - 1, -3000}, {m1.Month, -1500})))
+    End Sub
+
+    '---------------------------------------------------- 補助
+
+    '利用者が予算タブを開く(起動時の知らせは予算の仕事ではないので、ここから後の知らせだけを見る)
+    Private Shared Sub OpenTab()
+        Messages.Clear()
+        GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.tab_yosan, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Application.DoEvents()
+    End Sub
+
+    '利用者がツリーの見えている行 n 番目の先頭セルをクリックする
+    Private Shared Sub Click(ByVal tree As DataGridView, ByVal n As Integer)
+        Dim row As DataGridViewRow = tree.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible).ElementAt(n)
+        Dim rc As Rectangle = tree.GetCellDisplayRectangle(0, row.Index, False)
+        For Each name As String In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tree, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 30, rc.Y + rc.Height \ 2, 0)})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    Private Function Period(ByVal d As Date) As String
+        Return "予算と実績一覧（ 表示期間：" & d.ToString("yyyy/MM/dd") & " ～" & d.AddMonths(1).AddDays(-1).ToString("yyyy/MM/dd") & "  ）"
+    End Function
+
+    '名前、1～12月(m1 と m2 の月だけ値がある)、年間計
+    Private Function Year(ByVal head As String, ByVal v1 As Integer, ByVal v2 As Integer) As String
+        Return YearOf(head, {m1.Month, v1}, {m2.Month, v2})
+    End Function
+
+    Private Shared Function YearOf(ByVal head As String, ParamArray monthValues As Integer()()) As String
+        Dim v(11) As Integer
+        For Each mv As Integer() In monthValues
+            If mv(0) >= 1 Then v(mv(0) - 1) += mv(1)
+        Next
+        Return head & " " & String.Join(" ", v) & " " & v.Sum()
+    End Function
+
+    Private Function Monthly() As String()
+        Return Rows(Main.YosanControl.dgYosanA).Select(Function(r) r.Substring(0, r.LastIndexOf(" "c))).Concat(Rows(Main.YosanControl.dgYosanB)).ToArray()
+    End Function
+
+    Private Shared Function Headers(ByVal g As DataGridView) As String()
+        Return g.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray()
+    End Function
+
+    Private Shared Function Rows(ByVal g As DataGridView) As String()
+        Return g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+    End Function
+
+    Private Shared Function Shown(ByVal tree As DataGridView) As String()
+        Return Rows(tree).Where(Function(r, i) tree.Rows(i).Visible).ToArray()
+    End Function
+
+    Private Shared Function Graph(ByVal viewer As Microsoft.Reporting.WinForms.ReportViewer) As String()
+        Dim table As DataTable = viewer.LocalReport.DataSources(0).Value
+        Return table.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)).ToArray()
+    End Function
+
+    Private Shared Function Budgets() As String()
+        Return Main.cdc.fill_dataset("select category_name,in_out_money,comment_area from 収支 where category_division = '予算支出' order by category_name").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)).ToArray()
+    End Function
+
+    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
+        Dim cm = Main.cdc.cn.CreateCommand()
+        cm.CommandText = sql
+        For Each v As Object In values
+            cm.Parameters.AddWithValue("?", v)
+        Next
+        Main.cdc.cn.Open()
+        cm.ExecuteNonQuery()
+        Main.cdc.cn.Close()
+    End Sub
+
+    Private Shared Sub Entry(ByVal d As Date, ByVal money As Integer, ByVal category As String, ByVal detail As String, Optional ByVal division As String = "支出")
+        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" & d & "'," & money & ",'財布','" & category & "','" & detail & "','','" & division & "')")
+    End Sub
+
+End Class
