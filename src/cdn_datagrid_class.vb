@@ -116,8 +116,6 @@ Public Class cdn_datagrid_class
         Dim a As DataGridView = mainForm.YosanControl.dgYosanA
         Dim b As DataGridView = mainForm.YosanControl.dgYosanB
         Dim first_month As Integer = a.Columns.Count - 13
-        '列は表の幅に収まるので、合計行にスクロールバーは要らない(Mono は幅を変えた後に出すことがある)
-        b.ScrollBars = ScrollBars.None
         For i As Integer = 0 To a.Columns.Count - 1
             If i = 0 Then
                 a.Columns(i).HeaderText = "費目"
@@ -132,14 +130,18 @@ Public Class cdn_datagrid_class
             End If
             a.Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
             a.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
-            b.Columns(i).FillWeight = a.Columns(i).FillWeight
             b.Columns(i).DefaultCellStyle.Alignment = a.Columns(i).DefaultCellStyle.Alignment
         Next
         '幅の割合は、表の幅いっぱいに広げる時に効く
         a.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
-        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         a.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        '合計行は上の表と同じ列幅で並べる。スクロールしないのでスクロールバーは出さない
+        '(Mono は幅いっぱいの列でも横のスクロールバーを出し、1行の表ではそれが行を隠す)
+        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+        b.ScrollBars = ScrollBars.None
+        For i As Integer = 0 To b.Columns.Count - 1
+            b.Columns(i).Width = a.Columns(i).Width
+        Next
         '合計行は下の表の高さいっぱいに(見出しを隠した表の1行目は、行が低いと Mono では文字が描かれない)
         For Each r As DataGridViewRow In b.Rows
             r.Height = b.ClientSize.Height
@@ -175,14 +177,14 @@ Public Class cdn_datagrid_class
         'ツリーは一覧の表と同じ場所・大きさに置かれている(隠れている間に窓の大きさが変わると、Mono はツリーを追従させない)
         tg.Bounds = mainForm.YosanControl.dgYosanA.Bounds
         tg.Columns(0).FillWeight = 150
+        tg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+        tg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         b.ScrollBars = ScrollBars.None
         For i As Integer = 0 To b.Columns.Count - 1
-            b.Columns(i).FillWeight = tg.Columns(i).FillWeight
+            b.Columns(i).Width = tg.Columns(i).Width
             b.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
         Next
-        '幅の割合は、表の幅いっぱいに広げる時に効く
-        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
-        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
         '合計行は下の表の高さいっぱいに(見出しを隠した表の1行目は、行が低いと Mono では文字が描かれない)
         For Each r As DataGridViewRow In b.Rows
             r.Height = b.ClientSize.Height
