@@ -132,9 +132,10 @@ Public Class cdn_datagrid_class
             a.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
             b.Columns(i).DefaultCellStyle.Alignment = a.Columns(i).DefaultCellStyle.Alignment
         Next
-        '幅の割合は、表の幅いっぱいに広げる時に効く
+        '幅の割合は、表の幅いっぱいに広げる時に効く(Mono はレイアウトの時に幅を決める)
         a.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         a.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        a.PerformLayout()
         '合計行は上の表と同じ列幅で並べる。スクロールしないのでスクロールバーは出さない
         '(Mono は幅いっぱいの列でも横のスクロールバーを出し、1行の表ではそれが行を隠す)
         b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
@@ -179,6 +180,7 @@ Public Class cdn_datagrid_class
         tg.Columns(0).FillWeight = 150
         tg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         tg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        tg.PerformLayout()
         b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         b.ScrollBars = ScrollBars.None
         For i As Integer = 0 To b.Columns.Count - 1
