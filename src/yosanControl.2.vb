@@ -49,6 +49,9 @@ Partial Public Class YosanControl
         mainForm.progressBar.PerformStep()
         ' The list is refreshed before the inputs are reset, so it shows the value just saved.
         mainForm.YosanControl.refreshYosanIndex2()
+        ' The refill makes new columns (Mono does not keep the old ones), so the list design is
+        ' applied again, as the set-mode radio does after its refill.
+        mainForm.dc.dg_design_yosan_b()
 
         cb_yosan_cat.SelectedIndex = 0
         tb_yosan.Text = "0"

@@ -66,6 +66,8 @@ Public Class BudgetTests
         Assert.That(y.tb_yosan.Text, [Is].EqualTo("0"))
         Assert.That(y.bt_yosan_set.Enabled, [Is].False)
         Assert.That(Rows(y.dgYosanA), [Is].EqualTo({"01 食費 10000 30000 60000 120000 外食込み", "02 日用品 300 900 1800 3600 まとめ買い"}))
+        Assert.That(Headers(y.dgYosanA)(1), [Is].EqualTo("月額"))
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({"予算計 10300 30900 61800 123600"}))
 
         '同じ費目にもう一度設定すると行は増えず、金額と備考が替わる
         y.cb_yosan_cat.SelectedItem = "02 日用品"
