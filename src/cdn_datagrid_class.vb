@@ -253,20 +253,8 @@ Public Class cdn_datagrid_class
     End Sub
 
     Public Sub dg_yosan_color()
-        '予算タブの表に配色を反映
-        With mainForm.YosanControl
-            For Each dg As DataGridView In New DataGridView() {.dgYosanA, .dgYosanB, .TreeGridView1}
-                dg.BackgroundColor = mainForm.ccd.table_background
-                dg.DefaultCellStyle.ForeColor = mainForm.ccd.table_text
-                dg.DefaultCellStyle.BackColor = mainForm.ccd.table_row
-                dg.DefaultCellStyle.SelectionForeColor = mainForm.ccd.table_text
-                dg.DefaultCellStyle.SelectionBackColor = mainForm.ccd.table_row
-                dg.AlternatingRowsDefaultCellStyle.BackColor = mainForm.ccd.table_row_alt
-                dg.GridColor = mainForm.ccd.table_border
-                dg.CellBorderStyle = mainForm.ccd.table_cell_style
-                dg.RowTemplate.Height = mainForm.ccd.row_height
-            Next
-        End With
+        '一覧と合計行には表に設定する時(set_datagrid)に配色が当たる。[Ex]のツリーにも同じ配色を当てる
+        set_table_color(mainForm.YosanControl.TreeGridView1)
     End Sub
 
     Public Sub tg_design()
