@@ -14,6 +14,7 @@ Public Class BudgetTests
     <SetUp>
     Public Sub SetUp()
         NewDataFolder()
+        File.WriteAllText("data/cdn_setting.ini", "[system]" & vbCrLf & "update_confirm=0" & vbCrLf)
         m1 = New Date(T.Year, If(T.Month = 1, 1, T.Month - 1), 1)
         m2 = m1.AddMonths(1)
         Main.cdc.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('財布','現金',0)")
@@ -226,9 +227,8 @@ Public Class BudgetTests
 
     '---------------------------------------------------- 補助
 
-    '利用者が予算タブを開く(起動時の知らせは予算の仕事ではないので、ここから後の知らせだけを見る)
+    '利用者が予算タブを開く
     Private Shared Sub OpenTab()
-        Messages.Clear()
         GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.tab_yosan, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
         Application.DoEvents()
     End Sub
