@@ -558,8 +558,9 @@ Public Class MemoControl
 
         'クリップボードにテキストがある場合、かつReadOnlyでない場合は有効
         Dim data As IDataObject = Clipboard.GetDataObject()
-        ' And evaluates both sides. Paste needs clipboard text and an editable box.
-        If data.GetDataPresent(DataFormats.Text) = True And Me.tx_memo_area.ReadOnly = False Then
+        ' And evaluates both sides. Paste needs clipboard text and an editable box. Mono gives
+        ' Nothing for an empty clipboard.
+        If data IsNot Nothing AndAlso data.GetDataPresent(DataFormats.Text) = True And Me.tx_memo_area.ReadOnly = False Then
             memoRightTextClick.Items(2).Enabled = True
         Else
             memoRightTextClick.Items(2).Enabled = False

@@ -221,6 +221,7 @@ Public Class mainForm
                     Me.Activate()
                 Else
                     Me.Close()
+                    Exit Sub
                 End If
             End If
 
@@ -936,6 +937,7 @@ Public Class mainForm
         ' A saved position is applied only when x is positive and y is nonzero. Otherwise the
         ' CenterScreen start position from the designer stays.
         If window_x > 0 And window_y <> 0 Then
+            Me.StartPosition = FormStartPosition.Manual
             Me.Location = New Point(Convert.ToInt32(window_x), Convert.ToInt32(window_y))
         End If
         ' At startup the check runs only when update_confirm is 1 and a network is available.
@@ -1001,6 +1003,12 @@ Public Class mainForm
     Private Sub CsvデータのインポートToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CsvデータのインポートToolStripMenuItem.Click
         Dim csv_import_form As New csv_import()
         csv_import_form.ShowDialog()
+        ' 取り込んだ収支を各タブに反映する
+        If csv_import_form.DialogResult = Windows.Forms.DialogResult.OK Then
+            cst.set_home_tab()
+            InputControl.refresh_input_grid()
+            yosan_need_refresh = True
+        End If
     End Sub
 
     Private Sub 印刷プレビューToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 印刷プレビューToolStripMenuItem.Click
@@ -1081,7 +1089,7 @@ Public Class mainForm
 
                 ' The file is downloaded into the data folder, overwriting the last copy. Only the
                 ' first field of its first line is read.
-                wc.DownloadFile("https://www.pelrolio.example/download/cdn-01-latest-version.txt", pathStr & "cdn-01-latest-version.txt")
+                wc.DownloadFile(My.Settings.latest_version_url, pathStr & "cdn-01-latest-version.txt")
 
                 wc.Dispose()
 
@@ -1093,6 +1101,7 @@ Public Class mainForm
                 tfp.SetDelimiters(",")
                 'データを読み込む
                 Dim fields() As String = tfp.ReadFields
+                tfp.Close()
                 Dim ver_temp As String() = Split(fields(0), ".")
                 Dim ver_int As Integer = Convert.ToInt32(ver_temp(0) & ver_temp(1) & ver_temp(2) & ver_temp(3))
 
