@@ -17,7 +17,6 @@ Public Class BudgetTests
         File.WriteAllText("data/cdn_setting.ini", "[system]" & vbCrLf & "update_confirm=0" & vbCrLf)
         m1 = New Date(T.Year, If(T.Month = 1, 1, T.Month - 1), 1)
         m2 = m1.AddMonths(1)
-        Main.cdc.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('財布','現金',0)")
         For Each c As String() In {({"01 食費", "支出", "外食", "自炊"}), ({"02 日用品", "支出", "洗剤"}), ({"10 給料", "収入", "本給"})}
             Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('" & c(0) & "','" & c(1) & "')")
             For Each d As String In c.Skip(2)
@@ -35,8 +34,8 @@ Public Class BudgetTests
         End Try
     End Sub
 
-    Private Sub Seed(Optional ByVal startDay As Integer = 1)
-        Exec("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,'テスト',?,'',0,?,'')", False, startDay)
+    '二つの月の収支と食費の予算を入れ、初めての起動(first_step)から予算タブを開く
+    Private Sub Open()
         Entry(m1.AddDays(4), -3000, "01 食費", "外食")
         Entry(m1.AddDays(19), -2000, "01 食費", "自炊")
         Entry(m1.AddDays(9), -800, "02 日用品", "洗剤")
@@ -45,15 +44,15 @@ Public Class BudgetTests
         Entry(m2.AddDays(2), -1500, "01 食費", "外食")
         Entry(m2.AddDays(24), 210000, "10 給料", "本給", "収入")
         Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),10000,'外食込み','01 食費','予算支出')")
+        StartupTests.FirstStart()
+        OpenTab()
     End Sub
 
     '---------------------------------------------------- 仕事ごと
 
     <Test>
     Public Sub SetBudget_WithKeypad_WritesAndThenUpdatesTheCategorysBudgetRow()
-        Seed()
-        StartMain()
-        OpenTab()
+        Open()
         Dim y As YosanControl = Main.YosanControl
         y.rb_yosan_set.Checked = True
         y.cb_yosan_cat.SelectedItem = "02 日用品"
@@ -83,9 +82,7 @@ Public Class BudgetTests
 
     <Test>
     Public Sub BudgetList_ShowsEachBudgetForOneThreeSixAndTwelveMonthsWithTheTotal()
-        Seed()
-        StartMain()
-        OpenTab()
+        Open()
         Dim y As YosanControl = Main.YosanControl
         y.rb_yosan_set.Checked = True
 
@@ -103,9 +100,7 @@ Public Class BudgetTests
 
     <Test>
     Public Sub MonthlyComparison_ShowsBudgetSpendingRemainderAndTotals_PerMonth_AsListOrGraph()
-        Seed()
-        StartMain()
-        OpenTab()
+        Open()
         Dim y As YosanControl = Main.YosanControl
         Dim cur As Date = If(T.Month = m1.Month, m1, m2)
         Dim other As Date = If(cur = m1, m2, m1)
@@ -136,9 +131,7 @@ Public Class BudgetTests
 
     <Test>
     Public Sub YearlyList_ShowsEachMonthsSpendingPerCategoryAndTotals_PerYear_AsListOrGraph()
-        Seed()
-        StartMain()
-        OpenTab()
+        Open()
         Dim y As YosanControl = Main.YosanControl
         y.cb_yosan_view.SelectedIndex = 1
         y.bt_yosan_view.PerformClick()
@@ -165,9 +158,7 @@ Public Class BudgetTests
 
     <Test>
     Public Sub ExTreeViews_ShowCategoriesByMonthAndOpenIntoTheirDetails_PerYear()
-        Seed()
-        StartMain()
-        OpenTab()
+        Open()
         Dim y As YosanControl = Main.YosanControl
         Dim tree As AdvancedDataGridView.TreeGridView = y.TreeGridView1
 
@@ -212,9 +203,15 @@ Public Class BudgetTests
     <Test>
     Public Sub MonthStartDay_PutsEntriesBeforeItIntoThePreviousMonthsColumn()
         '25日締め: m1 の 5・10・20日の支出は前の月の列に、m2 の 3日の支出は m1 の列に入る(費目の行も内訳の行も)
-        Seed(25)
-        StartMain()
-        OpenTab()
+        Open()
+        StartupTests.OnDialogLater(Of set_month_start)(
+            Sub(f)
+                f.nu_start_month.Value = 25
+                f.bt_update.PerformClick()
+            End Sub)
+        Main.月初めの設定ToolStripMenuItem.PerformClick()
+        Assert.That(Messages, [Is].EqualTo({"月初めの日を変更しました"}))
+        Messages.Clear()
         Dim y As YosanControl = Main.YosanControl
         y.cb_yosan_view.SelectedIndex = 1
         y.bt_yosan_view.PerformClick()
@@ -285,16 +282,6 @@ Public Class BudgetTests
         Return Main.cdc.fill_dataset("select category_name,in_out_money,comment_area from 収支 where category_division = '予算支出' order by category_name").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)).ToArray()
     End Function
 
-    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
-        Dim cm = Main.cdc.cn.CreateCommand()
-        cm.CommandText = sql
-        For Each v As Object In values
-            cm.Parameters.AddWithValue("?", v)
-        Next
-        Main.cdc.cn.Open()
-        cm.ExecuteNonQuery()
-        Main.cdc.cn.Close()
-    End Sub
 
     Private Shared Sub Entry(ByVal d As Date, ByVal money As Integer, ByVal category As String, ByVal detail As String, Optional ByVal division As String = "支出")
         Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" & d & "'," & money & ",'財布','" & category & "','" & detail & "','','" & division & "')")
