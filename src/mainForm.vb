@@ -1173,8 +1173,8 @@ Public Class mainForm
             End If
             ' Leaving for home clears the search results and disables print preview, which reads
             ' the search grid's DataSource.
-            SearchControl.dgSearchIndex.DataSource = ""
-            SearchControl.dgSearchSum.DataSource = ""
+            SearchControl.dgSearchIndex.DataSource = Nothing
+            SearchControl.dgSearchSum.DataSource = Nothing
             印刷プレビューToolStripMenuItem.Enabled = False
         End If
     End Sub

@@ -193,6 +193,25 @@ Public Class HomeTests
 
     '---------------------------------------------------- 補助
 
+    <Test>
+    Public Sub BackFromTheInputTab_ShowsTheNewEntry()
+        Main.cdc.exec_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('外食','食費')")
+        StartHome()
+        ClickTab("tab_input_MouseClick", Main.tab_input)
+        Dim ic As InputControl = Main.InputControl
+        ic.cb_category.SelectedItem = "食費"
+        ic.cb_account.SelectedItem = "財布"
+        ic.money_field.Text = "700"
+        ic.bt_insert.PerformClick()
+        ClickTab("tab_home_MouseClick", Main.tab_home)
+        Assert.That(Messages, [Is].Empty)
+        Assert.That(Main.HomeControl.dg_inout.Rows.Cast(Of DataGridViewRow).Count(Function(r) CDec(r.Cells(4).Value) = -700D), [Is].EqualTo(1))
+    End Sub
+
+    Private Shared Sub ClickTab(ByVal handler As String, ByVal tab As Control)
+        Main.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {tab, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+    End Sub
+
     '起動してホームタブを表示する。起動時のメッセージは他のタブのものも含むので、ここからの操作で出たものだけを見る
     Private Shared Sub StartHome()
         StartMain()
