@@ -43,6 +43,43 @@ Public Class cdn_datagrid_class
         targetDg.CellBorderStyle = mainForm.ccd.table_cell_style
     End Sub
 
+    '収支一覧の見出し(日付・費目・内訳・口座・収支・備考)と、収支列の右寄せ
+    Private Sub set_inout_headers(ByVal dg As DataGridView)
+        Dim titles() As String = {"日付", "費目", "内訳", "口座", "収支", "備考"}
+        For i As Integer = 0 To titles.Length - 1
+            dg.Columns(i).HeaderText = titles(i)
+            dg.Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Next
+        dg.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+    End Sub
+
+    '収支列を収入・支出・口座間移動の色にし、翌日以降の予定の行は無効色にする
+    Private Sub set_inout_color(ByVal dg As DataGridView)
+        Dim tomorrow As Date = Date.Today.AddDays(1)
+
+        For i As Integer = 0 To dg.Rows.Count - 1
+            If Convert.ToDecimal(dg.Rows(i).Cells(4).Value) < 0 Then
+                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_out
+            Else
+                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_in
+            End If
+            If dg.Rows(i).Cells(1).Value.ToString = "99 口座間移動" Then
+                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_move
+            End If
+            If Convert.ToDateTime(dg.Rows(i).Cells(0).Value) >= tomorrow Then
+                dg.Rows(i).DefaultCellStyle.ForeColor = mainForm.ccd.table_text_disable
+                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_disable
+            End If
+        Next
+    End Sub
+
+    '合計行を表の高さいっぱいにする(見出しを隠した表では、Mono は24ドットより低い行に日本語を描かない)
+    Private Sub set_total_row_height(ByVal dg As DataGridView)
+        For Each r As DataGridViewRow In dg.Rows
+            r.Height = dg.ClientSize.Height
+        Next
+    End Sub
+
     '---------------------------------------------------- ホームタブ
     ''' <summary>
     ''' 口座ごとの今日の残高と、月末までの予定を含めた残高を表にする
@@ -72,40 +109,15 @@ Public Class cdn_datagrid_class
     ''' </summary>
     Public Sub dg_design_home_inout()
         Dim dg As DataGridView = mainForm.HomeControl.dg_inout
-        Dim titles() As String = {"日付", "費目", "内訳", "口座", "収支", "備考"}
 
-        For i As Integer = 0 To titles.Length - 1
-            dg.Columns(i).HeaderText = titles(i)
-            dg.Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Next
-        dg.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
+        set_inout_headers(dg)
         dg_dash_inout_color()
         dg_sunday_saturday(dg)
         dg.ClearSelection()
     End Sub
 
-    ''' <summary>
-    ''' 収支列を収入・支出・口座間移動の色にし、翌日以降の予定の行は無効色にする
-    ''' </summary>
     Public Sub dg_dash_inout_color()
-        Dim dg As DataGridView = mainForm.HomeControl.dg_inout
-        Dim tomorrow As Date = Date.Today.AddDays(1)
-
-        For i As Integer = 0 To dg.Rows.Count - 1
-            If Convert.ToDecimal(dg.Rows(i).Cells(4).Value) < 0 Then
-                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_out
-            Else
-                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_in
-            End If
-            If dg.Rows(i).Cells(1).Value.ToString = "99 口座間移動" Then
-                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_move
-            End If
-            If Convert.ToDateTime(dg.Rows(i).Cells(0).Value) >= tomorrow Then
-                dg.Rows(i).DefaultCellStyle.ForeColor = mainForm.ccd.table_text_disable
-                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_disable
-            End If
-        Next
+        set_inout_color(mainForm.HomeControl.dg_inout)
     End Sub
 
     ''' <summary>
@@ -128,72 +140,24 @@ Public Class cdn_datagrid_class
     Public Sub dg_input_inout_design()
         Dim dg As DataGridView = mainForm.InputControl.dgInputIndex
 
-        '見出しラベル設定
-        dg.Columns(0).HeaderText = "日付"
-        dg.Columns(1).HeaderText = "費目"
-        dg.Columns(2).HeaderText = "内訳"
-        dg.Columns(3).HeaderText = "口座"
-        dg.Columns(4).HeaderText = "収支"
-        dg.Columns(5).HeaderText = "備考"
-        '見出し列位置
-        dg.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dg.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dg.Columns(2).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dg.Columns(3).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dg.Columns(4).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dg.Columns(5).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-        '要素位置
-        dg.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-        dg.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-        dg.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-        dg.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-        dg.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dg.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-
+        set_inout_headers(dg)
         'id列は隠す
         dg.Columns(6).Visible = False
     End Sub
 
     Public Sub dg_input_inout_color()
-        Dim dg As DataGridView = mainForm.InputControl.dgInputIndex
-        Dim ccd As cdn_table_definition = mainForm.ccd
-        Dim i As Integer
-        Dim today As Date
-
-        '表の地の色・罫線・行の高さは set_datagrid が設定する
-        '翌日より後(未来の予定)は表示色を変える
-        today = Date.Today.AddDays(1)
-
-        For i = 0 To dg.Rows.Count - 1
-            '収支列 マイナスは支出色、それ以外は収入色、口座間移動は移動色
-            If Convert.ToDecimal(dg.Rows(i).Cells(4).Value) < 0 Then
-                dg.Rows(i).Cells(4).Style.ForeColor = ccd.table_text_out
-            Else
-                dg.Rows(i).Cells(4).Style.ForeColor = ccd.table_text_in
-            End If
-            If dg.Rows(i).Cells(1).Value.ToString = "99 口座間移動" Then
-                dg.Rows(i).Cells(4).Style.ForeColor = ccd.table_text_move
-            End If
-
-            If Convert.ToDateTime(dg.Rows(i).Cells(0).Value) >= today Then
-                dg.Rows(i).DefaultCellStyle.ForeColor = ccd.table_text_disable
-                dg.Rows(i).Cells(4).Style.ForeColor = ccd.table_text_disable
-            End If
-        Next i
+        set_inout_color(mainForm.InputControl.dgInputIndex)
     End Sub
 
     '---------------------------------------------------- 検索タブ
     Public Sub dg_search_design()
         '明細(日付・費目・内訳・口座・収支・備考、idは隠す)
         Dim dg As DataGridView = mainForm.SearchControl.dgSearchIndex
-        Dim headers() As String = {"日付", "費目", "内訳", "口座", "収支", "備考"}
         Dim weights() As Integer = {14, 16, 18, 14, 12, 26}
+        set_inout_headers(dg)
         For i As Integer = 0 To 5
-            dg.Columns(i).HeaderText = headers(i)
             dg.Columns(i).FillWeight = weights(i)
-            dg.Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
-        dg.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         dg.Columns(6).Visible = False
         '列幅の配分をやり直す(Mono は列の非表示・FillWeight の変更では配分し直さない)
         dg.PerformLayout()
@@ -253,8 +217,7 @@ Public Class cdn_datagrid_class
         sc.dgSearchSum.Columns(0).Width = sc.dgSearchIndex.RowHeadersWidth + sc.dgSearchIndex.Columns(0).Width + sc.dgSearchIndex.Columns(1).Width + sc.dgSearchIndex.Columns(2).Width + sc.dgSearchIndex.Columns(3).Width
         sc.dgSearchSum.Columns(1).Width = sc.dgSearchIndex.Columns(4).Width
         sc.dgSearchSum.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        '見出しの無い表では、Mono は24ドットより低い行に日本語を描かないので、行を表の高さにする
-        sc.dgSearchSum.Rows(0).Height = sc.dgSearchSum.Height
+        set_total_row_height(sc.dgSearchSum)
     End Sub
 
     Public Sub dg_search_sum_design2()
@@ -263,8 +226,7 @@ Public Class cdn_datagrid_class
         sc.dgSearchSum.Columns(0).Width = sc.dgSearchIndex.RowHeadersWidth + sc.dgSearchIndex.Columns(0).Width
         sc.dgSearchSum.Columns(1).Width = sc.dgSearchIndex.Columns(1).Width
         sc.dgSearchSum.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        '見出しの無い表では、Mono は24ドットより低い行に日本語を描かないので、行を表の高さにする
-        sc.dgSearchSum.Rows(0).Height = sc.dgSearchSum.Height
+        set_total_row_height(sc.dgSearchSum)
     End Sub
 
     Public Sub dg_search_sum_color()
@@ -330,10 +292,7 @@ Public Class cdn_datagrid_class
                 a.Columns(i).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             End If
         Next
-        '合計行は下の表の高さいっぱいに(見出しを隠した表の1行目は、行が低いと Mono では文字が描かれない)
-        For Each r As DataGridViewRow In b.Rows
-            r.Height = b.ClientSize.Height
-        Next
+        set_total_row_height(b)
     End Sub
 
     Public Sub dg_design_yosan_year()
@@ -368,10 +327,7 @@ Public Class cdn_datagrid_class
         For i As Integer = 0 To b.Columns.Count - 1
             b.Columns(i).Width = a.Columns(i).Width
         Next
-        '合計行は下の表の高さいっぱいに(見出しを隠した表の1行目は、行が低いと Mono では文字が描かれない)
-        For Each r As DataGridViewRow In b.Rows
-            r.Height = b.ClientSize.Height
-        Next
+        set_total_row_height(b)
     End Sub
 
     Public Sub dg_design_yosan_year_income()
@@ -400,10 +356,7 @@ Public Class cdn_datagrid_class
             b.Columns(i).Width = tg.Columns(i).Width
             b.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
         Next
-        '合計行は下の表の高さいっぱいに(見出しを隠した表の1行目は、行が低いと Mono では文字が描かれない)
-        For Each r As DataGridViewRow In b.Rows
-            r.Height = b.ClientSize.Height
-        Next
+        set_total_row_height(b)
     End Sub
 
 End Class
