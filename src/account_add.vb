@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 Public Class account_add
 
     '口座登録・削除用フォーム読み込み
@@ -36,7 +34,7 @@ Public Class account_add
                 '入力タブの口座コンボは先頭の口座を選択するため、口座は1つ以上必要
                 MsgBox("口座が1つも無いと家計簿を付けられないため、最後の口座は削除できません")
             ElseIf MsgBox("口座「" & lb_account.SelectedItem.ToString & "」を削除します。よろしいですか？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                exec_param_sql("DELETE FROM 口座 WHERE account_name = ?", lb_account.SelectedItem.ToString)
+                mainForm.cdc.exec_param_sql("DELETE FROM 口座 WHERE account_name = ?", lb_account.SelectedItem.ToString)
                 lb_account.Items.RemoveAt(lb_account.SelectedIndex)
             End If
         Catch ex As Exception
@@ -49,10 +47,10 @@ Public Class account_add
     ''' </summary>
     Public Shared Sub add_account(ByVal name As String, ByVal cb_category As ComboBox, ByVal initial_money As Decimal)
         If cb_category.Text <> "" And cb_category.FindStringExact(cb_category.Text) < 0 Then
-            exec_param_sql("INSERT INTO 口座種別 (account_category) VALUES (?)", cb_category.Text)
+            mainForm.cdc.exec_param_sql("INSERT INTO 口座種別 (account_category) VALUES (?)", cb_category.Text)
             cb_category.Items.Add(cb_category.Text)
         End If
-        exec_param_sql("INSERT INTO 口座 (account_name,account_category,initial_money) VALUES (?,?,?)", name, cb_category.Text, Decimal.ToInt32(initial_money))
+        mainForm.cdc.exec_param_sql("INSERT INTO 口座 (account_name,account_category,initial_money) VALUES (?,?,?)", name, cb_category.Text, Decimal.ToInt32(initial_money))
     End Sub
 
     ''' <summary>
@@ -66,31 +64,11 @@ Public Class account_add
     ''' SQL文の結果の1列目で一覧(リストボックス・コンボボックスの Items)を作り直す
     ''' </summary>
     Public Shared Sub set_list_items(ByVal items As IList, ByVal sqlstr As String, ByVal ParamArray values() As Object)
-        Dim ds As New DataSet
-        Dim da As New OleDbDataAdapter(sqlstr, mainForm.cdc.cn)
-        For Each v As Object In values
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        da.Fill(ds)
-        da.Dispose()
+        Dim ds As DataSet = mainForm.cdc.fill_param_dataset(sqlstr, values)
         items.Clear()
         For Each row As DataRow In ds.Tables(0).Rows
             items.Add(row.Item(0).ToString)
         Next
-    End Sub
-
-    ''' <summary>
-    ''' 値をパラメータで渡して SQL文を実行する(? の順に値を並べる)
-    ''' </summary>
-    Public Shared Sub exec_param_sql(ByVal sqlstr As String, ByVal ParamArray values() As Object)
-        Dim d As OleDbCommand = mainForm.cdc.cn.CreateCommand
-        d.CommandText = sqlstr
-        For Each v As Object In values
-            d.Parameters.AddWithValue("?", v)
-        Next
-        mainForm.cdc.cn.Open()
-        d.ExecuteNonQuery()
-        mainForm.cdc.cn.Close()
     End Sub
 
     ''' <summary>

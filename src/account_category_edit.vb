@@ -16,7 +16,7 @@ Public Class account_category_edit
     Private Sub bt_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_add.Click
         Try
             If account_add.is_new_name(lb_category, tx_category.Text, "口座種別") Then
-                account_add.exec_param_sql("INSERT INTO 口座種別 (account_category) VALUES (?)", tx_category.Text)
+                mainForm.cdc.exec_param_sql("INSERT INTO 口座種別 (account_category) VALUES (?)", tx_category.Text)
                 account_add.set_account_category_items(lb_category.Items)
             End If
         Catch ex As Exception
@@ -31,8 +31,8 @@ Public Class account_category_edit
                 MsgBox("変更する口座種別を選択してください")
             ElseIf account_add.is_new_name(lb_category, tx_category.Text, "口座種別") Then
                 Dim old_name As String = lb_category.SelectedItem.ToString
-                account_add.exec_param_sql("UPDATE 口座種別 SET account_category = ? WHERE account_category = ?", tx_category.Text, old_name)
-                account_add.exec_param_sql("UPDATE 口座 SET account_category = ? WHERE account_category = ?", tx_category.Text, old_name)
+                mainForm.cdc.exec_param_sql("UPDATE 口座種別 SET account_category = ? WHERE account_category = ?", tx_category.Text, old_name)
+                mainForm.cdc.exec_param_sql("UPDATE 口座 SET account_category = ? WHERE account_category = ?", tx_category.Text, old_name)
                 account_add.set_account_category_items(lb_category.Items)
             End If
         Catch ex As Exception
@@ -46,7 +46,7 @@ Public Class account_category_edit
             If lb_category.SelectedIndex < 0 Then
                 MsgBox("削除する口座種別を選択してください")
             ElseIf MsgBox("口座種別「" & lb_category.SelectedItem.ToString & "」を削除します。よろしいですか？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                account_add.exec_param_sql("DELETE FROM 口座種別 WHERE account_category = ?", lb_category.SelectedItem.ToString)
+                mainForm.cdc.exec_param_sql("DELETE FROM 口座種別 WHERE account_category = ?", lb_category.SelectedItem.ToString)
                 account_add.set_account_category_items(lb_category.Items)
             End If
         Catch ex As Exception

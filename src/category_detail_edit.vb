@@ -61,8 +61,8 @@ Public Class category_detail_edit
                     If rb_in.Checked Then
                         division = "収入"
                     End If
-                    account_add.exec_param_sql("INSERT INTO 費目設定テーブル (category_name,category_division) VALUES (?,?)", tx_category.Text, division)
-                    account_add.exec_param_sql("INSERT INTO 内訳設定テーブル (detail_name,category_slave) VALUES (?,?)", tx_detail.Text, tx_category.Text)
+                    mainForm.cdc.exec_param_sql("INSERT INTO 費目設定テーブル (category_name,category_division) VALUES (?,?)", tx_category.Text, division)
+                    mainForm.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル (detail_name,category_slave) VALUES (?,?)", tx_detail.Text, tx_category.Text)
                     set_category_list(tx_category.Text)
                 End If
             End If
@@ -78,9 +78,9 @@ Public Class category_detail_edit
                 MsgBox("変更する費目を選択してください")
             ElseIf is_new_category() Then
                 Dim old_name As String = lb_category.GetItemText(lb_category.SelectedItem)
-                account_add.exec_param_sql("UPDATE 費目設定テーブル SET category_name = ? WHERE category_name = ?", tx_category.Text, old_name)
-                account_add.exec_param_sql("UPDATE 内訳設定テーブル SET category_slave = ? WHERE category_slave = ?", tx_category.Text, old_name)
-                account_add.exec_param_sql("UPDATE 収支 SET category_name = ? WHERE category_name = ?", tx_category.Text, old_name)
+                mainForm.cdc.exec_param_sql("UPDATE 費目設定テーブル SET category_name = ? WHERE category_name = ?", tx_category.Text, old_name)
+                mainForm.cdc.exec_param_sql("UPDATE 内訳設定テーブル SET category_slave = ? WHERE category_slave = ?", tx_category.Text, old_name)
+                mainForm.cdc.exec_param_sql("UPDATE 収支 SET category_name = ? WHERE category_name = ?", tx_category.Text, old_name)
                 set_category_list(tx_category.Text)
             End If
         Catch ex As Exception
@@ -96,8 +96,8 @@ Public Class category_detail_edit
             Else
                 Dim name As String = lb_category.GetItemText(lb_category.SelectedItem)
                 If MsgBox("費目「" & name & "」とその内訳を削除します。よろしいですか？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    account_add.exec_param_sql("DELETE FROM 費目設定テーブル WHERE category_name = ?", name)
-                    account_add.exec_param_sql("DELETE FROM 内訳設定テーブル WHERE category_slave = ?", name)
+                    mainForm.cdc.exec_param_sql("DELETE FROM 費目設定テーブル WHERE category_name = ?", name)
+                    mainForm.cdc.exec_param_sql("DELETE FROM 内訳設定テーブル WHERE category_slave = ?", name)
                     set_category_list("")
                 End If
             End If
@@ -112,7 +112,7 @@ Public Class category_detail_edit
             If lb_category.SelectedIndex < 0 Then
                 MsgBox("内訳を追加する費目を選択してください")
             ElseIf account_add.is_new_name(lb_detail, tx_detail.Text, "内訳") Then
-                account_add.exec_param_sql("INSERT INTO 内訳設定テーブル (detail_name,category_slave) VALUES (?,?)", tx_detail.Text, lb_category.GetItemText(lb_category.SelectedItem))
+                mainForm.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル (detail_name,category_slave) VALUES (?,?)", tx_detail.Text, lb_category.GetItemText(lb_category.SelectedItem))
                 set_detail_list()
             End If
         Catch ex As Exception
@@ -128,8 +128,8 @@ Public Class category_detail_edit
             ElseIf account_add.is_new_name(lb_detail, tx_detail.Text, "内訳") Then
                 Dim category As String = lb_category.GetItemText(lb_category.SelectedItem)
                 Dim old_name As String = lb_detail.SelectedItem.ToString
-                account_add.exec_param_sql("UPDATE 内訳設定テーブル SET detail_name = ? WHERE detail_name = ? AND category_slave = ?", tx_detail.Text, old_name, category)
-                account_add.exec_param_sql("UPDATE 収支 SET detail_name = ? WHERE detail_name = ? AND category_name = ?", tx_detail.Text, old_name, category)
+                mainForm.cdc.exec_param_sql("UPDATE 内訳設定テーブル SET detail_name = ? WHERE detail_name = ? AND category_slave = ?", tx_detail.Text, old_name, category)
+                mainForm.cdc.exec_param_sql("UPDATE 収支 SET detail_name = ? WHERE detail_name = ? AND category_name = ?", tx_detail.Text, old_name, category)
                 set_detail_list()
             End If
         Catch ex As Exception
@@ -146,7 +146,7 @@ Public Class category_detail_edit
                 '内訳の無い費目は入力タブで選べない
                 MsgBox("費目には内訳が1つ以上必要です。費目ごと削除する時は費目の削除を使ってください")
             ElseIf MsgBox("内訳「" & lb_detail.SelectedItem.ToString & "」を削除します。よろしいですか？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                account_add.exec_param_sql("DELETE FROM 内訳設定テーブル WHERE detail_name = ? AND category_slave = ?", lb_detail.SelectedItem.ToString, lb_category.GetItemText(lb_category.SelectedItem))
+                mainForm.cdc.exec_param_sql("DELETE FROM 内訳設定テーブル WHERE detail_name = ? AND category_slave = ?", lb_detail.SelectedItem.ToString, lb_category.GetItemText(lb_category.SelectedItem))
                 set_detail_list()
             End If
         Catch ex As Exception

@@ -31,11 +31,7 @@ Public Class cdn_combo_tool
         If categoryName = "99 口座間移動" Then
             setAccountCombo(targetCb)
         Else
-            Dim ds As New DataSet
-            Dim da As New System.Data.OleDb.OleDbDataAdapter("SELECT detail_name FROM 内訳設定テーブル WHERE category_slave = ? ORDER BY detail_name", mainForm.cdc.cn)
-            da.SelectCommand.Parameters.AddWithValue("?", categoryName)
-            da.Fill(ds)
-            da.Dispose()
+            Dim ds As DataSet = mainForm.cdc.fill_param_dataset("SELECT detail_name FROM 内訳設定テーブル WHERE category_slave = ? ORDER BY detail_name", categoryName)
             For Each dr As DataRow In ds.Tables(0).Rows
                 targetCb.Items.Add(dr.Item(0).ToString)
             Next

@@ -53,4 +53,34 @@ Public Class cdn_db_connection
         Return result
     End Function
 
+    ''' <summary>
+    ''' 値を ? のパラメータで(並べた順に)渡して SQL文を実行する
+    ''' </summary>
+    Public Sub exec_param_sql(ByVal sqlStr As String, ByVal ParamArray values() As Object)
+        cm = cn.CreateCommand()
+        cm.CommandText = sqlStr
+        For Each v As Object In values
+            cm.Parameters.AddWithValue("?", v)
+        Next
+
+        cn.Open()
+        cm.ExecuteNonQuery()
+        cn.Close()
+        cm.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' 値を ? のパラメータで(並べた順に)渡して SELECT し、結果の DataSet を返す
+    ''' </summary>
+    Public Function fill_param_dataset(ByVal sqlStr As String, ByVal ParamArray values() As Object) As DataSet
+        ds = New DataSet
+        da = New OleDbDataAdapter(sqlStr, cn)
+        For Each v As Object In values
+            da.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        da.Fill(ds)
+        da.Dispose()
+        Return ds
+    End Function
+
 End Class

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' csvデータのインポート：データのcsv出力と同じ形式 (Shift_JIS、見出し行 入力日,費目,内訳,口座名称,収支,備考) の
 ''' 行を収支に追加する。区分は費目から決め (入力タブと同じく、支出・収入以外は口座間移動)、金額は符号付きのまま入れる。
@@ -49,16 +47,9 @@ Public Class csv_import
                 End While
             End Using
 
-            mainForm.cdc.cn.Open()
             For Each r As Object() In rows
-                Dim cmd As OleDbCommand = mainForm.cdc.cn.CreateCommand()
-                cmd.CommandText = "INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)"
-                For Each v As Object In r
-                    cmd.Parameters.AddWithValue("?", v)
-                Next
-                cmd.ExecuteNonQuery()
+                mainForm.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)", r)
             Next
-            mainForm.cdc.cn.Close()
 
             If bad_rows = "" Then
                 MsgBox(rows.Count & "件のデータをインポートしました。")

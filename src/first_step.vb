@@ -39,7 +39,7 @@ Public Class first_step
                 password_text = tx_password.Text
             End If
             '月の開始日は1日(月初めの設定で変更できる)
-            account_add.exec_param_sql("INSERT INTO ユーザ設定 (id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES (1,?,?,?,0,1,'')", tx_username.Text, rb_yes.Checked, password_text)
+            mainForm.cdc.exec_param_sql("INSERT INTO ユーザ設定 (id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES (1,?,?,?,0,1,'')", tx_username.Text, rb_yes.Checked, password_text)
             account_add.add_account(tx_account_name.Text, cb_account_category, nu_initial_money.Value)
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception

@@ -9,7 +9,7 @@ Public Class set_month_start
     Private Sub bt_update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_update.Click
         Try
             '開始日は1～28日(月末日の無い月が無いように)
-            account_add.exec_param_sql("UPDATE ユーザ設定 SET start_month = ? WHERE id = 1", Decimal.ToInt32(nu_start_month.Value))
+            mainForm.cdc.exec_param_sql("UPDATE ユーザ設定 SET start_month = ? WHERE id = 1", Decimal.ToInt32(nu_start_month.Value))
             MsgBox("月初めの日を変更しました")
             Me.Close()
         Catch ex As Exception

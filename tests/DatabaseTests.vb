@@ -29,20 +29,9 @@ Public Class DatabaseTests
         Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now()," & money & ",'','" & category & "','予算支出')")
     End Sub
 
-    Private Sub RunWithParameters(ByVal sql As String, ByVal ParamArray values() As Object)
-        Dim cm = Main.cdc.cn.CreateCommand()
-        cm.CommandText = sql
-        For Each v As Object In values
-            cm.Parameters.AddWithValue("?", v)
-        Next
-        Main.cdc.cn.Open()
-        cm.ExecuteNonQuery()
-        Main.cdc.cn.Close()
-    End Sub
-
     Private Sub AddCategories(ByVal division As String, ByVal ParamArray names() As String)
         For Each n As String In names
-            RunWithParameters("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", n, division)
+            Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", n, division)
         Next
     End Sub
 
@@ -83,8 +72,8 @@ Public Class DatabaseTests
 
     <Test>
     Public Sub SetAccountList_TotalsBeforeTomorrowAndToMonthEnd()
-        RunWithParameters("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "銀行", "普通預金", 10000)
-        RunWithParameters("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "財布", "現金", 500)
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "銀行", "普通預金", 10000)
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "財布", "現金", 500)
         AddEntry(T.AddDays(-10).AddHours(10), 2000, "銀行", "給与", "収入")
         AddEntry(T.AddDays(1).AddSeconds(-1), -300, "銀行", "食費", "支出")
         AddEntry(T.AddDays(1), -200, "銀行", "食費", "支出")
@@ -104,7 +93,7 @@ Public Class DatabaseTests
 
     <Test>
     Public Sub UserSettings_ParametersAndYesNoReadBack()
-        RunWithParameters("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,?,?,?,0,?,'')", "山田", True, "pw", 1)
+        Main.cdc.exec_param_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,?,?,?,0,?,'')", "山田", True, "pw", 1)
 
         ' Form1_Load converts the text of the Yes/No value.
         Assert.AreEqual("True", Main.cdc.get_value("SELECT use_password FROM ユーザ設定 WHERE id = 1"))
@@ -130,7 +119,7 @@ Public Class DatabaseTests
     Public Sub TopLatestEntries_AndExportReadsDates()
         AddEntry(T.AddHours(9).AddMinutes(5).AddSeconds(33), -1, "銀行", "食費", "支出")
         AddEntry(T.AddHours(9).AddMinutes(5).AddSeconds(33), -2, "銀行", "食費", "支出")
-        RunWithParameters("INSERT INTO 収支(input_date,in_out_money,account_name,category_division) VALUES(?,?,?,?)", T.AddDays(-1).AddHours(8), 500D, "銀行", "収入")
+        Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_division) VALUES(?,?,?,?)", T.AddDays(-1).AddHours(8), 500D, "銀行", "収入")
 
         ' color_setting's sample rows: the newest first, then the higher id.
         Dim top As DataTable = Main.cdc.fill_dataset("SELECT TOP 2 mid(input_date,1,10),category_name,detail_name,account_name,in_out_money,comment_area,id FROM 収支 where (category_division = '収入' or category_division = '支出' or category_division = '口座間移動') ORDER BY input_date DESC,id DESC").Tables(0)

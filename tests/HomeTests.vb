@@ -19,7 +19,7 @@ Public Class HomeTests
         If T.Day < startDay Then periodStart = periodStart.AddMonths(-1)
         periodEnd = periodStart.AddMonths(1).AddDays(-1)
 
-        Exec("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,?,?,'',0,?,'')", "テスト", False, startDay)
+        Main.cdc.exec_param_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,?,?,'',0,?,'')", "テスト", False, startDay)
         Main.cdc.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('財布','現金',10000)")
         Main.cdc.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('銀行','銀行',100000)")
         Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('給料','収入')")
@@ -221,17 +221,6 @@ Public Class HomeTests
     Private Shared Function Ymd(ByVal d As Date) As String
         Return d.ToString("yyyy/MM/dd")
     End Function
-
-    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
-        Dim cm = Main.cdc.cn.CreateCommand()
-        cm.CommandText = sql
-        For Each v As Object In values
-            cm.Parameters.AddWithValue("?", v)
-        Next
-        Main.cdc.cn.Open()
-        cm.ExecuteNonQuery()
-        Main.cdc.cn.Close()
-    End Sub
 
     '入力タブと同じ形の INSERT
     Private Shared Sub Entry(ByVal d As Date, ByVal money As Integer, ByVal account As String, ByVal category As String, ByVal division As String, Optional ByVal detail As String = "")

@@ -12,14 +12,14 @@ Public Class InputTests
     Public Sub SetUp()
         NewDataFolder()
         File.WriteAllText("data/cdn_setting.ini", "[system]" & vbCrLf & "update_confirm=0" & vbCrLf)
-        Exec("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(?,?,?,?,?,?,?)", 1, "テスト", False, "", 0, 1, "")
-        Exec("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "銀行", "普通預金", 10000)
-        Exec("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "財布", "現金", 5000)
+        Main.cdc.exec_param_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(?,?,?,?,?,?,?)", 1, "テスト", False, "", 0, 1, "")
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "銀行", "普通預金", 10000)
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "財布", "現金", 5000)
         For Each c As String() In {New String() {"01 食費", "支出"}, New String() {"02 日用品", "支出"}, New String() {"50 給与", "収入"}}
-            Exec("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", c(0), c(1))
+            Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", c(0), c(1))
         Next
         For Each d As String() In {New String() {"外食", "01 食費"}, New String() {"食料品", "01 食費"}, New String() {"消耗品", "02 日用品"}, New String() {"給料", "50 給与"}}
-            Exec("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", d(0), d(1))
+            Main.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", d(0), d(1))
         Next
         StartMain()
         ' 入力タブを開く(ユーザがタブをクリックしたときと同じ処理)
@@ -30,17 +30,6 @@ Public Class InputTests
     <TearDown>
     Public Sub TearDown()
         CloseMain()
-    End Sub
-
-    Private Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
-        Dim cm = Main.cdc.cn.CreateCommand()
-        cm.CommandText = sql
-        For Each v As Object In values
-            cm.Parameters.AddWithValue("?", v)
-        Next
-        Main.cdc.cn.Open()
-        cm.ExecuteNonQuery()
-        Main.cdc.cn.Close()
     End Sub
 
     ''' <summary>収支の全行 (id順): 口座, 費目, 内訳, 金額, 区分, 備考</summary>

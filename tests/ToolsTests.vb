@@ -126,7 +126,7 @@ Public Class ToolsTests
                 division = f.rb_in.Checked.ToString
                 f.bt_close.PerformClick()
             End Sub)
-        caldelix.account_add.exec_param_sql("INSERT INTO 収支 (input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES (?,?,?,?,?,?,?)", Date.Today, 1000, "財布", "給与", "本業", "", "収入")
+        Main.cdc.exec_param_sql("INSERT INTO 収支 (input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES (?,?,?,?,?,?,?)", Date.Today, 1000, "財布", "給与", "本業", "", "収入")
         m.HomeControl.home_category_edit.PerformClick()
 
         Assert.That(Messages.Where(Function(s) s = "同じ費目が既に登録されています").Count(), [Is].EqualTo(2))
