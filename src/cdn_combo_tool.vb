@@ -27,14 +27,10 @@ Public Class cdn_combo_tool
     ''' 費目の内訳を内訳設定テーブルから設定する。口座間移動の場合は移動先の口座を設定する
     ''' </summary>
     Public Sub set_detail_combo(ByVal targetCb As ComboBox, ByVal categoryName As String)
-        targetCb.Items.Clear()
         If categoryName = "99 口座間移動" Then
             setAccountCombo(targetCb)
         Else
-            Dim ds As DataSet = mainForm.cdc.fill_param_dataset("SELECT detail_name FROM 内訳設定テーブル WHERE category_slave = ? ORDER BY detail_name", categoryName)
-            For Each dr As DataRow In ds.Tables(0).Rows
-                targetCb.Items.Add(dr.Item(0).ToString)
-            Next
+            account_add.set_list_items(targetCb.Items, "SELECT detail_name FROM 内訳設定テーブル WHERE category_slave = ? ORDER BY detail_name", categoryName)
         End If
     End Sub
 

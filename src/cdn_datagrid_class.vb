@@ -198,17 +198,8 @@ Public Class cdn_datagrid_class
     End Sub
 
     Public Sub dg_search_inout_color4()
-        '明細の収支列(4列目)：マイナスは支出の色、それ以外は収入の色、口座間移動は移動の色
-        Dim dg As DataGridView = mainForm.SearchControl.dgSearchIndex
-        For i As Integer = 0 To dg.Rows.Count - 1
-            If dg.Rows(i).Cells(1).Value.ToString = "99 口座間移動" Then
-                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_move
-            ElseIf Convert.ToDecimal(dg.Rows(i).Cells(4).Value) < 0 Then
-                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_out
-            Else
-                dg.Rows(i).Cells(4).Style.ForeColor = mainForm.ccd.table_text_in
-            End If
-        Next
+        '明細の収支列(4列目)：ホーム・入力タブの収支一覧と同じ配色
+        set_inout_color(mainForm.SearchControl.dgSearchIndex)
     End Sub
 
     Public Sub dg_search_sum_design()
@@ -314,18 +305,24 @@ Public Class cdn_datagrid_class
             End If
             a.Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
             a.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
-            b.Columns(i).DefaultCellStyle.Alignment = a.Columns(i).DefaultCellStyle.Alignment
         Next
+        fill_with_total_row(a)
+    End Sub
+
+    '年間の表を幅いっぱいに広げ、その下の合計行(dgYosanB)を表の列に揃える
+    Private Sub fill_with_total_row(ByVal dg As DataGridView)
+        Dim b As DataGridView = mainForm.YosanControl.dgYosanB
         '幅の割合は、表の幅いっぱいに広げる時に効く(Mono はレイアウトの時に幅を決める)
-        a.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
-        a.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        a.PerformLayout()
+        dg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+        dg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        dg.PerformLayout()
         '合計行は上の表と同じ列幅で並べる。スクロールしないのでスクロールバーは出さない
         '(Mono は幅いっぱいの列でも横のスクロールバーを出し、1行の表ではそれが行を隠す)
         b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         b.ScrollBars = ScrollBars.None
         For i As Integer = 0 To b.Columns.Count - 1
-            b.Columns(i).Width = a.Columns(i).Width
+            b.Columns(i).Width = dg.Columns(i).Width
+            b.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
         Next
         set_total_row_height(b)
     End Sub
@@ -343,20 +340,10 @@ Public Class cdn_datagrid_class
     Public Sub tg_design()
         '[Ex]年間一覧: ツリーの下の合計行を、ツリーの列に揃える
         Dim tg As DataGridView = mainForm.YosanControl.TreeGridView1
-        Dim b As DataGridView = mainForm.YosanControl.dgYosanB
         'ツリーは一覧の表と同じ場所・大きさに置かれている(隠れている間に窓の大きさが変わると、Mono はツリーを追従させない)
         tg.Bounds = mainForm.YosanControl.dgYosanA.Bounds
         tg.Columns(0).FillWeight = 150
-        tg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
-        tg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        tg.PerformLayout()
-        b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
-        b.ScrollBars = ScrollBars.None
-        For i As Integer = 0 To b.Columns.Count - 1
-            b.Columns(i).Width = tg.Columns(i).Width
-            b.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
-        Next
-        set_total_row_height(b)
+        fill_with_total_row(tg)
     End Sub
 
 End Class

@@ -440,7 +440,7 @@ Public Class inputedUpdate
 
             Dim myDate As Date = cb_date.Value
 
-            For i = 0 To isMultiSelect - 1
+            For i = 0 To recordIds.Length - 1
                 sqlStr = "UPDATE 収支 SET input_date = #" & myDate & "# WHERE id = " & recordIds(i)
                 mainForm.cdc.exec_sql(sqlStr)
                 ProgressBar1.PerformStep()
@@ -506,7 +506,7 @@ Public Class inputedUpdate
             ProgressBar1.Value = 0
             Dim myAccName As String = cb_account.SelectedItem.ToString.Replace("'", "''")
 
-            For i = 0 To isMultiSelect - 1
+            For i = 0 To recordIds.Length - 1
                 sqlStr = "UPDATE 収支 SET account_name = '" & myAccName & "' WHERE id = " & recordIds(i)
                 mainForm.cdc.exec_sql(sqlStr)
                 ProgressBar1.PerformStep()
@@ -520,7 +520,7 @@ Public Class inputedUpdate
             ' The note is free text, so single quotes are doubled to keep the SQL literal intact.
             Dim myComText As String = cb_comment.Text.Replace("'", "''")
 
-            For i = 0 To isMultiSelect - 1
+            For i = 0 To recordIds.Length - 1
                 sqlStr = "UPDATE 収支 SET comment_area = '" & myComText & "' WHERE id = " & recordIds(i)
                 mainForm.cdc.exec_sql(sqlStr)
                 ProgressBar1.PerformStep()
@@ -535,7 +535,7 @@ Public Class inputedUpdate
             Dim cmd As System.Data.OleDb.OleDbCommand
             cmd = mainForm.cdc.cn.CreateCommand
 
-            For i = 0 To isMultiSelect - 1
+            For i = 0 To recordIds.Length - 1
 
                 ' tx_money only takes digits, so this is never negative. It is negated per row, so
                 ' 500 is stored as -500 on 支出 rows and 500 on 収入 rows.
@@ -578,7 +578,7 @@ Public Class inputedUpdate
 
             Dim myDate As Date = cb_date.Value
 
-            For i = 0 To isMultiSelect - 1
+            For i = 0 To recordIdsSearch.Length - 1
                 sqlStr = "UPDATE 収支 SET input_date = #" & myDate & "# WHERE id = " & recordIdsSearch(i)
                 mainForm.cdc.exec_sql(sqlStr)
                 ProgressBar1.PerformStep()
@@ -640,7 +640,7 @@ Public Class inputedUpdate
             ProgressBar1.Value = 0
             Dim myAccName As String = cb_account.SelectedItem.ToString.Replace("'", "''")
 
-            For i = 0 To isMultiSelect - 1
+            For i = 0 To recordIdsSearch.Length - 1
                 sqlStr = "UPDATE 収支 SET account_name = '" & myAccName & "' WHERE id = " & recordIdsSearch(i)
                 mainForm.cdc.exec_sql(sqlStr)
                 ProgressBar1.PerformStep()
@@ -653,7 +653,7 @@ Public Class inputedUpdate
             ProgressBar1.Value = 0
             Dim myComText As String = cb_comment.Text.Replace("'", "''")
 
-            For i = 0 To isMultiSelect - 1
+            For i = 0 To recordIdsSearch.Length - 1
                 sqlStr = "UPDATE 収支 SET comment_area = '" & myComText & "' WHERE id = " & recordIdsSearch(i)
                 mainForm.cdc.exec_sql(sqlStr)
                 ProgressBar1.PerformStep()
@@ -668,7 +668,7 @@ Public Class inputedUpdate
             Dim cmd As System.Data.OleDb.OleDbCommand
             cmd = mainForm.cdc.cn.CreateCommand
 
-            For i = 0 To isMultiSelect - 1
+            For i = 0 To recordIdsSearch.Length - 1
 
                 Dim myMoneyValue As Decimal = Convert.ToDecimal(tx_money.Text)
 
