@@ -139,8 +139,8 @@ Public Class MemoControl
                 bt_mome_text_search.Enabled = False
                 bt_next_keyword.Enabled = False
                 bt_previous_keyword.Enabled = False
-                lb_count.Text = tx_memo_area.TextLength.ToString
             End If
+            lb_count.Text = tx_memo_area.TextLength.ToString
 
         Catch ex As System.Exception
             MsgBox("メモのテキスト編集時にエラーが発生しました。" + vbCrLf + _
@@ -235,7 +235,7 @@ Public Class MemoControl
             tx_memo_area.Text = memo_onetime_txt
 
             'キーワードを全部ハイライト
-            Dim keywordRegex As New Regex(cb_memo_keyword.Text)
+            Dim keywordRegex As New Regex(Regex.Escape(cb_memo_keyword.Text))
             Dim matches As MatchCollection = keywordRegex.Matches(tx_memo_area.Text)
 
             '検索したメモの件数を取得し、ProgressBarのMaximumに設定

@@ -22,8 +22,8 @@ Public Class SearchControl
             ' 1 and 2.
             mainForm.sqlStr = mainForm.csm.searchSqlMake(0)
 
-            ' Only the search button keeps this copy. Delete re-runs sqlSearchString, while edit
-            ' re-runs sqlStr, which the previous and next buttons overwrite.
+            ' Only the search button keeps this copy. Delete and edit re-run sqlStr, which the
+            ' previous and next buttons overwrite.
             mainForm.sqlSearchString = mainForm.sqlStr
 
             mainForm.dc.set_datagrid(mainForm.sqlStr, dgSearchIndex)
@@ -632,7 +632,7 @@ Public Class SearchControl
             End If
             ' The flag is reset after the refresh so the next edit or delete starts from False.
             If mainForm.updatedTrueFalse = True Then
-                refreshSearchIndex(mainForm.sqlSearchString)
+                refreshSearchIndex(mainForm.sqlStr)
                 mainForm.progressBar.PerformStep()
                 mainForm.home_need_refresh = True
                 mainForm.yosan_need_refresh = True

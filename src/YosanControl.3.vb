@@ -304,7 +304,7 @@ Partial Public Class YosanControl
         " as a11table on atable.category_name = a11table.category_name)" &
          " left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支" &
         " where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & MonthFirst & _
-        "# AND input_date <= #" & MonthFirstLast & "# GROUP By category_name)" &
+        "# AND input_date < #" & MonthFirstLast & "# GROUP By category_name)" &
         " as a12table on atable.category_name = a12table.category_name)"
         '年額予算グリッド作成
         mainForm.dc.setDatagrid(sqlStr, dgYosanA)
@@ -368,7 +368,7 @@ Partial Public Class YosanControl
         " as a11table on atable.category_name = a11table.category_name)" &
          " left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支" &
         " where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & MonthFirst & _
-        "# AND input_date <= #" & MonthFirstLast & "# GROUP By category_name)" &
+        "# AND input_date < #" & MonthFirstLast & "# GROUP By category_name)" &
         " as a12table on atable.category_name = a12table.category_name)"
         '年額予算グリッド作成
         mainForm.dc.setDatagrid(sqlStr, dgYosanB)

@@ -161,7 +161,7 @@ Partial Public Class YosanControl
                 "on atable.category_name = a11table.category_name) " + _
                 "left join (SELECT category_name,sum(in_out_money) as in_out_moneys " + _
                 "FROM 収支 where category_name <> '99 口座間移動' and category_division <> '予算支出' " + _
-                "and input_date >= #" + tempIndate13 + "# AND input_date <= #" + tempIndate14 + "#" + _
+                "and input_date >= #" + tempIndate13 + "# AND input_date < #" + tempIndate14 + "#" + _
                 " GROUP By category_name) as a12table " + _
                 "on atable.category_name = a12table.category_name)"
         ' Only one progress step is taken, after the detail grid; the totals query adds none.
@@ -254,7 +254,7 @@ Partial Public Class YosanControl
                 "on atable.category_name = a11table.category_name) " + _
                 "left join (SELECT category_name,sum(in_out_money) as in_out_moneys " + _
                 "FROM 収支 where category_name <> '99 口座間移動' and category_division <> '予算支出' " + _
-                "and input_date >= #" + tempIndate13 + "# AND input_date <= #" + tempIndate14 + "#" + _
+                "and input_date >= #" + tempIndate13 + "# AND input_date < #" + tempIndate14 + "#" + _
                 " GROUP By category_name) as a12table " + _
                 "on atable.category_name = a12table.category_name)"
         mainForm.dc.setDatagrid(sqlStr, dgYosanB)
@@ -441,8 +441,8 @@ Partial Public Class YosanControl
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the monthly budget grids for the period from mainForm.monthStartDay up to, but not
-    ''' including, mainForm.monthEndDay. It then points the month graph and the label at that same
+    ''' Rebuilds the monthly budget grids for the period from mainForm.monthStartDay up to the end of
+    ''' mainForm.monthEndDay. It then points the month graph and the label at that same
     ''' period.
     ''' </summary>
     Public Sub refresh_yosan_grid()
@@ -463,7 +463,7 @@ Partial Public Class YosanControl
                 "left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支" + _
                 " where category_name <> '99 口座間移動' " + _
                 " and category_division <> '予算支出' " + _
-                "and input_date >= #" + mainForm.monthStartDay + "# AND input_date < #" + mainForm.monthEndDay + "#" + _
+                "and input_date >= #" + mainForm.monthStartDay + "# AND input_date <= #" + mainForm.monthEndDay + " 23:59:59#" + _
                 " GROUP BY category_name ) as ctable " + _
                 "on atable.category_name = ctable.category_name order by atable.category_name asc"
         mainForm.dc.setDatagrid(sqlStr, dgYosanA)
@@ -486,7 +486,7 @@ Partial Public Class YosanControl
                 "left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支" + _
                 " where category_name <> '99 口座間移動' " + _
                 " and category_division <> '予算支出' " + _
-                "and input_date >= #" + mainForm.monthStartDay + "# AND input_date < #" + mainForm.monthEndDay + "#" + _
+                "and input_date >= #" + mainForm.monthStartDay + "# AND input_date <= #" + mainForm.monthEndDay + " 23:59:59#" + _
                 " GROUP BY category_name ) as ctable " + _
                 "on btable.category_name = ctable.category_name"
 

@@ -189,7 +189,7 @@ Partial Public Class YosanControl
                                     "where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & eleventhMonth & "# AND input_date < #" & twelfthMonth & "# " & _
                                     "GROUP By category_name) as a11table on atable.category_name = a11table.category_name) " & _
                              "left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 " & _
-                                    "where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & twelfthMonth & "# AND input_date <= #" & nextMonth & "# " & _
+                                    "where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & twelfthMonth & "# AND input_date < #" & nextMonth & "# " & _
                                     "GROUP By category_name) as a12table on atable.category_name = a12table.category_name) " & _
                         "order by atable.category_name"
 
@@ -307,7 +307,7 @@ Partial Public Class YosanControl
                                     "where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & eleventhMonth & "# AND input_date < #" & twelfthMonth & "# " & _
                                     "GROUP By category_name) as a11table on atable.category_name = a11table.category_name) " & _
                              "left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 " & _
-                                    "where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & twelfthMonth & "# AND input_date <= #" & nextMonth & "# " & _
+                                    "where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & twelfthMonth & "# AND input_date < #" & nextMonth & "# " & _
                                     "GROUP By category_name) as a12table on atable.category_name = a12table.category_name)"
 
         ' The total row goes into the separate grid dgYosanB, not into the tree.

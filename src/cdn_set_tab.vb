@@ -87,7 +87,7 @@ Public Class cdn_set_tab
 
         '月別収支集計
         sqlStr = "select year(input_date),month(input_date),sum(in_out_money) " _
-        + "from 収支 where input_date < date() + 1 and account_name <> '' group by year(input_date),month(input_date)"
+        + "from 収支 where input_date >= DateAdd('m',-8,Date()) and input_date < date() + 1 and account_name <> '' group by year(input_date),month(input_date)"
 
         ' mainForm.ds is replaced by every query, so its rows are read before the next fill.
         mainForm.ds = mainForm.cdc.fill_dataset(sqlStr)

@@ -202,10 +202,12 @@ Public Class mainForm
                     ' user_pass Nothing also closes it.
                     If login_form.DialogResult = System.Windows.Forms.DialogResult.No Then
                         Me.Close()
+                        Exit Sub
                     Else
                         cdnspl.ProgressBar1.PerformStep()
                         If user_pass = Nothing Then
                             Me.Close()
+                            Exit Sub
                         End If
                         Me.Activate()
                     End If

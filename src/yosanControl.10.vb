@@ -83,7 +83,7 @@ Partial Public Class YosanControl
 "ON atable.detail_name = a10table.detail_name) LEFT JOIN " & _
 "(SELECT detail_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name = ? and input_date >= #" & st11 & "# AND input_date < #" & st12 & "# GROUP By detail_name)  AS a11table " & _
 "ON atable.detail_name = a11table.detail_name) LEFT JOIN " & _
-"(SELECT detail_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name = ? and input_date >= #" & st12 & "# AND input_date <= #" & st13 & "# GROUP By detail_name)  AS a12table " & _
+"(SELECT detail_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name = ? and input_date >= #" & st12 & "# AND input_date < #" & st13 & "# GROUP By detail_name)  AS a12table " & _
 "ON atable.detail_name = a12table.detail_name  order by atable.detail_name"
 
 

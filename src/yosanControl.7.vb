@@ -198,7 +198,7 @@ Partial Public Class YosanControl
            " FROM 収支" &
            " where category_name <> '99 口座間移動'" &
            " and category_division <> '予算支出'" &
-           " and input_date >= #" & s03 & "# AND input_date <= #" & s04 & "#" &
+           " and input_date >= #" & s03 & "# AND input_date < #" & s04 & "#" &
            " GROUP By category_name) as a12table" &
               " on atable.category_name = a12table.category_name)" &
             " order by atable.category_name"
@@ -363,7 +363,7 @@ Partial Public Class YosanControl
            " FROM 収支" &
            " where category_name <> '99 口座間移動'" &
            " and category_division <> '予算支出'" &
-           " and input_date >= #" & s03 & "# AND input_date <= #" & s04 & "#" &
+           " and input_date >= #" & s03 & "# AND input_date < #" & s04 & "#" &
            " GROUP By category_name) as a12table" &
               " on atable.category_name = a12table.category_name)"
         ' The grand total row goes to the separate grid dgYosanB, not into the tree. The outer
