@@ -411,7 +411,7 @@ Partial Class InputControl
         'DateTime1
         '
         Me.DateTime1.CustomFormat = ""
-        Me.DateTime1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DateTime1.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DateTime1.Location = New System.Drawing.Point(41, 9)
         Me.DateTime1.Name = "DateTime1"
         Me.DateTime1.Size = New System.Drawing.Size(101, 19)

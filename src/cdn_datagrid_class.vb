@@ -73,13 +73,6 @@ Public Class cdn_datagrid_class
         Next
     End Sub
 
-    '合計行を表の高さいっぱいにする(見出しを隠した表では、Mono は24ドットより低い行に日本語を描かない)
-    Private Sub set_total_row_height(ByVal dg As DataGridView)
-        For Each r As DataGridViewRow In dg.Rows
-            r.Height = dg.ClientSize.Height
-        Next
-    End Sub
-
     '---------------------------------------------------- ホームタブ
     ''' <summary>
     ''' 口座ごとの今日の残高と、月末までの予定を含めた残高を表にする
@@ -208,7 +201,6 @@ Public Class cdn_datagrid_class
         sc.dgSearchSum.Columns(0).Width = sc.dgSearchIndex.RowHeadersWidth + sc.dgSearchIndex.Columns(0).Width + sc.dgSearchIndex.Columns(1).Width + sc.dgSearchIndex.Columns(2).Width + sc.dgSearchIndex.Columns(3).Width
         sc.dgSearchSum.Columns(1).Width = sc.dgSearchIndex.Columns(4).Width
         sc.dgSearchSum.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        set_total_row_height(sc.dgSearchSum)
     End Sub
 
     Public Sub dg_search_sum_design2()
@@ -217,7 +209,6 @@ Public Class cdn_datagrid_class
         sc.dgSearchSum.Columns(0).Width = sc.dgSearchIndex.RowHeadersWidth + sc.dgSearchIndex.Columns(0).Width
         sc.dgSearchSum.Columns(1).Width = sc.dgSearchIndex.Columns(1).Width
         sc.dgSearchSum.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        set_total_row_height(sc.dgSearchSum)
     End Sub
 
     Public Sub dg_search_sum_color()
@@ -283,7 +274,6 @@ Public Class cdn_datagrid_class
                 a.Columns(i).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             End If
         Next
-        set_total_row_height(b)
     End Sub
 
     Public Sub dg_design_yosan_year()
@@ -324,7 +314,6 @@ Public Class cdn_datagrid_class
             b.Columns(i).Width = dg.Columns(i).Width
             b.Columns(i).DefaultCellStyle.Alignment = If(i = 0, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
         Next
-        set_total_row_height(b)
     End Sub
 
     Public Sub dg_design_yosan_year_income()

@@ -68,7 +68,7 @@ Partial Class inputedUpdate
         '
         'cb_date
         '
-        Me.cb_date.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.cb_date.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.cb_date.Location = New System.Drawing.Point(87, 47)
         Me.cb_date.Name = "cb_date"
         Me.cb_date.Size = New System.Drawing.Size(137, 19)
