@@ -6,7 +6,7 @@ Imports System.Reflection
 ''' Runs the program as it joins itself: a fresh data folder as the working directory, mainForm's
 ''' default instance shown (its Load builds every tab), and the modal dialogs it opens answered by
 ''' the test. Every message box is recorded in Messages and answered with its first button unless the
-''' test queued another answer.
+''' test queued another answer. An answer that throws closes its dialog, and CloseMain then fails the test.
 ''' </summary>
 Public Module Harness
 
@@ -15,6 +15,7 @@ Public Module Harness
     Private ReadOnly msgAnswers As New Queue(Of DialogResult)
     Private WithEvents dialogTimer As Timer
     Private ReadOnly handled As New HashSet(Of Form)
+    Private answerError As Exception
 
     Public ReadOnly Property RepoRoot As String
         Get
@@ -68,6 +69,11 @@ Public Module Harness
         Global.caldelix.My.MyProject.Forms.mainForm = Nothing
         answers.Clear()
         msgAnswers.Clear()
+        If answerError IsNot Nothing Then
+            Dim e As Exception = answerError
+            answerError = Nothing
+            Throw New Exception("A dialog answer threw, so its dialog was closed: " & e.Message, e)
+        End If
     End Sub
 
     ''' <summary>The next modal form of type T that opens is handed to act (which closes it).</summary>
@@ -97,13 +103,24 @@ Public Module Harness
             If f.GetType().Name = "MessageBoxForm" Then
                 AnswerMessageBox(f)
             ElseIf answers.Count > 0 AndAlso answers.Peek().Key.IsInstanceOfType(f) Then
-                answers.Dequeue().Value.Invoke(f)
+                Answer(f, answers.Dequeue().Value)
             Else
                 Messages.Add("unexpected dialog: " & f.GetType().Name)
                 f.DialogResult = DialogResult.Cancel
             End If
             Exit For
         Next
+    End Sub
+
+    ''' <summary>Runs the test's answer to dialog f; if it throws, keeps the exception for CloseMain and closes f.</summary>
+    Friend Sub Answer(ByVal f As Form, ByVal act As Action(Of Form))
+        Try
+            act(f)
+        Catch ex As Exception
+            If answerError Is Nothing Then answerError = ex
+            Messages.Add("dialog answer threw: " & ex.Message)
+            f.DialogResult = DialogResult.Cancel
+        End Try
     End Sub
 
     Private Sub AnswerMessageBox(ByVal f As Form)

@@ -38,7 +38,7 @@ Public Class StartupTests
     ''' would wait there for an answer.
     ''' </summary>
     Friend Shared Sub OnDialogLater(Of T As Form)(ByVal act As Action(Of T))
-        OnDialog(Of T)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub() act(f))))
+        OnDialog(Of T)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub() Answer(f, Sub(d) act(DirectCast(d, T))))))
     End Sub
 
     ''' <summary>The first row of the query, its fields joined with commas (read through the program's own connection class).</summary>
