@@ -214,6 +214,31 @@ Public Class ToolsTests
         Assert.That(m.HomeControl.hello_label.Text, Does.StartWith("次郎さん"))
     End Sub
 
+    ' A password set here is shown when the dialog opens again; turning it off clears it.
+    <Test>
+    Public Sub PasswordIsSetShownAgainAndTurnedOff()
+        StartupTests.OnDialogLater(Of caldelix.user_edit)(
+            Sub(f)
+                f.rb_yes.Checked = True
+                f.tx_password.Text = "pw"
+                f.bt_update.PerformClick()
+            End Sub)
+        m.ユーザ設定の編集ToolStripMenuItem.PerformClick()
+        Assert.That(Db("SELECT use_password,pass_word FROM ユーザ設定 WHERE id = 1"), [Is].EqualTo("True,pw"))
+
+        Dim shown As String = ""
+        StartupTests.OnDialogLater(Of caldelix.user_edit)(
+            Sub(f)
+                shown = f.rb_yes.Checked & "," & f.tx_password.Text
+                f.rb_no.Checked = True
+                f.bt_update.PerformClick()
+            End Sub)
+        m.ユーザ設定の編集ToolStripMenuItem.PerformClick()
+
+        Assert.That(shown, [Is].EqualTo("True,pw"))
+        Assert.That(Db("SELECT use_password,pass_word FROM ユーザ設定 WHERE id = 1"), [Is].EqualTo("False,"))
+    End Sub
+
     <Test>
     Public Sub ColourSchemeIsAppliedToTheTabs()
         StartupTests.OnDialogLater(Of caldelix.color_setting)(
