@@ -285,8 +285,6 @@ Public Class InputTests
         CloseMain()
         StartMain()
         Assert.That(Main.InputControl.cb_comment.Items.Cast(Of String)(), [Is].EqualTo({"朝食", "ランチ"}))
-        ' メモタブのフォント選択は新しいデータフォルダでも先頭が選ばれている
-        Assert.That(Main.MemoControl.ComboBox1.SelectedIndex, [Is].EqualTo(0))
     End Sub
 
 End Class

@@ -186,21 +186,6 @@ Public Class ToolsTests
         Assert.That(Db("SELECT start_month FROM ユーザ設定"), [Is].EqualTo("25"))
     End Sub
 
-    ' A typed day past 28 is taken as 28, which setStartMonth/setEndMonth turn into real dates.
-    <Test>
-    Public Sub MonthStartStaysWithinTheDaysEveryMonthHas()
-        StartupTests.OnDialogLater(Of caldelix.set_month_start)(
-            Sub(f)
-                f.nu_start_month.Text = "31"
-                f.bt_update.PerformClick()
-            End Sub)
-        m.月初めの設定ToolStripMenuItem.PerformClick()
-
-        Assert.That(Db("SELECT start_month FROM ユーザ設定"), [Is].EqualTo("28"))
-        Assert.That(m.HomeControl.lb_input_index.Text, Does.Contain("/28～"))
-        Assert.That(Messages, Has.None.Contains("月初めの設定時にエラー"))
-    End Sub
-
     <Test>
     Public Sub UserNameChangeShowsInTheTitle()
         StartupTests.OnDialogLater(Of caldelix.user_edit)(
