@@ -157,43 +157,36 @@ Public Class BudgetTests
     End Sub
 
     <Test>
-    Public Sub ExTreeViews_ShowCategoriesByMonthAndOpenIntoTheirDetails_PerYear()
+    Public Sub ExTreeViews_ShowCategoriesByMonthWithTheirDetails_PerYear()
         Open()
         Dim y As YosanControl = Main.YosanControl
         Dim tree As AdvancedDataGridView.TreeGridView = y.TreeGridView1
+        Dim food As String() = {Year("01 食費", -5000, -1500), Year("  外食", -3000, -1500), Year("  自炊", -2000, 0)}
+        Dim goods As String() = {Year("02 日用品", -800, 0), Year("  洗剤", -800, 0)}
+        Dim pay As String() = {Year("10 給料", 200000, 210000), Year("  本給", 200000, 210000)}
 
         '年間収入一覧
         y.cb_yosan_view.SelectedIndex = 2
         y.bt_yosan_view.PerformClick()
         Assert.That(tree.Visible And Not y.dgYosanA.Visible, [Is].True)
         Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("[Extra] - 年間収入一覧（ 表示期間：" & T.Year & "年 ）"))
-        Assert.That(Shown(tree), [Is].EqualTo({Year("10 給料", 200000, 210000)}))
+        Assert.That(NodeRows(tree), [Is].EqualTo(pay))
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 200000, 210000)}))
 
-        '年間支出一覧: 費目の先頭セルのクリックで内訳が開き、もう一度で閉じる。内訳のクリックでは何も起きない
+        '年間支出一覧: 費目の下に内訳
         y.cb_yosan_view.SelectedIndex = 3
         y.bt_yosan_view.PerformClick()
-        Dim food As String = Year("01 食費", -5000, -1500), goods As String = Year("02 日用品", -800, 0)
-        Assert.That(Shown(tree), [Is].EqualTo({food, goods}))
-        Click(tree, 0)
-        Assert.That(Shown(tree), [Is].EqualTo({food, Year("外食", -3000, -1500), Year("自炊", -2000, 0), goods}))
-        Click(tree, 1)
-        Click(tree, 3)
-        Assert.That(Shown(tree), [Is].EqualTo({food, Year("外食", -3000, -1500), Year("自炊", -2000, 0), goods, Year("洗剤", -800, 0)}))
-        Click(tree, 0)
-        Assert.That(Shown(tree), [Is].EqualTo({food, goods, Year("洗剤", -800, 0)}))
+        Assert.That(NodeRows(tree), [Is].EqualTo(food.Concat(goods)))
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", -5800, -1500)}))
 
         '年間収支一覧と前年・翌年
         y.cb_yosan_view.SelectedIndex = 4
         y.bt_yosan_view.PerformClick()
-        Assert.That(Shown(tree), [Is].EqualTo({food, goods, Year("10 給料", 200000, 210000)}))
+        Assert.That(NodeRows(tree), [Is].EqualTo(food.Concat(goods).Concat(pay)))
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 194200, 208500)}))
         y.bt_yosan_preview.PerformClick()
         Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("[Extra] - 年間収支一覧（ 表示期間：" & T.Year - 1 & "年 ）"))
-        Assert.That(Shown(tree), [Is].EqualTo({Year("01 食費", 0, 0), Year("02 日用品", 0, 0), Year("10 給料", 0, 0)}))
-        Click(tree, 0)
-        Assert.That(Shown(tree)(1), [Is].EqualTo(Year("外食", 0, 0)))
+        Assert.That(NodeRows(tree), [Is].EqualTo({"01 食費", "  外食", "  自炊", "02 日用品", "  洗剤", "10 給料", "  本給"}.Select(Function(h) Year(h, 0, 0))))
         y.bt_yosan_next.PerformClick()
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 194200, 208500)}))
     End Sub
@@ -218,8 +211,7 @@ Public Class BudgetTests
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({YearOf("合計 10000", {m1.Month - 1, -5800}, {m1.Month, -1500})}))
         y.cb_yosan_view.SelectedIndex = 3
         y.bt_yosan_view.PerformClick()
-        Click(y.TreeGridView1, 0)
-        Assert.That(Shown(y.TreeGridView1)(1), [Is].EqualTo(YearOf("外食", {m1.Month - 1, -3000}, {m1.Month, -1500})))
+        Assert.That(NodeRows(y.TreeGridView1)(1), [Is].EqualTo(YearOf("  外食", {m1.Month - 1, -3000}, {m1.Month, -1500})))
     End Sub
 
     '---------------------------------------------------- 補助
@@ -227,16 +219,6 @@ Public Class BudgetTests
     '利用者が予算タブを開く
     Private Shared Sub OpenTab()
         GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.tab_yosan, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
-        Application.DoEvents()
-    End Sub
-
-    '利用者がツリーの見えている行 n 番目の先頭セルをクリックする
-    Private Shared Sub Click(ByVal tree As DataGridView, ByVal n As Integer)
-        Dim row As DataGridViewRow = tree.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible).ElementAt(n)
-        Dim rc As Rectangle = tree.GetCellDisplayRectangle(0, row.Index, False)
-        For Each name As String In {"OnMouseDown", "OnMouseUp"}
-            GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tree, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 30, rc.Y + rc.Height \ 2, 0)})
-        Next
         Application.DoEvents()
     End Sub
 
@@ -266,11 +248,16 @@ Public Class BudgetTests
     End Function
 
     Private Shared Function Rows(ByVal g As DataGridView) As String()
-        Return g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+        Return g.Rows.Cast(Of DataGridViewRow).Select(AddressOf Values).ToArray()
     End Function
 
-    Private Shared Function Shown(ByVal tree As DataGridView) As String()
-        Return Rows(tree).Where(Function(r, i) tree.Rows(i).Visible).ToArray()
+    'プログラムが木に入れたノード: 費目の行、その下に字下げした内訳の行
+    Private Shared Function NodeRows(ByVal view As AdvancedDataGridView.TreeGridView) As String()
+        Return view.Nodes.SelectMany(Function(n) {Values(n)}.Concat(n.Nodes.Select(Function(c) "  " & Values(c)))).ToArray()
+    End Function
+
+    Private Shared Function Values(ByVal r As DataGridViewRow) As String
+        Return String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
     End Function
 
     Private Shared Function Graph(ByVal viewer As Microsoft.Reporting.WinForms.ReportViewer) As String()

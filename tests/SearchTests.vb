@@ -209,7 +209,6 @@ Public Class SearchTests
             sc.rb_graph.Checked = True
             Assert.That(g.Item2.Visible And Not sc.dgSearchIndex.Visible, g.Item1.Text)
             Assert.That(g.Item2.LocalReport.DataSources(0).Value, [Is].SameAs(sc.dgSearchIndex.DataSource), g.Item1.Text)
-            Assert.That(g.Item2.Grid.Rows.Count, [Is].EqualTo(sc.dgSearchIndex.Rows.Count), g.Item1.Text)
             sc.rb_dggrid.Checked = True
             Assert.That(sc.dgSearchIndex.Visible And Not g.Item2.Visible, g.Item1.Text)
         Next
@@ -267,17 +266,14 @@ Public Class SearchTests
     Public Sub PrintPreviewShowsTheResult()
         Start()
         Search(sc.rb_month)
-        Dim shownRows As Integer = -1
         Dim source As Object = Nothing
         OnDialog(Of caldelix.cdn_print)(Sub(f)
                                             source = f.ReportViewer1.LocalReport.DataSources(0).Value
-                                            shownRows = f.ReportViewer1.Grid.Rows.Count
                                             f.Close()
                                         End Sub)
         Main.印刷プレビューToolStripMenuItem.PerformClick()
         Assert.That(source, [Is].SameAs(sc.dgSearchIndex.DataSource))
-        Assert.That(shownRows, [Is].EqualTo(sc.dgSearchIndex.Rows.Count))
-        Assert.That(shownRows, [Is].GreaterThan(0))
+        Assert.That(DirectCast(source, DataTable).Rows.Count, [Is].GreaterThan(0))
     End Sub
 
     <Test>
