@@ -18,9 +18,9 @@ Public Class BudgetTests
         m1 = New Date(T.Year, If(T.Month = 1, 1, T.Month - 1), 1)
         m2 = m1.AddMonths(1)
         For Each c As String() In {({"01 食費", "支出", "外食", "自炊"}), ({"02 日用品", "支出", "洗剤"}), ({"10 給料", "収入", "本給"})}
-            Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('" & c(0) & "','" & c(1) & "')")
+            Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", c(0), c(1))
             For Each d As String In c.Skip(2)
-                Main.cdc.exec_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('" & d & "','" & c(0) & "')")
+                Main.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", d, c(0))
             Next
         Next
     End Sub
@@ -271,7 +271,7 @@ Public Class BudgetTests
 
 
     Private Shared Sub Entry(ByVal d As Date, ByVal money As Integer, ByVal category As String, ByVal detail As String, Optional ByVal division As String = "支出")
-        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" & d & "'," & money & ",'財布','" & category & "','" & detail & "','','" & division & "')")
+        Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)", d, money, "財布", category, detail, "", division)
     End Sub
 
 End Class

@@ -32,8 +32,8 @@ Public Class FileMenuTests
         NewUserData()
         For i As Integer = 0 To Entries.Length - 1
             Dim f As String() = Entries(i).Split(","c)
-            Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" &
-                              f(0) & "'," & f(4) & ",'" & f(3) & "','" & f(1) & "','" & f(2) & "','" & f(5) & "','" & Divisions(i) & "')")
+            Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)",
+                                    CDate(f(0)), CDec(f(4)), f(3), f(1), f(2), f(5), Divisions(i))
         Next
         StartMain()
     End Sub

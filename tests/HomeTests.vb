@@ -224,7 +224,7 @@ Public Class HomeTests
 
     '入力タブと同じ形の INSERT
     Private Shared Sub Entry(ByVal d As Date, ByVal money As Integer, ByVal account As String, ByVal category As String, ByVal division As String, Optional ByVal detail As String = "")
-        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" & d & "'," & money & ",'" & account & "','" & category & "','" & detail & "','','" & division & "')")
+        Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)", d, money, account, category, detail, "", division)
     End Sub
 
     Private Shared Sub Transfer(ByVal d As Date, ByVal money As Integer, ByVal from_account As String, ByVal to_account As String)

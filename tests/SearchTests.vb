@@ -44,22 +44,22 @@ Public Class SearchTests
         Add(New Date(T.Year, 1, 1), "給料", "賞与", "銀行", 50000)
         Add(New Date(T.Year, 1, 1).AddSeconds(-1), "食費", "夕食", "銀行", -1100)
         Dim db As New caldelix.cdn_db_connection
-        db.exec_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,'テスト',False,'',0," & startMonth & ",'')")
+        db.exec_param_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,'テスト',False,'',0,?,'')", startMonth)
         For Each a As String In {"財布", "銀行"}
-            db.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('" & a & "','現金',0)")
+            db.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,'現金',0)", a)
         Next
-        For Each c As String() In {New String() {"食費", "支出", "昼食"}, New String() {"食費", "支出", "夕食"}, New String() {"日用品", "支出", "洗剤"}, New String() {"給料", "収入", "本給"}, New String() {"給料", "収入", "賞与"}}
-            db.exec_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('" & c(2) & "','" & c(0) & "')")
-            If db.get_value("SELECT count(*) FROM 費目設定テーブル WHERE category_name = '" & c(0) & "'") = "0" Then
-                db.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('" & c(0) & "','" & c(1) & "')")
-            End If
+        For Each c As String() In {New String() {"食費", "支出", "昼食", "夕食"}, New String() {"日用品", "支出", "洗剤"}, New String() {"給料", "収入", "本給", "賞与"}}
+            db.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", c(0), c(1))
+            For Each d As String In c.Skip(2)
+                db.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", d, c(0))
+            Next
         Next
         For Each e As Entry In entries
-            db.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" &
-                        e.D.ToString("yyyy/MM/dd HH:mm:ss") & "'," & e.Money & ",'" & e.Acc & "','" & e.Cat & "','" & e.Det & "','" & e.Com.Replace("'", "''") & "','" & e.Div & "')")
+            db.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)",
+                              e.D, e.Money, e.Acc, e.Cat, e.Det, e.Com, e.Div)
         Next
         '予算の行は抽出に出ない
-        db.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" & T.ToString("yyyy/MM/dd") & "',-99999,'','食費','','','予算支出')")
+        db.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,-99999,'','食費','','','予算支出')", T)
     End Sub
 
     Private Sub Start(Optional startMonth As Integer = 1)
