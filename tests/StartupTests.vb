@@ -1,5 +1,5 @@
 ''' <summary>
-''' Start-up and closing (issue 4): the first start through first_step, the password login through
+''' Start-up and closing: the first start through first_step, the password login through
 ''' LoginForm1, and the window size, position and colours kept through cdn_setting.ini.
 ''' </summary>
 <TestFixture>

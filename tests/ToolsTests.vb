@@ -1,5 +1,5 @@
 ''' <summary>
-''' The ツール menu dialogs (issue 10): accounts, categories and details, account types, the month
+''' The ツール menu dialogs: accounts, categories and details, account types, the month
 ''' start, the user settings and the table colours, each opened as the user opens it.
 ''' </summary>
 <TestFixture>
