@@ -49,6 +49,8 @@ Public Class HomeTests
     <Test>
     Public Sub Dashboard_ShowsThisPeriodsFiguresAndRefreshes()
         SeedEntries()
+        '八か月より前の収入は総資産額推移の開始残高に入る
+        Entry(T.AddMonths(-9), 1000, "財布", "給料", "収入")
         StartHome()
         Dim h As HomeControl = Main.HomeControl
 
@@ -63,8 +65,8 @@ Public Class HomeTests
         Assert.That(h.lb_inout_future.Text, [Is].EqualTo("(246000 円)"))
         Assert.That(h.lb_yosan.Text, [Is].EqualTo("8,800 円"))
         Assert.That(h.lb_yosan_future.Text, [Is].EqualTo("(5800 円)"))
-        Assert.That(h.lb_total.Text, [Is].EqualTo("558,000 円"))
-        Assert.That(h.lb_total_future.Text, [Is].EqualTo("(556,000 円)"))
+        Assert.That(h.lb_total.Text, [Is].EqualTo("559,000 円"))
+        Assert.That(h.lb_total_future.Text, [Is].EqualTo("(557,000 円)"))
 
         '今期の収支一覧: 新しい順、期末の予定は無効色、口座間移動は移動の色
         Assert.That(h.dg_inout.Rows.Count, [Is].EqualTo(7))
@@ -75,11 +77,11 @@ Public Class HomeTests
         Assert.That(move_row.Cells(4).Style.ForeColor, [Is].EqualTo(Main.ccd.table_text_move))
 
         '口座ごとの今日の残高と月末の残高
-        Assert.That(AccountRows(), [Is].EqualTo({"財布 33000 34000", "銀行 525000 522000"}))
+        Assert.That(AccountRows(), [Is].EqualTo({"財布 34000 35000", "銀行 525000 522000"}))
 
-        '総資産額推移は前の期間の月から今日の総資産額まで、棒グラフは今期の支出・収入の費目
-        Assert.That(Main.line_graph_list.First().total, [Is].EqualTo(310000))
-        Assert.That(Main.line_graph_list.Last().total, [Is].EqualTo(558000))
+        '総資産額推移は前の期間の月(開始残高を含む)から今日の総資産額まで、棒グラフは今期の支出・収入の費目
+        Assert.That(Main.line_graph_list.First().total, [Is].EqualTo(311000))
+        Assert.That(Main.line_graph_list.Last().total, [Is].EqualTo(559000))
         Assert.That(h.line_graph.Image, [Is].Not.Null)
         Assert.That(BarItems(), [Is].EqualTo({"食費 1200", "日用品 800", "給料 250000"}))
         Assert.That(h.bar_graph.Image, [Is].Not.Null)
