@@ -100,13 +100,17 @@ Public Class BudgetTests
 
     <Test>
     Public Sub MonthlyComparison_ShowsBudgetSpendingRemainderAndTotals_PerMonth_AsListOrGraph()
-        Open()
-        Dim y As YosanControl = Main.YosanControl
         Dim cur As Date = If(T.Month = m1.Month, m1, m2)
         Dim other As Date = If(cur = m1, m2, m1)
+        '今月の期間の末日の夜の支出も今月に数える
+        Entry(cur.AddMonths(1).AddDays(-1).AddHours(20), -700, "02 日用品", "洗剤")
+        Open()
+        Dim y As YosanControl = Main.YosanControl
+        Dim goods As New Dictionary(Of Date, Integer) From {{m1, -800}, {m2, 0}}
+        goods(cur) -= 700
         Dim expect As New Dictionary(Of Date, String()) From {
-            {m1, {"01 食費 10000 -5000 5000 50%", "02 日用品 0 -800 0 ", "合計 10000 -5000 5000 50%"}},
-            {m2, {"01 食費 10000 -1500 8500 15%", "02 日用品 0 0 0 ", "合計 10000 -1500 8500 15%"}}}
+            {m1, {"01 食費 10000 -5000 5000 50%", "02 日用品 0 " & goods(m1) & " 0 ", "合計 10000 -5000 5000 50%"}},
+            {m2, {"01 食費 10000 -1500 8500 15%", "02 日用品 0 " & goods(m2) & " 0 ", "合計 10000 -1500 8500 15%"}}}
 
         'タブを開くと今月の一覧。予算のない費目は残額 0 で、合計は予算のある費目だけを数える
         Assert.That(Headers(y.dgYosanA), [Is].EqualTo({"費目", "予算", "実績", "残額", "消化率", "備考"}))
@@ -123,9 +127,9 @@ Public Class BudgetTests
         'グラフ: 費目ごとの予算と実績
         y.rb_yosan_graph.Checked = True
         Assert.That(y.yosanMonthGraph.Visible And Not y.dgYosanA.Visible, [Is].True)
-        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(cur = m1, -5000, -1500), "02 日用品  " & If(cur = m1, -800, 0)}))
+        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(cur = m1, -5000, -1500), "02 日用品  " & goods(cur)}))
         If cur = m2 Then y.bt_yosan_preview.PerformClick() Else y.bt_yosan_next.PerformClick()
-        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(other = m1, -5000, -1500), "02 日用品  " & If(other = m1, -800, 0)}))
+        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(other = m1, -5000, -1500), "02 日用品  " & goods(other)}))
         Assert.That(Monthly(), [Is].EqualTo(expect(other)))
     End Sub
 
