@@ -34,7 +34,7 @@ Public Class BudgetTests
         End Try
     End Sub
 
-    '二つの月の収支と食費の予算を入れ、初めての起動(first_step)から予算タブを開く
+    '二つの月と翌年の1月1日の収支と食費の予算を入れ、初めての起動(first_step)から予算タブを開く
     Private Sub Open()
         Entry(m1.AddDays(4), -3000, "01 食費", "外食")
         Entry(m1.AddDays(19), -2000, "01 食費", "自炊")
@@ -43,6 +43,9 @@ Public Class BudgetTests
         Entry(m1.AddDays(6), -5000, "99 口座間移動", "", "口座間移動")
         Entry(m2.AddDays(2), -1500, "01 食費", "外食")
         Entry(m2.AddDays(24), 210000, "10 給料", "本給", "収入")
+        '翌年の1月1日0時: 月初めが1日なら今年の12月の列には入らない
+        Entry(New Date(T.Year + 1, 1, 1), -400, "01 食費", "外食")
+        Entry(New Date(T.Year + 1, 1, 1), 1000, "10 給料", "本給", "収入")
         Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),10000,'外食込み','01 食費','予算支出')")
         StartupTests.FirstStart()
         OpenTab()
@@ -199,7 +202,7 @@ Public Class BudgetTests
 
     <Test>
     Public Sub MonthStartDay_PutsEntriesBeforeItIntoThePreviousMonthsColumn()
-        '25日締め: m1 の 5・10・20日の支出は前の月の列に、m2 の 3日の支出は m1 の列に入る(費目の行も内訳の行も)
+        '25日締め: m1 の 5・10・20日の支出は前の月の列に、m2 の 3日と翌年1月1日の支出は m1 と12月の列に入る(費目の行も内訳の行も)
         Open()
         StartupTests.OnDialogLater(Of set_month_start)(
             Sub(f)
@@ -212,10 +215,10 @@ Public Class BudgetTests
         Dim y As YosanControl = Main.YosanControl
         y.cb_yosan_view.SelectedIndex = 1
         y.bt_yosan_view.PerformClick()
-        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({YearOf("合計 10000", {m1.Month - 1, -5800}, {m1.Month, -1500})}))
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({YearOf("合計 10000", {m1.Month - 1, -5800}, {m1.Month, -1500}, {12, -400})}))
         y.cb_yosan_view.SelectedIndex = 3
         y.bt_yosan_view.PerformClick()
-        Assert.That(NodeRows(y.TreeGridView1)(1), [Is].EqualTo(YearOf("  外食", {m1.Month - 1, -3000}, {m1.Month, -1500})))
+        Assert.That(NodeRows(y.TreeGridView1)(1), [Is].EqualTo(YearOf("  外食", {m1.Month - 1, -3000}, {m1.Month, -1500}, {12, -400})))
     End Sub
 
     '---------------------------------------------------- 補助
