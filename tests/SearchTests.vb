@@ -38,7 +38,8 @@ Public Class SearchTests
         Add(WeekStart.AddSeconds(-1), "食費", "昼食", "銀行", -400)
         Add(WeekStart.AddDays(7).AddSeconds(-1), "日用品", "洗剤", "財布", -500, "まとめ買い")
         Add(MonthStart, "給料", "本給", "銀行", 200000)
-        Add(MonthStart.AddSeconds(-1), "食費", "夕食", "財布", -700)
+        Add(MonthStart.AddMonths(-1), "日用品", "洗剤", "銀行", -600)
+        Add(MonthStart.AddSeconds(-1), "食費", "夕食", "財布", -700, "前月末")
         Add(MonthStart.AddMonths(1).AddSeconds(-1), "食費", "昼食", "財布", -800)
         Add(MonthStart.AddMonths(1), "食費", "昼食", "財布", -900)
         Add(New Date(T.Year, 1, 1), "給料", "賞与", "銀行", 50000)
@@ -243,6 +244,17 @@ Public Class SearchTests
         entries.RemoveAll(Function(e) e.Com = "まとめ買い")
         AssertShows(Function(e) True, "削除後")
         Assert.That(Main.cdc.get_value("SELECT count(*) FROM 収支 WHERE comment_area = 'まとめ買い'"), [Is].EqualTo("0"))
+
+        '前の期間へ移ってから消すと、移った先の期間を出し直す
+        Search(sc.rb_month)
+        sc.bt_preview.PerformClick()
+        sc.dgSearchIndex.ClearSelection()
+        RowOf("前月末").Selected = True
+        OnMessage(DialogResult.OK)
+        sc.削除ToolStripMenuItem.PerformClick()
+        Messages.Clear()
+        entries.RemoveAll(Function(e) e.Com = "前月末")
+        AssertShows(InRange(MonthStart.AddMonths(-1), MonthStart), "前の期間で削除後")
     End Sub
 
     <Test>
