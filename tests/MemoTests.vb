@@ -112,7 +112,7 @@ Public Class MemoTests
 
     <Test>
     Public Sub SearchCountsAndStepsThroughMatchesAndKeepsTheKeyword()
-        StartWithMemos("予定", "abc x abc y abc")
+        StartWithMemos("予定", "abc x abc y abc (25)")
         Open("予定")
         Memo.cb_memo_keyword.Text = "abc"
         Memo.bt_mome_text_search.PerformClick()
@@ -125,6 +125,10 @@ Public Class MemoTests
         Memo.bt_previous_keyword.PerformClick()
         Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(6))
         Assert.That(Memo.cb_memo_keyword.Items, Does.Contain("abc"))
+        'キーワードは書かれた文字のまま探す
+        Memo.cb_memo_keyword.Text = "(25"
+        Memo.bt_mome_text_search.PerformClick()
+        Assert.That(Memo.lb_keyword_results.Text, [Is].EqualTo("（該当：1件）"))
     End Sub
 
     <Test>
