@@ -81,6 +81,7 @@ Public Class MemoTests
         ' Ctrl+Q で OK なら保存済みの本文に戻る
         Press(ChrW(17))
         Assert.That(Memo.tx_memo_area.Text, [Is].EqualTo("牛乳"))
+        Assert.That(Memo.lb_count.Text, [Is].EqualTo("2"))
         Assert.That(Memo.bt_cancel_memo.Enabled, [Is].False)
         Assert.That(Memo.lv_index.Enabled, [Is].True)
         Assert.That(Messages, [Is].EqualTo({"メモの変更内容を破棄して編集前に戻します。よろしいですか？", "メモの変更内容を破棄して編集前に戻します。よろしいですか？"}))
