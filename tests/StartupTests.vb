@@ -136,12 +136,16 @@ Public Class StartupTests
     Public Sub GivingUpAtTheLoginQuits()
         FirstStart("himitsu")
         CloseMain()
+        '起動時の更新の確認は、サイトの最新バージョンのファイルを data に取ってくる
+        Dim latest As String = Path.Combine("data", "cdn-01-latest-version.txt")
+        File.Delete(latest)
         OnDialog(Of caldelix.LoginForm1)(Sub(f) f.Cancel.PerformClick())
         Dim m = StartMain()
         Pump()
 
         Assert.That(m.IsDisposed OrElse Not m.Visible, [Is].True)
         Assert.That(m.user_pass, [Is].Null)
+        Assert.That(File.Exists(latest), [Is].False, "no update check after 終了")
     End Sub
 
 End Class
