@@ -2,10 +2,10 @@ Imports System.Xml
 
 Public Class FileMenuTests
 
-    ' 収入・支出・口座間移動 (二行) の入力を数日前の日付で
+    ' 収入・支出・口座間移動 (二行) の入力を数日前の日付で。CSV 出力は項目を引用符で囲まないので、備考の " はそのまま書かれる
     Private ReadOnly day As String = Today.AddDays(-2).ToString("yyyy/MM/dd")
     Private ReadOnly Entries As String() = {
-        day & " 12:00:00,01 食費,昼食,財布,-800,ランチ",
+        day & " 12:00:00,01 食費,昼食,財布,-800,""カフェ"" ラテ",
         day & " 0:00:00,02 給料,本給,銀行,200000,",
         day & " 9:30:00,99 口座間移動,銀行から財布へ,銀行,-5000,おろす",
         day & " 9:30:00,99 口座間移動,銀行から財布へ,財布,5000,おろす"}
@@ -60,6 +60,8 @@ Public Class FileMenuTests
         StartupTests.OnDialogLater(Of caldelix.csv_import)(Sub(f)
                                                                f.tx_file_path.Text = csv
                                                                f.bt_import.PerformClick()
+                                                               ' 取り込めなかったときダイアログは開いたまま残るので閉じる
+                                                               If f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.Cancel
                                                            End Sub)
         Main.CsvデータのインポートToolStripMenuItem.PerformClick()
     End Sub
@@ -128,7 +130,7 @@ Public Class FileMenuTests
         Assert.That(EntryRows(), [Is].EqualTo(exported))
         ' 入力タブの一覧に出る
         Dim shown = Main.InputControl.dgInputIndex.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(5).Value.ToString())
-        Assert.That(shown, Does.Contain("ランチ"))
+        Assert.That(shown, Does.Contain("""カフェ"" ラテ"))
     End Sub
 
     <Test>
