@@ -46,7 +46,7 @@ Public Class BudgetTests
         '翌年の1月1日0時: 月初めが1日なら今年の12月の列には入らない
         Entry(New Date(T.Year + 1, 1, 1), -400, "01 食費", "外食")
         Entry(New Date(T.Year + 1, 1, 1), 1000, "10 給料", "本給", "収入")
-        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),10000,'外食込み','01 食費','予算支出')")
+        Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),?,?,?,?)", 10000, "外食込み", "01 食費", "予算支出")
         StartupTests.FirstStart()
         OpenTab()
     End Sub

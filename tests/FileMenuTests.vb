@@ -16,16 +16,13 @@ Public Class FileMenuTests
     ''' </summary>
     Private Sub NewUserData()
         NewDataFolder()
-        For Each sql As String In {
-            "INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,'テスト',False,'',0,1,'')",
-            "INSERT INTO 口座(account_name,account_category,initial_money) VALUES('財布','現金',10000)",
-            "INSERT INTO 口座(account_name,account_category,initial_money) VALUES('銀行','普通預金',0)",
-            "INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('01 食費','支出')",
-            "INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('02 給料','収入')",
-            "INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('昼食','01 食費')",
-            "INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('本給','02 給料')"}
-            Main.cdc.exec_sql(sql)
-        Next
+        Main.cdc.exec_param_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,?,?,'',0,1,'')", "テスト", False)
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "財布", "現金", 10000)
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "銀行", "普通預金", 0)
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "01 食費", "支出")
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "02 給料", "収入")
+        Main.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", "昼食", "01 食費")
+        Main.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", "本給", "02 給料")
     End Sub
 
     Private Sub StartWithEntries()

@@ -20,11 +20,11 @@ Public Class HomeTests
         periodEnd = periodStart.AddMonths(1).AddDays(-1)
 
         Main.cdc.exec_param_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,?,?,'',0,?,'')", "テスト", False, startDay)
-        Main.cdc.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('財布','現金',10000)")
-        Main.cdc.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('銀行','銀行',100000)")
-        Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('給料','収入')")
-        Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('食費','支出')")
-        Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('日用品','支出')")
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "財布", "現金", 10000)
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "銀行", "銀行", 100000)
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "給料", "収入")
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "食費", "支出")
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "日用品", "支出")
     End Sub
 
     <TearDown>
@@ -43,7 +43,7 @@ Public Class HomeTests
         Transfer(T, 5000, "財布", "銀行")
         Entry(periodEnd, -3000, "銀行", "食費", "支出")
         Entry(periodEnd, 1000, "財布", "給料", "収入")
-        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),10000,'','食費','予算支出')")
+        Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),?,?,?,?)", 10000, "", "食費", "予算支出")
     End Sub
 
     <Test>
@@ -197,7 +197,7 @@ Public Class HomeTests
 
     <Test>
     Public Sub BackFromTheInputTab_ShowsTheNewEntry()
-        Main.cdc.exec_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('外食','食費')")
+        Main.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", "外食", "食費")
         StartHome()
         ClickTab("tab_input_MouseClick", Main.tab_input)
         Dim ic As InputControl = Main.InputControl
