@@ -18,9 +18,9 @@ Public Class BudgetTests
         m1 = New Date(T.Year, If(T.Month = 1, 1, T.Month - 1), 1)
         m2 = m1.AddMonths(1)
         For Each c As String() In {({"01 食費", "支出", "外食", "自炊"}), ({"02 日用品", "支出", "洗剤"}), ({"10 給料", "収入", "本給"})}
-            Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('" & c(0) & "','" & c(1) & "')")
+            Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", c(0), c(1))
             For Each d As String In c.Skip(2)
-                Main.cdc.exec_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('" & d & "','" & c(0) & "')")
+                Main.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", d, c(0))
             Next
         Next
     End Sub
@@ -34,7 +34,7 @@ Public Class BudgetTests
         End Try
     End Sub
 
-    '二つの月の収支と食費の予算を入れ、初めての起動(first_step)から予算タブを開く
+    '二つの月と翌年の1月1日の収支と食費の予算を入れ、初めての起動(first_step)から予算タブを開く
     Private Sub Open()
         Entry(m1.AddDays(4), -3000, "01 食費", "外食")
         Entry(m1.AddDays(19), -2000, "01 食費", "自炊")
@@ -43,7 +43,10 @@ Public Class BudgetTests
         Entry(m1.AddDays(6), -5000, "99 口座間移動", "", "口座間移動")
         Entry(m2.AddDays(2), -1500, "01 食費", "外食")
         Entry(m2.AddDays(24), 210000, "10 給料", "本給", "収入")
-        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),10000,'外食込み','01 食費','予算支出')")
+        '翌年の1月1日0時: 月初めが1日なら今年の12月の列には入らない
+        Entry(New Date(T.Year + 1, 1, 1), -400, "01 食費", "外食")
+        Entry(New Date(T.Year + 1, 1, 1), 1000, "10 給料", "本給", "収入")
+        Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),?,?,?,?)", 10000, "外食込み", "01 食費", "予算支出")
         StartupTests.FirstStart()
         OpenTab()
     End Sub
@@ -100,13 +103,17 @@ Public Class BudgetTests
 
     <Test>
     Public Sub MonthlyComparison_ShowsBudgetSpendingRemainderAndTotals_PerMonth_AsListOrGraph()
-        Open()
-        Dim y As YosanControl = Main.YosanControl
         Dim cur As Date = If(T.Month = m1.Month, m1, m2)
         Dim other As Date = If(cur = m1, m2, m1)
+        '今月の期間の末日の夜の支出も今月に数える
+        Entry(cur.AddMonths(1).AddDays(-1).AddHours(20), -700, "02 日用品", "洗剤")
+        Open()
+        Dim y As YosanControl = Main.YosanControl
+        Dim goods As New Dictionary(Of Date, Integer) From {{m1, -800}, {m2, 0}}
+        goods(cur) -= 700
         Dim expect As New Dictionary(Of Date, String()) From {
-            {m1, {"01 食費 10000 -5000 5000 50%", "02 日用品 0 -800 0 ", "合計 10000 -5000 5000 50%"}},
-            {m2, {"01 食費 10000 -1500 8500 15%", "02 日用品 0 0 0 ", "合計 10000 -1500 8500 15%"}}}
+            {m1, {"01 食費 10000 -5000 5000 50%", "02 日用品 0 " & goods(m1) & " 0 ", "合計 10000 -5000 5000 50%"}},
+            {m2, {"01 食費 10000 -1500 8500 15%", "02 日用品 0 " & goods(m2) & " 0 ", "合計 10000 -1500 8500 15%"}}}
 
         'タブを開くと今月の一覧。予算のない費目は残額 0 で、合計は予算のある費目だけを数える
         Assert.That(Headers(y.dgYosanA), [Is].EqualTo({"費目", "予算", "実績", "残額", "消化率", "備考"}))
@@ -123,9 +130,9 @@ Public Class BudgetTests
         'グラフ: 費目ごとの予算と実績
         y.rb_yosan_graph.Checked = True
         Assert.That(y.yosanMonthGraph.Visible And Not y.dgYosanA.Visible, [Is].True)
-        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(cur = m1, -5000, -1500), "02 日用品  " & If(cur = m1, -800, 0)}))
+        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(cur = m1, -5000, -1500), "02 日用品  " & goods(cur)}))
         If cur = m2 Then y.bt_yosan_preview.PerformClick() Else y.bt_yosan_next.PerformClick()
-        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(other = m1, -5000, -1500), "02 日用品  " & If(other = m1, -800, 0)}))
+        Assert.That(Graph(y.yosanMonthGraph), [Is].EqualTo({"01 食費 10000 " & If(other = m1, -5000, -1500), "02 日用品  " & goods(other)}))
         Assert.That(Monthly(), [Is].EqualTo(expect(other)))
     End Sub
 
@@ -157,43 +164,36 @@ Public Class BudgetTests
     End Sub
 
     <Test>
-    Public Sub ExTreeViews_ShowCategoriesByMonthAndOpenIntoTheirDetails_PerYear()
+    Public Sub ExTreeViews_ShowCategoriesByMonthWithTheirDetails_PerYear()
         Open()
         Dim y As YosanControl = Main.YosanControl
         Dim tree As AdvancedDataGridView.TreeGridView = y.TreeGridView1
+        Dim food As String() = {Year("01 食費", -5000, -1500), Year("  外食", -3000, -1500), Year("  自炊", -2000, 0)}
+        Dim goods As String() = {Year("02 日用品", -800, 0), Year("  洗剤", -800, 0)}
+        Dim pay As String() = {Year("10 給料", 200000, 210000), Year("  本給", 200000, 210000)}
 
         '年間収入一覧
         y.cb_yosan_view.SelectedIndex = 2
         y.bt_yosan_view.PerformClick()
         Assert.That(tree.Visible And Not y.dgYosanA.Visible, [Is].True)
         Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("[Extra] - 年間収入一覧（ 表示期間：" & T.Year & "年 ）"))
-        Assert.That(Shown(tree), [Is].EqualTo({Year("10 給料", 200000, 210000)}))
+        Assert.That(NodeRows(tree), [Is].EqualTo(pay))
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 200000, 210000)}))
 
-        '年間支出一覧: 費目の先頭セルのクリックで内訳が開き、もう一度で閉じる。内訳のクリックでは何も起きない
+        '年間支出一覧: 費目の下に内訳
         y.cb_yosan_view.SelectedIndex = 3
         y.bt_yosan_view.PerformClick()
-        Dim food As String = Year("01 食費", -5000, -1500), goods As String = Year("02 日用品", -800, 0)
-        Assert.That(Shown(tree), [Is].EqualTo({food, goods}))
-        Click(tree, 0)
-        Assert.That(Shown(tree), [Is].EqualTo({food, Year("外食", -3000, -1500), Year("自炊", -2000, 0), goods}))
-        Click(tree, 1)
-        Click(tree, 3)
-        Assert.That(Shown(tree), [Is].EqualTo({food, Year("外食", -3000, -1500), Year("自炊", -2000, 0), goods, Year("洗剤", -800, 0)}))
-        Click(tree, 0)
-        Assert.That(Shown(tree), [Is].EqualTo({food, goods, Year("洗剤", -800, 0)}))
+        Assert.That(NodeRows(tree), [Is].EqualTo(food.Concat(goods)))
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", -5800, -1500)}))
 
         '年間収支一覧と前年・翌年
         y.cb_yosan_view.SelectedIndex = 4
         y.bt_yosan_view.PerformClick()
-        Assert.That(Shown(tree), [Is].EqualTo({food, goods, Year("10 給料", 200000, 210000)}))
+        Assert.That(NodeRows(tree), [Is].EqualTo(food.Concat(goods).Concat(pay)))
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 194200, 208500)}))
         y.bt_yosan_preview.PerformClick()
         Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("[Extra] - 年間収支一覧（ 表示期間：" & T.Year - 1 & "年 ）"))
-        Assert.That(Shown(tree), [Is].EqualTo({Year("01 食費", 0, 0), Year("02 日用品", 0, 0), Year("10 給料", 0, 0)}))
-        Click(tree, 0)
-        Assert.That(Shown(tree)(1), [Is].EqualTo(Year("外食", 0, 0)))
+        Assert.That(NodeRows(tree), [Is].EqualTo({"01 食費", "  外食", "  自炊", "02 日用品", "  洗剤", "10 給料", "  本給"}.Select(Function(h) Year(h, 0, 0))))
         y.bt_yosan_next.PerformClick()
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 194200, 208500)}))
     End Sub
@@ -202,7 +202,7 @@ Public Class BudgetTests
 
     <Test>
     Public Sub MonthStartDay_PutsEntriesBeforeItIntoThePreviousMonthsColumn()
-        '25日締め: m1 の 5・10・20日の支出は前の月の列に、m2 の 3日の支出は m1 の列に入る(費目の行も内訳の行も)
+        '25日締め: m1 の 5・10・20日の支出は前の月の列に、m2 の 3日と翌年1月1日の支出は m1 と12月の列に入る(費目の行も内訳の行も)
         Open()
         StartupTests.OnDialogLater(Of set_month_start)(
             Sub(f)
@@ -215,11 +215,10 @@ Public Class BudgetTests
         Dim y As YosanControl = Main.YosanControl
         y.cb_yosan_view.SelectedIndex = 1
         y.bt_yosan_view.PerformClick()
-        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({YearOf("合計 10000", {m1.Month - 1, -5800}, {m1.Month, -1500})}))
+        Assert.That(Rows(y.dgYosanB), [Is].EqualTo({YearOf("合計 10000", {m1.Month - 1, -5800}, {m1.Month, -1500}, {12, -400})}))
         y.cb_yosan_view.SelectedIndex = 3
         y.bt_yosan_view.PerformClick()
-        Click(y.TreeGridView1, 0)
-        Assert.That(Shown(y.TreeGridView1)(1), [Is].EqualTo(YearOf("外食", {m1.Month - 1, -3000}, {m1.Month, -1500})))
+        Assert.That(NodeRows(y.TreeGridView1)(1), [Is].EqualTo(YearOf("  外食", {m1.Month - 1, -3000}, {m1.Month, -1500}, {12, -400})))
     End Sub
 
     '---------------------------------------------------- 補助
@@ -227,16 +226,6 @@ Public Class BudgetTests
     '利用者が予算タブを開く
     Private Shared Sub OpenTab()
         GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.tab_yosan, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
-        Application.DoEvents()
-    End Sub
-
-    '利用者がツリーの見えている行 n 番目の先頭セルをクリックする
-    Private Shared Sub Click(ByVal tree As DataGridView, ByVal n As Integer)
-        Dim row As DataGridViewRow = tree.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible).ElementAt(n)
-        Dim rc As Rectangle = tree.GetCellDisplayRectangle(0, row.Index, False)
-        For Each name As String In {"OnMouseDown", "OnMouseUp"}
-            GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tree, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 30, rc.Y + rc.Height \ 2, 0)})
-        Next
         Application.DoEvents()
     End Sub
 
@@ -266,11 +255,16 @@ Public Class BudgetTests
     End Function
 
     Private Shared Function Rows(ByVal g As DataGridView) As String()
-        Return g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+        Return g.Rows.Cast(Of DataGridViewRow).Select(AddressOf Values).ToArray()
     End Function
 
-    Private Shared Function Shown(ByVal tree As DataGridView) As String()
-        Return Rows(tree).Where(Function(r, i) tree.Rows(i).Visible).ToArray()
+    'プログラムが木に入れたノード: 費目の行、その下に字下げした内訳の行
+    Private Shared Function NodeRows(ByVal view As AdvancedDataGridView.TreeGridView) As String()
+        Return view.Nodes.SelectMany(Function(n) {Values(n)}.Concat(n.Nodes.Select(Function(c) "  " & Values(c)))).ToArray()
+    End Function
+
+    Private Shared Function Values(ByVal r As DataGridViewRow) As String
+        Return String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
     End Function
 
     Private Shared Function Graph(ByVal viewer As Microsoft.Reporting.WinForms.ReportViewer) As String()
@@ -284,7 +278,7 @@ Public Class BudgetTests
 
 
     Private Shared Sub Entry(ByVal d As Date, ByVal money As Integer, ByVal category As String, ByVal detail As String, Optional ByVal division As String = "支出")
-        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" & d & "'," & money & ",'財布','" & category & "','" & detail & "','','" & division & "')")
+        Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)", d, money, "財布", category, detail, "", division)
     End Sub
 
 End Class

@@ -2,10 +2,10 @@ Imports System.Xml
 
 Public Class FileMenuTests
 
-    ' 収入・支出・口座間移動 (二行) の入力を数日前の日付で
+    ' 収入・支出・口座間移動 (二行) の入力を数日前の日付で。CSV 出力は項目を引用符で囲まないので、備考の " はそのまま書かれる
     Private ReadOnly day As String = Today.AddDays(-2).ToString("yyyy/MM/dd")
     Private ReadOnly Entries As String() = {
-        day & " 12:00:00,01 食費,昼食,財布,-800,ランチ",
+        day & " 12:00:00,01 食費,昼食,財布,-800,""カフェ"" ラテ",
         day & " 0:00:00,02 給料,本給,銀行,200000,",
         day & " 9:30:00,99 口座間移動,銀行から財布へ,銀行,-5000,おろす",
         day & " 9:30:00,99 口座間移動,銀行から財布へ,財布,5000,おろす"}
@@ -16,24 +16,21 @@ Public Class FileMenuTests
     ''' </summary>
     Private Sub NewUserData()
         NewDataFolder()
-        For Each sql As String In {
-            "INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,'テスト',False,'',0,1,'')",
-            "INSERT INTO 口座(account_name,account_category,initial_money) VALUES('財布','現金',10000)",
-            "INSERT INTO 口座(account_name,account_category,initial_money) VALUES('銀行','普通預金',0)",
-            "INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('01 食費','支出')",
-            "INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('02 給料','収入')",
-            "INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('昼食','01 食費')",
-            "INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('本給','02 給料')"}
-            Main.cdc.exec_sql(sql)
-        Next
+        Main.cdc.exec_param_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,?,?,'',0,1,'')", "テスト", False)
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "財布", "現金", 10000)
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "銀行", "普通預金", 0)
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "01 食費", "支出")
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "02 給料", "収入")
+        Main.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", "昼食", "01 食費")
+        Main.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", "本給", "02 給料")
     End Sub
 
     Private Sub StartWithEntries()
         NewUserData()
         For i As Integer = 0 To Entries.Length - 1
             Dim f As String() = Entries(i).Split(","c)
-            Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" &
-                              f(0) & "'," & f(4) & ",'" & f(3) & "','" & f(1) & "','" & f(2) & "','" & f(5) & "','" & Divisions(i) & "')")
+            Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)",
+                                    CDate(f(0)), CDec(f(4)), f(3), f(1), f(2), f(5), Divisions(i))
         Next
         StartMain()
     End Sub
@@ -60,6 +57,8 @@ Public Class FileMenuTests
         StartupTests.OnDialogLater(Of caldelix.csv_import)(Sub(f)
                                                                f.tx_file_path.Text = csv
                                                                f.bt_import.PerformClick()
+                                                               ' 取り込めなかったときダイアログは開いたまま残るので閉じる
+                                                               If f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.Cancel
                                                            End Sub)
         Main.CsvデータのインポートToolStripMenuItem.PerformClick()
     End Sub
@@ -128,7 +127,7 @@ Public Class FileMenuTests
         Assert.That(EntryRows(), [Is].EqualTo(exported))
         ' 入力タブの一覧に出る
         Dim shown = Main.InputControl.dgInputIndex.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(5).Value.ToString())
-        Assert.That(shown, Does.Contain("ランチ"))
+        Assert.That(shown, Does.Contain("""カフェ"" ラテ"))
     End Sub
 
     <Test>

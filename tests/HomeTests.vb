@@ -20,11 +20,11 @@ Public Class HomeTests
         periodEnd = periodStart.AddMonths(1).AddDays(-1)
 
         Main.cdc.exec_param_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,?,?,'',0,?,'')", "テスト", False, startDay)
-        Main.cdc.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('財布','現金',10000)")
-        Main.cdc.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('銀行','銀行',100000)")
-        Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('給料','収入')")
-        Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('食費','支出')")
-        Main.cdc.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('日用品','支出')")
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "財布", "現金", 10000)
+        Main.cdc.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,?,?)", "銀行", "銀行", 100000)
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "給料", "収入")
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "食費", "支出")
+        Main.cdc.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", "日用品", "支出")
     End Sub
 
     <TearDown>
@@ -43,12 +43,14 @@ Public Class HomeTests
         Transfer(T, 5000, "財布", "銀行")
         Entry(periodEnd, -3000, "銀行", "食費", "支出")
         Entry(periodEnd, 1000, "財布", "給料", "収入")
-        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),10000,'','食費','予算支出')")
+        Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,comment_area,category_name,category_division) VALUES(now(),?,?,?,?)", 10000, "", "食費", "予算支出")
     End Sub
 
     <Test>
     Public Sub Dashboard_ShowsThisPeriodsFiguresAndRefreshes()
         SeedEntries()
+        '八か月より前の収入は総資産額推移の開始残高に入る
+        Entry(T.AddMonths(-9), 1000, "財布", "給料", "収入")
         StartHome()
         Dim h As HomeControl = Main.HomeControl
 
@@ -63,8 +65,8 @@ Public Class HomeTests
         Assert.That(h.lb_inout_future.Text, [Is].EqualTo("(246000 円)"))
         Assert.That(h.lb_yosan.Text, [Is].EqualTo("8,800 円"))
         Assert.That(h.lb_yosan_future.Text, [Is].EqualTo("(5800 円)"))
-        Assert.That(h.lb_total.Text, [Is].EqualTo("558,000 円"))
-        Assert.That(h.lb_total_future.Text, [Is].EqualTo("(556,000 円)"))
+        Assert.That(h.lb_total.Text, [Is].EqualTo("559,000 円"))
+        Assert.That(h.lb_total_future.Text, [Is].EqualTo("(557,000 円)"))
 
         '今期の収支一覧: 新しい順、期末の予定は無効色、口座間移動は移動の色
         Assert.That(h.dg_inout.Rows.Count, [Is].EqualTo(7))
@@ -75,11 +77,11 @@ Public Class HomeTests
         Assert.That(move_row.Cells(4).Style.ForeColor, [Is].EqualTo(Main.ccd.table_text_move))
 
         '口座ごとの今日の残高と月末の残高
-        Assert.That(AccountRows(), [Is].EqualTo({"財布 33000 34000", "銀行 525000 522000"}))
+        Assert.That(AccountRows(), [Is].EqualTo({"財布 34000 35000", "銀行 525000 522000"}))
 
-        '総資産額推移は前の期間の月から今日の総資産額まで、棒グラフは今期の支出・収入の費目
-        Assert.That(Main.line_graph_list.First().total, [Is].EqualTo(310000))
-        Assert.That(Main.line_graph_list.Last().total, [Is].EqualTo(558000))
+        '総資産額推移は前の期間の月(開始残高を含む)から今日の総資産額まで、棒グラフは今期の支出・収入の費目
+        Assert.That(Main.line_graph_list.First().total, [Is].EqualTo(311000))
+        Assert.That(Main.line_graph_list.Last().total, [Is].EqualTo(559000))
         Assert.That(h.line_graph.Image, [Is].Not.Null)
         Assert.That(BarItems(), [Is].EqualTo({"食費 1200", "日用品 800", "給料 250000"}))
         Assert.That(h.bar_graph.Image, [Is].Not.Null)
@@ -195,7 +197,7 @@ Public Class HomeTests
 
     <Test>
     Public Sub BackFromTheInputTab_ShowsTheNewEntry()
-        Main.cdc.exec_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('外食','食費')")
+        Main.cdc.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", "外食", "食費")
         StartHome()
         ClickTab("tab_input_MouseClick", Main.tab_input)
         Dim ic As InputControl = Main.InputControl
@@ -224,7 +226,7 @@ Public Class HomeTests
 
     '入力タブと同じ形の INSERT
     Private Shared Sub Entry(ByVal d As Date, ByVal money As Integer, ByVal account As String, ByVal category As String, ByVal division As String, Optional ByVal detail As String = "")
-        Main.cdc.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" & d & "'," & money & ",'" & account & "','" & category & "','" & detail & "','','" & division & "')")
+        Main.cdc.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)", d, money, account, category, detail, "", division)
     End Sub
 
     Private Shared Sub Transfer(ByVal d As Date, ByVal money As Integer, ByVal from_account As String, ByVal to_account As String)

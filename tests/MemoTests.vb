@@ -81,6 +81,7 @@ Public Class MemoTests
         ' Ctrl+Q で OK なら保存済みの本文に戻る
         Press(ChrW(17))
         Assert.That(Memo.tx_memo_area.Text, [Is].EqualTo("牛乳"))
+        Assert.That(Memo.lb_count.Text, [Is].EqualTo("2"))
         Assert.That(Memo.bt_cancel_memo.Enabled, [Is].False)
         Assert.That(Memo.lv_index.Enabled, [Is].True)
         Assert.That(Messages, [Is].EqualTo({"メモの変更内容を破棄して編集前に戻します。よろしいですか？", "メモの変更内容を破棄して編集前に戻します。よろしいですか？"}))
@@ -112,7 +113,7 @@ Public Class MemoTests
 
     <Test>
     Public Sub SearchCountsAndStepsThroughMatchesAndKeepsTheKeyword()
-        StartWithMemos("予定", "abc x abc y abc")
+        StartWithMemos("予定", "abc x abc y abc (25)")
         Open("予定")
         Memo.cb_memo_keyword.Text = "abc"
         Memo.bt_mome_text_search.PerformClick()
@@ -125,6 +126,10 @@ Public Class MemoTests
         Memo.bt_previous_keyword.PerformClick()
         Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(6))
         Assert.That(Memo.cb_memo_keyword.Items, Does.Contain("abc"))
+        'キーワードは書かれた文字のまま探す
+        Memo.cb_memo_keyword.Text = "(25"
+        Memo.bt_mome_text_search.PerformClick()
+        Assert.That(Memo.lb_keyword_results.Text, [Is].EqualTo("（該当：1件）"))
     End Sub
 
     <Test>

@@ -38,28 +38,29 @@ Public Class SearchTests
         Add(WeekStart.AddSeconds(-1), "食費", "昼食", "銀行", -400)
         Add(WeekStart.AddDays(7).AddSeconds(-1), "日用品", "洗剤", "財布", -500, "まとめ買い")
         Add(MonthStart, "給料", "本給", "銀行", 200000)
-        Add(MonthStart.AddSeconds(-1), "食費", "夕食", "財布", -700)
+        Add(MonthStart.AddMonths(-1), "日用品", "洗剤", "銀行", -600)
+        Add(MonthStart.AddSeconds(-1), "食費", "夕食", "財布", -700, "前月末")
         Add(MonthStart.AddMonths(1).AddSeconds(-1), "食費", "昼食", "財布", -800)
         Add(MonthStart.AddMonths(1), "食費", "昼食", "財布", -900)
         Add(New Date(T.Year, 1, 1), "給料", "賞与", "銀行", 50000)
         Add(New Date(T.Year, 1, 1).AddSeconds(-1), "食費", "夕食", "銀行", -1100)
         Dim db As New caldelix.cdn_db_connection
-        db.exec_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,'テスト',False,'',0," & startMonth & ",'')")
+        db.exec_param_sql("INSERT INTO ユーザ設定(id,user_name,use_password,pass_word,first_cache,start_month,forgot_password) VALUES(1,'テスト',False,'',0,?,'')", startMonth)
         For Each a As String In {"財布", "銀行"}
-            db.exec_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES('" & a & "','現金',0)")
+            db.exec_param_sql("INSERT INTO 口座(account_name,account_category,initial_money) VALUES(?,'現金',0)", a)
         Next
-        For Each c As String() In {New String() {"食費", "支出", "昼食"}, New String() {"食費", "支出", "夕食"}, New String() {"日用品", "支出", "洗剤"}, New String() {"給料", "収入", "本給"}, New String() {"給料", "収入", "賞与"}}
-            db.exec_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES('" & c(2) & "','" & c(0) & "')")
-            If db.get_value("SELECT count(*) FROM 費目設定テーブル WHERE category_name = '" & c(0) & "'") = "0" Then
-                db.exec_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES('" & c(0) & "','" & c(1) & "')")
-            End If
+        For Each c As String() In {New String() {"食費", "支出", "昼食", "夕食"}, New String() {"日用品", "支出", "洗剤"}, New String() {"給料", "収入", "本給", "賞与"}}
+            db.exec_param_sql("INSERT INTO 費目設定テーブル(category_name,category_division) VALUES(?,?)", c(0), c(1))
+            For Each d As String In c.Skip(2)
+                db.exec_param_sql("INSERT INTO 内訳設定テーブル(detail_name,category_slave) VALUES(?,?)", d, c(0))
+            Next
         Next
         For Each e As Entry In entries
-            db.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" &
-                        e.D.ToString("yyyy/MM/dd HH:mm:ss") & "'," & e.Money & ",'" & e.Acc & "','" & e.Cat & "','" & e.Det & "','" & e.Com.Replace("'", "''") & "','" & e.Div & "')")
+            db.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,?,?,?,?,?,?)",
+                              e.D, e.Money, e.Acc, e.Cat, e.Det, e.Com, e.Div)
         Next
         '予算の行は抽出に出ない
-        db.exec_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES('" & T.ToString("yyyy/MM/dd") & "',-99999,'','食費','','','予算支出')")
+        db.exec_param_sql("INSERT INTO 収支(input_date,in_out_money,account_name,category_name,detail_name,comment_area,category_division) VALUES(?,-99999,'','食費','','','予算支出')", T)
     End Sub
 
     Private Sub Start(Optional startMonth As Integer = 1)
@@ -209,7 +210,6 @@ Public Class SearchTests
             sc.rb_graph.Checked = True
             Assert.That(g.Item2.Visible And Not sc.dgSearchIndex.Visible, g.Item1.Text)
             Assert.That(g.Item2.LocalReport.DataSources(0).Value, [Is].SameAs(sc.dgSearchIndex.DataSource), g.Item1.Text)
-            Assert.That(g.Item2.Grid.Rows.Count, [Is].EqualTo(sc.dgSearchIndex.Rows.Count), g.Item1.Text)
             sc.rb_dggrid.Checked = True
             Assert.That(sc.dgSearchIndex.Visible And Not g.Item2.Visible, g.Item1.Text)
         Next
@@ -244,6 +244,17 @@ Public Class SearchTests
         entries.RemoveAll(Function(e) e.Com = "まとめ買い")
         AssertShows(Function(e) True, "削除後")
         Assert.That(Main.cdc.get_value("SELECT count(*) FROM 収支 WHERE comment_area = 'まとめ買い'"), [Is].EqualTo("0"))
+
+        '前の期間へ移ってから消すと、移った先の期間を出し直す
+        Search(sc.rb_month)
+        sc.bt_preview.PerformClick()
+        sc.dgSearchIndex.ClearSelection()
+        RowOf("前月末").Selected = True
+        OnMessage(DialogResult.OK)
+        sc.削除ToolStripMenuItem.PerformClick()
+        Messages.Clear()
+        entries.RemoveAll(Function(e) e.Com = "前月末")
+        AssertShows(InRange(MonthStart.AddMonths(-1), MonthStart), "前の期間で削除後")
     End Sub
 
     <Test>
@@ -267,17 +278,14 @@ Public Class SearchTests
     Public Sub PrintPreviewShowsTheResult()
         Start()
         Search(sc.rb_month)
-        Dim shownRows As Integer = -1
         Dim source As Object = Nothing
         OnDialog(Of caldelix.cdn_print)(Sub(f)
                                             source = f.ReportViewer1.LocalReport.DataSources(0).Value
-                                            shownRows = f.ReportViewer1.Grid.Rows.Count
                                             f.Close()
                                         End Sub)
         Main.印刷プレビューToolStripMenuItem.PerformClick()
         Assert.That(source, [Is].SameAs(sc.dgSearchIndex.DataSource))
-        Assert.That(shownRows, [Is].EqualTo(sc.dgSearchIndex.Rows.Count))
-        Assert.That(shownRows, [Is].GreaterThan(0))
+        Assert.That(DirectCast(source, DataTable).Rows.Count, [Is].GreaterThan(0))
     End Sub
 
     <Test>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Start-up and closing (issue 4): the first start through first_step, the password login through
+''' Start-up and closing: the first start through first_step, the password login through
 ''' LoginForm1, and the window size, position and colours kept through cdn_setting.ini.
 ''' </summary>
 <TestFixture>
@@ -38,7 +38,7 @@ Public Class StartupTests
     ''' would wait there for an answer.
     ''' </summary>
     Friend Shared Sub OnDialogLater(Of T As Form)(ByVal act As Action(Of T))
-        OnDialog(Of T)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub() act(f))))
+        OnDialog(Of T)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub() Answer(f, Sub(d) act(DirectCast(d, T))))))
     End Sub
 
     ''' <summary>The first row of the query, its fields joined with commas (read through the program's own connection class).</summary>
@@ -136,12 +136,16 @@ Public Class StartupTests
     Public Sub GivingUpAtTheLoginQuits()
         FirstStart("himitsu")
         CloseMain()
+        '起動時の更新の確認は、サイトの最新バージョンのファイルを data に取ってくる
+        Dim latest As String = Path.Combine("data", "cdn-01-latest-version.txt")
+        File.Delete(latest)
         OnDialog(Of caldelix.LoginForm1)(Sub(f) f.Cancel.PerformClick())
         Dim m = StartMain()
         Pump()
 
         Assert.That(m.IsDisposed OrElse Not m.Visible, [Is].True)
         Assert.That(m.user_pass, [Is].Null)
+        Assert.That(File.Exists(latest), [Is].False, "no update check after 終了")
     End Sub
 
 End Class

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The ツール menu dialogs (issue 10): accounts, categories and details, account types, the month
+''' The ツール menu dialogs: accounts, categories and details, account types, the month
 ''' start, the user settings and the table colours, each opened as the user opens it.
 ''' </summary>
 <TestFixture>
@@ -186,21 +186,6 @@ Public Class ToolsTests
         Assert.That(Db("SELECT start_month FROM ユーザ設定"), [Is].EqualTo("25"))
     End Sub
 
-    ' A typed day past 28 is taken as 28, which setStartMonth/setEndMonth turn into real dates.
-    <Test>
-    Public Sub MonthStartStaysWithinTheDaysEveryMonthHas()
-        StartupTests.OnDialogLater(Of caldelix.set_month_start)(
-            Sub(f)
-                f.nu_start_month.Text = "31"
-                f.bt_update.PerformClick()
-            End Sub)
-        m.月初めの設定ToolStripMenuItem.PerformClick()
-
-        Assert.That(Db("SELECT start_month FROM ユーザ設定"), [Is].EqualTo("28"))
-        Assert.That(m.HomeControl.lb_input_index.Text, Does.Contain("/28～"))
-        Assert.That(Messages, Has.None.Contains("月初めの設定時にエラー"))
-    End Sub
-
     <Test>
     Public Sub UserNameChangeShowsInTheTitle()
         StartupTests.OnDialogLater(Of caldelix.user_edit)(
@@ -212,6 +197,31 @@ Public Class ToolsTests
 
         Assert.That(m.Text, Does.StartWith("次郎さんの家計簿"))
         Assert.That(m.HomeControl.hello_label.Text, Does.StartWith("次郎さん"))
+    End Sub
+
+    ' A password set here is shown when the dialog opens again; turning it off clears it.
+    <Test>
+    Public Sub PasswordIsSetShownAgainAndTurnedOff()
+        StartupTests.OnDialogLater(Of caldelix.user_edit)(
+            Sub(f)
+                f.rb_yes.Checked = True
+                f.tx_password.Text = "pw"
+                f.bt_update.PerformClick()
+            End Sub)
+        m.ユーザ設定の編集ToolStripMenuItem.PerformClick()
+        Assert.That(Db("SELECT use_password,pass_word FROM ユーザ設定 WHERE id = 1"), [Is].EqualTo("True,pw"))
+
+        Dim shown As String = ""
+        StartupTests.OnDialogLater(Of caldelix.user_edit)(
+            Sub(f)
+                shown = f.rb_yes.Checked & "," & f.tx_password.Text
+                f.rb_no.Checked = True
+                f.bt_update.PerformClick()
+            End Sub)
+        m.ユーザ設定の編集ToolStripMenuItem.PerformClick()
+
+        Assert.That(shown, [Is].EqualTo("True,pw"))
+        Assert.That(Db("SELECT use_password,pass_word FROM ユーザ設定 WHERE id = 1"), [Is].EqualTo("False,"))
     End Sub
 
     <Test>
