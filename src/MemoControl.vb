@@ -293,9 +293,9 @@ Public Class MemoControl
 
     'previous
     Private Sub bt_previous_keyword_Click(sender As Object, e As EventArgs) Handles bt_previous_keyword.Click
-        ' Searches backward up to just before startposision, without MatchCase, so this direction
-        ' ignores case.
-        Dim pos As Integer = tx_memo_area.Find(cb_memo_keyword.Text, 0, startposision - 1, RichTextBoxFinds.Reverse)
+        ' Searches backward up to just before startposision, with MatchCase like the search button
+        ' and ▼.
+        Dim pos As Integer = tx_memo_area.Find(cb_memo_keyword.Text, 0, startposision - 1, RichTextBoxFinds.Reverse Or RichTextBoxFinds.MatchCase)
         previousPosition = startposision
         'キーワードを発見した場合
         If pos >= 0 Then

@@ -79,7 +79,7 @@ Public Class cdn_set_tab
         Dim total_start_money As Integer = 0
 
         '開始残高設定
-        sqlStr = "select IIf(IsNull(sum(in_out_money)),0,sum(in_out_money)) from 収支 where input_date < DateAdd('m',-8,Date())"
+        sqlStr = "select IIf(IsNull(sum(in_out_money)),0,sum(in_out_money)) from 収支 where input_date < DateAdd('m',-8,Date()) and account_name <> ''"
 
         ' IIf(IsNull(...)) turns the sum into 0 when no rows match, so get_value never gets a
         ' null.

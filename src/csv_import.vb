@@ -45,7 +45,7 @@ Public Class csv_import
                             category_div = c.category_division
                         End If
                     Next
-                    rows.Add(New Object() {d, money, fields(3), fields(1), fields(2), fields(5), category_div})
+                    rows.Add(New Object() {d, money, fields(3), fields(1), fields(2), String.Join(",", fields, 5, fields.Length - 5), category_div})
                 End While
             End Using
 

@@ -114,6 +114,8 @@ Public Class FileMenuTests
     <Test>
     Public Sub ExportedCsvImportedIntoFreshDataRecreatesTheEntries()
         StartWithEntries()
+        ' 備考のカンマは区切りのまま出力されるが、取り込みで備考に戻る
+        Main.cdc.exec_param_sql("UPDATE 収支 SET comment_area = ? WHERE category_division = ?", "ケーキ,コーヒー", "収入")
         Dim exported As List(Of String) = EntryRows()
         Dim csv As String = TempFile("account.csv")
         AnswerSaveDialog(csv)

@@ -51,6 +51,8 @@ Public Class HomeTests
         SeedEntries()
         '八か月より前の収入は総資産額推移の開始残高に入る
         Entry(T.AddMonths(-9), 1000, "財布", "給料", "収入")
+        '九か月前に設定したままの予算は、開始残高にも入らない
+        Main.cdc.exec_param_sql("UPDATE 収支 SET input_date = ? WHERE category_division = ?", T.AddMonths(-9), "予算支出")
         StartHome()
         Dim h As HomeControl = Main.HomeControl
 

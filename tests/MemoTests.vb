@@ -113,18 +113,21 @@ Public Class MemoTests
 
     <Test>
     Public Sub SearchCountsAndStepsThroughMatchesAndKeepsTheKeyword()
-        StartWithMemos("予定", "abc x abc y abc (25)")
+        StartWithMemos("予定", "abc x ABC abc y abc (25)")
         Open("予定")
         Memo.cb_memo_keyword.Text = "abc"
         Memo.bt_mome_text_search.PerformClick()
         Assert.That(Memo.lb_keyword_results.Text, [Is].EqualTo("（該当：3件）"))
         Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(0))
         Memo.bt_next_keyword.PerformClick()
-        Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(6))
+        Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(10))
         Memo.bt_next_keyword.PerformClick()
-        Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(12))
+        Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(16))
         Memo.bt_previous_keyword.PerformClick()
-        Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(6))
+        Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(10))
+        '▲も大文字・小文字を区別する
+        Memo.bt_previous_keyword.PerformClick()
+        Assert.That(Memo.tx_memo_area.SelectionStart, [Is].EqualTo(0))
         Assert.That(Memo.cb_memo_keyword.Items, Does.Contain("abc"))
         'キーワードは書かれた文字のまま探す
         Memo.cb_memo_keyword.Text = "(25"
