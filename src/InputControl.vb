@@ -234,13 +234,17 @@ Public Class InputControl
     ''' <summary>
     ''' "+" keeps a running sum in onetimeDentakuPlace and shows it at once. When a result is on
     ''' display, the sum restarts from 0 and then adds the displayed result, so that result carries
-    ''' on as the first term.
+    ''' on as the first term. A pending "*" is carried out first.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_plus.Click
         If isViewResult = True Then
             onetimeDentakuPlace = 0
         End If
-        onetimeDentakuPlace = onetimeDentakuPlace + Convert.ToDecimal(money_field.Text)
+        If isMultiPlus = "multi" And isViewResult = False Then
+            onetimeDentakuPlace = onetimeDentakuPlace * Convert.ToDecimal(money_field.Text)
+        Else
+            onetimeDentakuPlace = onetimeDentakuPlace + Convert.ToDecimal(money_field.Text)
+        End If
         money_field.Text = onetimeDentakuPlace.ToString
         useOptionDentaku = True
         isMultiPlus = "plus"
@@ -655,11 +659,10 @@ Public Class InputControl
                 mainForm.updatedTrueFalse = False
 
                 mainForm.progressBar.PerformStep()
-
-                mainForm.progressBar.Visible = False
-                mainForm.status_bar.Text = "完了"
-                mainForm.Timer1.Enabled = True
             End If
+            mainForm.progressBar.Visible = False
+            mainForm.status_bar.Text = "完了"
+            mainForm.Timer1.Enabled = True
 
         Catch ex As Exception
             MsgBox("レコード削除時にエラーが発生しました" & vbCrLf & _
@@ -694,6 +697,7 @@ Public Class InputControl
                 form.inputOrSearch = 1
 
                 form.ShowDialog()
+                form.Dispose()
 
                 mainForm.progressBar.PerformStep()
 
@@ -708,6 +712,7 @@ Public Class InputControl
                 Next
 
                 form.ShowDialog()
+                form.Dispose()
             End If
 
             refresh_input_grid()

@@ -125,8 +125,9 @@ Public Class MemoControl
     Private Sub tx_memo_area_TextChanged_1(sender As Object, e As EventArgs) Handles tx_memo_area.TextChanged
         Try
             ' Edit mode starts only when the text really differs from the saved copy. Locking the
-            ' list stops another file from being loaded over unsaved text.
-            If memo_onetime_txt <> tx_memo_area.Text Then
+            ' list stops another file from being loaded over unsaved text. Line breaks are compared
+            ' without CR, since the box may give a file's CRLF back as LF.
+            If Replace(memo_onetime_txt, vbCr, "") <> Replace(tx_memo_area.Text, vbCr, "") Then
                 bt_save_memo.Enabled = True
                 bt_cancel_memo.Enabled = True
                 My.Forms.mainForm.status_bar.Text = "編集中"
@@ -452,7 +453,7 @@ Public Class MemoControl
 
     'ファイル名変更（右クリックメニューから）
     Private Sub 名前の変更ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 名前の変更ToolStripMenuItem.Click
-        lv_index.SelectedItems(0).BeginEdit()
+        If lv_index.SelectedItems.Count > 0 Then lv_index.SelectedItems(0).BeginEdit()
     End Sub
 
     'ファイル削除（右クリックメニューから）

@@ -300,8 +300,10 @@ Public Class SearchControl
         rb_cat.Enabled = True
         rb_det.Enabled = True
         rb_acc.Enabled = True
-        ' Grouping defaults to 費目 whenever rb_group's state changes.
+        ' Grouping defaults to 費目 when rb_group is checked. When it is unchecked the grouping
+        ' choice is cleared, as turning the option off does, so keyword searches group nothing.
         rb_cat.Checked = True
+        If rb_group.Checked = False Then rb_cat.Checked = False
         rb_date_group.Enabled = True
         rb_month_group.Enabled = True
         rb_year_group.Enabled = True
@@ -539,6 +541,7 @@ Public Class SearchControl
                 Dim cat As String = dgSearchIndex.SelectedRows(0).Cells(3).Value.ToString
                 inputedUpdateForm.recordIds(0) = Convert.ToInt32(rc_str)
                 inputedUpdateForm.ShowDialog()
+                inputedUpdateForm.Dispose()
             Else
                 Dim inputedUpdateForm As inputedUpdate = New inputedUpdate(dgSearchIndex.SelectedRows.Count)
                 inputedUpdateForm.inputOrSearch = 2
@@ -549,6 +552,7 @@ Public Class SearchControl
                 Next
 
                 inputedUpdateForm.ShowDialog()
+                inputedUpdateForm.Dispose()
             End If
 
             ' Re-queries only when mainForm.updatedTrueFalse is True after the dialog closes.

@@ -86,11 +86,14 @@ Public Class user_edit
         'データベースにアクセス
         mainForm.cdc.cn.Open()
 
-        'クエリの実行
-        d.ExecuteNonQuery()
-
-        'データベースへアクセスを終了
-        mainForm.cdc.cn.Close()
+        Try
+            'クエリの実行
+            d.ExecuteNonQuery()
+        Finally
+            'データベースへアクセスを終了
+            mainForm.cdc.cn.Close()
+            d.Dispose()
+        End Try
 
         MsgBox("ユーザ情報を変更しました")
         Me.Close()

@@ -65,7 +65,7 @@ Partial Public Class YosanControl
                 " where category_name <> '99 口座間移動' " &
                 " and category_division <> '予算支出' and input_date >= #" & thisMonthYosan & "#" &
                 " AND input_date < #" & thisMonthEnd & "# GROUP BY category_name ) as ctable" &
-                " on btable.category_name = ctable.category_name"
+                " on atable.category_name = ctable.category_name"
                 mainForm.dc.setDatagrid(sqlStr, dgYosanB)
                 mainForm.dc.dg_design_yosan_a()
                 ' Remove(11, 7) strips the time from DateTime.ToString(). This only works when the
@@ -120,7 +120,7 @@ Partial Public Class YosanControl
                 " where category_name <> '99 口座間移動' " &
                 " and category_division <> '予算支出' and input_date >= #" & thisMonthYosan & "#" &
                 " AND input_date < #" & thisMonthEnd & "# GROUP BY category_name ) as ctable" &
-                " on btable.category_name = ctable.category_name"
+                " on atable.category_name = ctable.category_name"
                 mainForm.dc.setDatagrid(sqlStr, dgYosanB)
                 mainForm.dc.dg_design_yosan_a()
                 lb_yosan_index.Text = "予算と実績一覧（ 表示期間：" & thisMonthYosan.Remove(11, 7) & "～" & Convert.ToDateTime(thisMonthEnd).AddDays(-1).ToString.Remove(11, 7) & " ）"
@@ -145,10 +145,11 @@ Partial Public Class YosanControl
                     End If
                 End If
             End If
-            ' In list mode only dgYosanA is shown, whatever the selection.
+            ' In list mode dgYosanA is shown, except for the [Ex] views (2 and above), which show the
+            ' tree grid.
             yosanYearGraph.Visible = False
             yosanMonthGraph.Visible = False
-            dgYosanA.Visible = True
+            dgYosanA.Visible = cb_yosan_view.SelectedIndex < 2
         End If
 
         '最後のプログレスバーの処理

@@ -468,11 +468,9 @@ Partial Public Class YosanControl
                 "on atable.category_name = ctable.category_name order by atable.category_name asc"
         mainForm.dc.setDatagrid(sqlStr, dgYosanA)
 
-        ' The total row joins ctable on btable, not atable, so the actual-spending total counts
-        ' only categories that have a 予算支出 row. Spending in a category with no budget row shows on
-        ' that category's own row in dgYosanA but is left out of this total. The remaining column
-        ' follows the same rule as the detail grid: budget plus actual per budget row, and 0 where
-        ' the budget is 0.
+        ' The total row joins ctable on atable, as the detail grid does, so the actual-spending
+        ' total also counts categories with no 予算支出 row. The remaining column follows the same
+        ' rule as the detail grid: budget plus actual per budget row, and 0 where the budget is 0.
         sqlStr = "select '合計'," + _
                 "sum(IIF(isnull(in_out_money),'0',in_out_money))," + _
                 "IIF(isnull(sum(ctable.in_out_moneys)),0,sum(ctable.in_out_moneys))," + _
@@ -488,7 +486,7 @@ Partial Public Class YosanControl
                 " and category_division <> '予算支出' " + _
                 "and input_date >= #" + mainForm.monthStartDay + "# AND input_date <= #" + mainForm.monthEndDay + " 23:59:59#" + _
                 " GROUP BY category_name ) as ctable " + _
-                "on btable.category_name = ctable.category_name"
+                "on atable.category_name = ctable.category_name"
 
         mainForm.dc.setDatagrid(sqlStr, dgYosanB)
 

@@ -95,7 +95,7 @@ Partial Public Class YosanControl
             & "on atable.category_name = a10table.category_name) left join " _
             & "(SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & dateStr11 & "# AND input_date < #" & dateStr12 & "# GROUP By category_name) as a11table " _
             & "on atable.category_name = a11table.category_name) left join " _
-            & "(SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & dateStr12 & "# AND input_date <= #" & dateStr13 & "# GROUP By category_name) as a12table " _
+            & "(SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name <> '99 口座間移動' and category_division <> '予算支出' and input_date >= #" & dateStr12 & "# AND input_date < #" & dateStr13 & "# GROUP By category_name) as a12table " _
             & "on atable.category_name = a12table.category_name)"
 
         'DataSetオブジェクトの作成

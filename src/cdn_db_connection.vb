@@ -28,9 +28,12 @@ Public Class cdn_db_connection
         cm.CommandText = sqlStr
 
         cn.Open()
-        cm.ExecuteNonQuery()
-        cn.Close()
-        cm.Dispose()
+        Try
+            cm.ExecuteNonQuery()
+        Finally
+            cn.Close()
+            cm.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -44,12 +47,15 @@ Public Class cdn_db_connection
         cm.CommandText = sqlStr
 
         cn.Open()
-        Dim o As Object = cm.ExecuteScalar()
-        If Not o Is Nothing Then
-            result = o.ToString()
-        End If
-        cn.Close()
-        cm.Dispose()
+        Try
+            Dim o As Object = cm.ExecuteScalar()
+            If Not o Is Nothing Then
+                result = o.ToString()
+            End If
+        Finally
+            cn.Close()
+            cm.Dispose()
+        End Try
         Return result
     End Function
 
@@ -64,9 +70,12 @@ Public Class cdn_db_connection
         Next
 
         cn.Open()
-        cm.ExecuteNonQuery()
-        cn.Close()
-        cm.Dispose()
+        Try
+            cm.ExecuteNonQuery()
+        Finally
+            cn.Close()
+            cm.Dispose()
+        End Try
     End Sub
 
     ''' <summary>

@@ -106,7 +106,14 @@ Public Class cdn_draw_bar_graph
             Dim p2 As New Pen(mainForm.ccd.table_text_disable, 1)
             g.DrawLine(p2, x_2, 20, x_2, mainForm.HomeControl.bar_graph.Height - 20)
 
+            ' The drawing objects and the bitmap shown before are released once the new one is shown.
+            Dim old_image As Image = mainForm.HomeControl.bar_graph.Image
             mainForm.HomeControl.bar_graph.Image = canvas
+            If old_image IsNot Nothing Then old_image.Dispose()
+            f.Dispose()
+            sb.Dispose()
+            p.Dispose()
+            p2.Dispose()
             g.Dispose()
         End If
     End Sub
@@ -122,7 +129,7 @@ Public Class cdn_draw_bar_graph
         If max_val = before_val Then
             Return result
         End If
-        result = ((target_val - before_val) * 100) / (max_val - before_val)
+        result = ((CLng(target_val) - before_val) * 100) / (max_val - before_val)
         Return result
     End Function
 

@@ -104,6 +104,7 @@ Public Class cdn_draw_line_graph
 
                 g.DrawString(list(i).total, f, sb, list(i).pos_x + 10, y)
                 g.DrawString(list(i).date_str, f, sb, list(i).pos_x - date_label_margin, mainForm.HomeControl.line_graph.Height - 15)
+                sb.Dispose()
 
             Next
             g.DrawLine(Pens.Gray, 20, mainForm.HomeControl.line_graph.Height - 20, mainForm.HomeControl.line_graph.Width - 20, mainForm.HomeControl.line_graph.Height - 20)
@@ -114,14 +115,20 @@ Public Class cdn_draw_line_graph
             If arr_max <> arr_min Then g.DrawString(arr_max, f, Brushes.Gray, 5, 20)
             g.DrawString(arr_min, f, Brushes.Gray, 5, mainForm.HomeControl.line_graph.Height - 50)
 
+            ' The drawing objects and the bitmap shown before are released once the new one is shown.
+            Dim old_image As Image = mainForm.HomeControl.line_graph.Image
             mainForm.HomeControl.line_graph.Image = canvas
+            If old_image IsNot Nothing Then old_image.Dispose()
+            f.Dispose()
+            line_point.Dispose()
+            line_line.Dispose()
             g.Dispose()
         End If
     End Sub
 
     ''' <summary>
-    ''' Same 0–100 mapping as the bar graph. An empty range returns 0. Differences above about
-    ''' 21,474,836 overflow the Integer multiply by 100.
+    ''' Same 0–100 mapping as the bar graph. An empty range returns 0. The multiply by 100 is done
+    ''' in Long, so large totals don't overflow.
     ''' </summary>
     Private Function get_relative_val(ByVal target_val As Integer, ByVal b_val As Integer, ByVal m_val As Integer) As Integer
         Dim result As Integer = 0
@@ -130,19 +137,18 @@ Public Class cdn_draw_line_graph
         If max_val = before_val Then
             Return result
         End If
-        result = ((target_val - before_val) * 100) / (max_val - before_val)
+        result = ((CLng(target_val) - before_val) * 100) / (max_val - before_val)
         Return result
     End Function
 
     ''' <summary>
-    ''' Returns 0 for an empty list. While the running value is 0 it is overwritten by the current
-    ''' total.
+    ''' Returns 0 for an empty list. The first total starts the running value.
     ''' </summary>
     Private Function get_arr_max(ByVal arr As List(Of line_p)) As Integer
         Dim max As Integer = 0
 
         For i As Integer = 0 To arr.Count - 1
-            If max = 0 Then
+            If i = 0 Then
                 max = arr(i).total
             End If
             If max < arr(i).total Then
@@ -153,14 +159,13 @@ Public Class cdn_draw_line_graph
     End Function
 
     ''' <summary>
-    ''' Returns 0 for an empty list. While the running value is 0 it is overwritten by the current
-    ''' total.
+    ''' Returns 0 for an empty list. The first total starts the running value.
     ''' </summary>
     Private Function get_arr_min(ByVal arr As List(Of line_p)) As Integer
         Dim min As Integer = 0
 
         For i As Integer = 0 To arr.Count - 1
-            If min = 0 Then
+            If i = 0 Then
                 min = arr(i).total
             End If
             If min > arr(i).total Then

@@ -10,9 +10,12 @@ Public Class cdn_exec_sql
 
         commandCn.CommandText = sqlStr
         mainForm.cdc.cn.Open()
-        commandCn.ExecuteNonQuery()
-        mainForm.cdc.cn.Close()
-        commandCn.Dispose()
+        Try
+            commandCn.ExecuteNonQuery()
+        Finally
+            mainForm.cdc.cn.Close()
+            commandCn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -25,14 +28,16 @@ Public Class cdn_exec_sql
         commandCn = mainForm.cdc.cn.CreateCommand() 'SELECT成功
         commandCn.CommandText = sqlStr 'SELECT成功
         mainForm.cdc.cn.Open()
-        sqlReturn = commandCn.ExecuteScalar() 'SELECT
-        If sqlReturn IsNot Nothing Then
-            ' A database NULL comes back as DBNull, whose ToString also gives "".
-            returnStr = sqlReturn.ToString()
-        End If
-
-        mainForm.cdc.cn.Close()
-        commandCn.Dispose()
+        Try
+            sqlReturn = commandCn.ExecuteScalar() 'SELECT
+            If sqlReturn IsNot Nothing Then
+                ' A database NULL comes back as DBNull, whose ToString also gives "".
+                returnStr = sqlReturn.ToString()
+            End If
+        Finally
+            mainForm.cdc.cn.Close()
+            commandCn.Dispose()
+        End Try
         Return returnStr
     End Function
 

@@ -294,7 +294,7 @@ Public Class cdn_initial_class
         Dim monthStart As String = Date.Today.ToString.Remove(8, 10)
 
         'SQL文（現在の収入合計）
-        Dim sqlstr As String = "SELECT SUM(in_out_money) FROM 収支 WHERE category_division = '収入' AND input_date >= #" & monthStartDay & "# AND input_date <= date() + 1"
+        Dim sqlstr As String = "SELECT SUM(in_out_money) FROM 収支 WHERE category_division = '収入' AND input_date >= #" & monthStartDay & "# AND input_date < date() + 1"
         Dim cuntstr As String
         Dim currentSum, futureSum As Decimal
         '現在の収入項目金額を取得
@@ -332,7 +332,7 @@ Public Class cdn_initial_class
         End If
 
         'SQL文（現在の支出合計）
-        sqlstr = "SELECT SUM(in_out_money) FROM 収支 WHERE  category_division = '支出' AND input_date >= #" & monthStartDay & "# AND input_date <= date() + 1"
+        sqlstr = "SELECT SUM(in_out_money) FROM 収支 WHERE  category_division = '支出' AND input_date >= #" & monthStartDay & "# AND input_date < date() + 1"
         Dim currentExpenditure, futureExpenditure As Decimal
         '現在の支出項目金額を取得
         cuntstr = mainForm.cdc.get_value(sqlstr)
@@ -389,7 +389,7 @@ Public Class cdn_initial_class
             & "left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 " _
             & "where category_name <> '99 口座間移動'  " _
             & "and category_division <> '予算支出' " _
-            & "and input_date >= #" & monthStartDay & "# AND input_date <= date() + 1 GROUP BY category_name ) as ctable on btable.category_name = ctable.category_name"
+            & "and input_date >= #" & monthStartDay & "# AND input_date < date() + 1 GROUP BY category_name ) as ctable on btable.category_name = ctable.category_name"
 
         Dim lastValue, lastValueF As Decimal
         lastValue = Convert.ToDecimal(mainForm.cdc.get_value(sqlstr))
@@ -539,20 +539,21 @@ Public Class cdn_initial_class
         Dim meiji As New Date(1868, 10, 23)
 
         ' The era year is the Gregorian year minus the era's first year plus one, so 2020 gives
-        ' 令和2年. Dates not after the Meiji boundary return "unknown0年".
-        If targetDate > reiwa Then
+        ' 令和2年, and an era's first day is its year 1. Dates before the Meiji boundary return
+        ' "unknown0年".
+        If targetDate >= reiwa Then
             retValue = "令和"
             gengo = targetDate.Year - 2019 + 1
-        ElseIf targetDate > heisei Then
+        ElseIf targetDate >= heisei Then
             retValue = "平成"
             gengo = targetDate.Year - 1989 + 1
-        ElseIf targetDate > showa Then
+        ElseIf targetDate >= showa Then
             retValue = "昭和"
             gengo = targetDate.Year - 1926 + 1
-        ElseIf targetDate > taisei Then
+        ElseIf targetDate >= taisei Then
             retValue = "大正"
             gengo = targetDate.Year - 1912 + 1
-        ElseIf targetDate > meiji Then
+        ElseIf targetDate >= meiji Then
             retValue = "明治"
             gengo = targetDate.Year - 1868 + 1
         End If

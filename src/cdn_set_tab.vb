@@ -142,7 +142,7 @@ Public Class cdn_set_tab
 
         sqlStr = "select category_name,sum(in_out_money),category_division from 収支 where in_out_money < 0 and " _
             + "category_division = '支出' and input_date >= #" + mainForm.monthStartDay _
-            + "# AND input_date <= date() + 1 group by category_name,category_division order by sum(in_out_money) asc"
+            + "# AND input_date < date() + 1 group by category_name,category_division order by sum(in_out_money) asc"
 
         mainForm.ds = mainForm.cdc.fill_dataset(sqlStr)
 
@@ -161,7 +161,7 @@ Public Class cdn_set_tab
 
         sqlStr = "select category_name,sum(in_out_money),category_division from 収支 where in_out_money > 0 and " _
             + "category_division = '収入' and input_date >= #" + mainForm.monthStartDay _
-            + "# AND input_date <= date() + 1 group by category_name,category_division order by sum(in_out_money) desc"
+            + "# AND input_date < date() + 1 group by category_name,category_division order by sum(in_out_money) desc"
 
         mainForm.ds = mainForm.cdc.fill_dataset(sqlStr)
 

@@ -46,7 +46,7 @@ Public Class color_setting
         If change_flg = True Then
 
             ' 1 is the OK result. On Cancel the form still closes, and mainForm is left unchanged.
-            If MsgBox(cb_color.SelectedText + "選択した配色を適用します。よろしいですか？", vbOKCancel) = 1 Then
+            If MsgBox(cb_color.Text + "選択した配色を適用します。よろしいですか？", vbOKCancel) = 1 Then
                 ' Copied field by field. ccd fields not listed here, such as row_height, keep
                 ' their current values.
                 mainForm.ccd.table_text = ctd.table_text
@@ -284,6 +284,8 @@ Public Class color_setting
             ctd.table_text_in = Color.Yellow
             ctd.table_text_out = Color.FromArgb(255, 70, 0)
             ctd.table_text_move = Color.FromArgb(140, 70, 20)
+            ctd.table_text_disable = Color.Gray
+            ctd.table_text_red = Color.Red
             ctd.table_text_saturday = Color.FromArgb(0, 255, 255)
             ctd.table_text_sunday = Color.FromArgb(255, 51, 160)
             ctd.table_cell_style = DataGridViewCellBorderStyle.None

@@ -24,8 +24,8 @@ Public Class csv_import
             Using tfp As New Microsoft.VisualBasic.FileIO.TextFieldParser(tx_file_path.Text, System.Text.Encoding.GetEncoding("Shift_JIS"))
                 tfp.TextFieldType = FileIO.FieldType.Delimited
                 tfp.SetDelimiters(",")
-                'データのcsv出力は項目を引用符で囲まずに書く
-                tfp.HasFieldsEnclosedInQuotes = False
+                'データのcsv出力はカンマや " を含む項目を引用符で囲んで書く
+                tfp.HasFieldsEnclosedInQuotes = True
                 '見出し行を読み飛ばす
                 tfp.ReadLine()
                 While Not tfp.EndOfData

@@ -404,16 +404,19 @@ Public Class inputedUpdate
             tx_money.Enabled = False
         End If
 
+        swichBtUpdate()
+
     End Sub
 
     ''' <summary>
-    ''' Update is enabled while at least one field checkbox is ticked.
+    ''' Update is enabled while at least one field checkbox is ticked, and not while a ticked amount
+    ''' is 0.
     ''' </summary>
     Private Sub swichBtUpdate()
 
         If chDate.Checked = False And chCat.Checked = False _
          And chAcc.Checked = False And chMoney.Checked = False _
-         And chCom.Checked = False Then
+         And chCom.Checked = False Or chMoney.Checked = True And Val(tx_money.Text) = 0 Then
             bt_update.Enabled = False
         Else
             bt_update.Enabled = True

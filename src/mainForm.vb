@@ -336,12 +336,11 @@ Public Class mainForm
     End Function
 
     Private Function get_arr_max(ByVal arr() As Integer) As Integer
-        ' 0 marks "no value yet": whenever the running maximum is 0, the current element replaces
-        ' it. An empty array returns 0.
+        ' The first element starts the running maximum. An empty array returns 0.
         Dim max_val As Integer = 0
         Dim arr_index As Integer
         For arr_index = 0 To arr.Length - 1
-            If max_val = 0 Then
+            If arr_index = 0 Then
                 max_val = arr(arr_index)
             End If
             If max_val < arr(arr_index) Then
@@ -352,12 +351,11 @@ Public Class mainForm
     End Function
 
     Private Function get_arr_min(ByVal arr() As Integer) As Integer
-        ' 0 marks "no value yet": whenever the running minimum is 0, the current element replaces
-        ' it. An empty array returns 0.
+        ' The first element starts the running minimum. An empty array returns 0.
         Dim min_val As Integer = 0
         Dim arr_index As Integer
         For arr_index = 0 To arr.Length - 1
-            If min_val = 0 Then
+            If arr_index = 0 Then
                 min_val = arr(arr_index)
             End If
             If min_val > arr(arr_index) Then
@@ -698,8 +696,11 @@ Public Class mainForm
             i = ds.Tables(0).Rows.Count
             Dim file As New System.IO.StreamWriter(pathStr & "/account.csv", False, System.Text.Encoding.GetEncoding("Shift_Jis"))
             file.WriteLine("入力日,費目,内訳,口座名称,収支,備考")
+            ' A field holding a comma, a double quote or a line break is enclosed in double quotes,
+            ' with its own double quotes doubled.
+            Dim csv_field = Function(v As Object) If(v.ToString().IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) < 0, v.ToString(), """" & v.ToString().Replace("""", """""") & """")
             For i = 0 To ds_rows_cnt - 1
-                file.WriteLine(ds.Tables(0).Rows(i)(0).ToString() & "," & ds.Tables(0).Rows(i)(1).ToString() & "," & ds.Tables(0).Rows(i)(2).ToString() & "," & ds.Tables(0).Rows(i)(3).ToString() & "," & ds.Tables(0).Rows(i)(4).ToString() & "," & ds.Tables(0).Rows(i)(5).ToString())
+                file.WriteLine(csv_field(ds.Tables(0).Rows(i)(0)) & "," & csv_field(ds.Tables(0).Rows(i)(1)) & "," & csv_field(ds.Tables(0).Rows(i)(2)) & "," & csv_field(ds.Tables(0).Rows(i)(3)) & "," & csv_field(ds.Tables(0).Rows(i)(4)) & "," & csv_field(ds.Tables(0).Rows(i)(5)))
             Next
             ' Closing flushes the writer. The copy below must come after this, or it could copy a
             ' partly written file.
@@ -1111,7 +1112,7 @@ Public Class mainForm
 
 
                 Dim ver_form As New cdn_version_check()
-                If now_ver_int < ver_int Then
+                If product_ver < New Version(ver_str) Then
                     ver_form.lb_message.Text = "シンプルな家計簿（仮）の最新バージョンが公開されています。" & vbCrLf & vbCrLf & "Version: " & now_ver_str & " → " & "Version: " & ver_str & vbCrLf & vbCrLf & "最新バージョンの取得をしますか？"
                     ver_form.ShowDialog()
                     ver_form.Dispose()
@@ -1312,7 +1313,7 @@ Public Class mainForm
         End If
     End Sub
 
-    Private Sub tab_memo_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tab_memo.MouseLeave
+    Private Sub tab_memo_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tab_memo.MouseLeave, tab_label_memo.MouseLeave
         If visibleTab <> 4 Then
             tab_memo.BackgroundImage = My.Resources.tab_back2_small
         End If
@@ -1337,7 +1338,7 @@ Public Class mainForm
         End If
     End Sub
 
-    Private Sub tab_home_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tab_home.MouseLeave
+    Private Sub tab_home_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tab_home.MouseLeave, tab_label_home.MouseLeave
 
         If visibleTab <> 0 Then
             tab_home.BackgroundImage = My.Resources.tab_back2

@@ -202,9 +202,9 @@ Partial Public Class YosanControl
 
                 mainForm.dc.setDatagrid(sqlStr, dgYosanA)
                 mainForm.progressBar.PerformStep()
-                ' Unlike the per-category query, the sums are joined on the budget row's category,
-                ' so spending in a category without a budget row does not reach the totals.
-                Me.sqlStr = "select '合計',sum(IIF(isnull(in_out_money),'0',in_out_money)),IIF(isnull(sum(ctable.in_out_moneys)),0,sum(ctable.in_out_moneys)),IIF(isnull((sum(IIF(isnull(in_out_money),0,in_out_money)))),0,sum(IIF(IIF(isnull(in_out_money),0,in_out_money) = 0,0,(in_out_money + IIF(isnull(ctable.in_out_moneys),0,ctable.in_out_moneys))))),'%' from ((SELECT category_name from 費目設定テーブル where category_division = '支出') as atable  left join (select category_name,category_division,in_out_money from 収支 where category_division = '予算支出') as btable on atable.category_name = btable.category_name) left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name <> '99 口座間移動'  and category_division <> '予算支出' and input_date >= #" + Me.thisMonthYosan + "# AND input_date < #" + Me.thisMonthEnd + "# GROUP BY category_name ) as ctable on btable.category_name = ctable.category_name"
+                ' The sums are joined on the category list, as in the per-category query, so
+                ' spending in a category without a budget row also reaches the actual total.
+                Me.sqlStr = "select '合計',sum(IIF(isnull(in_out_money),'0',in_out_money)),IIF(isnull(sum(ctable.in_out_moneys)),0,sum(ctable.in_out_moneys)),IIF(isnull((sum(IIF(isnull(in_out_money),0,in_out_money)))),0,sum(IIF(IIF(isnull(in_out_money),0,in_out_money) = 0,0,(in_out_money + IIF(isnull(ctable.in_out_moneys),0,ctable.in_out_moneys))))),'%' from ((SELECT category_name from 費目設定テーブル where category_division = '支出') as atable  left join (select category_name,category_division,in_out_money from 収支 where category_division = '予算支出') as btable on atable.category_name = btable.category_name) left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name <> '99 口座間移動'  and category_division <> '予算支出' and input_date >= #" + Me.thisMonthYosan + "# AND input_date < #" + Me.thisMonthEnd + "# GROUP BY category_name ) as ctable on atable.category_name = ctable.category_name"
                 mainForm.dc.setDatagrid(sqlStr, dgYosanB)
                 mainForm.dc.dg_design_yosan_a()
                 ' Remove(11, 7) drops seven characters from index 11, so the label depends on the
@@ -234,7 +234,7 @@ Partial Public Class YosanControl
                 Me.sqlStr = "select atable.category_name,IIF(isnull(in_out_money),'0',in_out_money),IIF(isnull(ctable.in_out_moneys),0,ctable.in_out_moneys),IIF(IIF(isnull(in_out_money),0,in_out_money) = 0,0,(in_out_money + IIF(isnull(ctable.in_out_moneys),0,ctable.in_out_moneys))),'%',IIF(isnull(btable.comment_area),'',btable.comment_area) from ((SELECT category_name from 費目設定テーブル where category_division = '支出') as atable  left join (select category_name,category_division,comment_area,in_out_money from 収支 where category_division = '予算支出') as btable on atable.category_name = btable.category_name) left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name <> '99 口座間移動'  and category_division <> '予算支出' and input_date >= #" + Me.thisMonthYosan + "# AND input_date < #" + Me.thisMonthEnd + "# GROUP BY category_name ) as ctable on atable.category_name = ctable.category_name"
                 mainForm.dc.setDatagrid(sqlStr, dgYosanA)
                 mainForm.progressBar.PerformStep()
-                Me.sqlStr = "select '合計',sum(IIF(isnull(in_out_money),'0',in_out_money)),IIF(isnull(sum(ctable.in_out_moneys)),0,sum(ctable.in_out_moneys)),IIF(isnull((sum(IIF(isnull(in_out_money),0,in_out_money)))),0,sum(IIF(IIF(isnull(in_out_money),0,in_out_money) = 0,0,(in_out_money + IIF(isnull(ctable.in_out_moneys),0,ctable.in_out_moneys))))),'%' from ((SELECT category_name from 費目設定テーブル where category_division = '支出') as atable  left join (select category_name,category_division,in_out_money from 収支 where category_division = '予算支出') as btable on atable.category_name = btable.category_name) left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name <> '99 口座間移動'  and category_division <> '予算支出' and input_date >= #" + Me.thisMonthYosan + "# AND input_date < #" + Me.thisMonthEnd + "# GROUP BY category_name ) as ctable on btable.category_name = ctable.category_name"
+                Me.sqlStr = "select '合計',sum(IIF(isnull(in_out_money),'0',in_out_money)),IIF(isnull(sum(ctable.in_out_moneys)),0,sum(ctable.in_out_moneys)),IIF(isnull((sum(IIF(isnull(in_out_money),0,in_out_money)))),0,sum(IIF(IIF(isnull(in_out_money),0,in_out_money) = 0,0,(in_out_money + IIF(isnull(ctable.in_out_moneys),0,ctable.in_out_moneys))))),'%' from ((SELECT category_name from 費目設定テーブル where category_division = '支出') as atable  left join (select category_name,category_division,in_out_money from 収支 where category_division = '予算支出') as btable on atable.category_name = btable.category_name) left join (SELECT category_name,sum(in_out_money) as in_out_moneys FROM 収支 where category_name <> '99 口座間移動'  and category_division <> '予算支出' and input_date >= #" + Me.thisMonthYosan + "# AND input_date < #" + Me.thisMonthEnd + "# GROUP BY category_name ) as ctable on atable.category_name = ctable.category_name"
                 mainForm.dc.setDatagrid(sqlStr, dgYosanB)
                 mainForm.dc.dg_design_yosan_a()
                 lb_yosan_index.Text = "予算と実績一覧（ 表示期間：" & Me.thisMonthYosan.Remove(11, 7) & "～" & (Convert.ToDateTime(Me.thisMonthEnd).AddDays(-1)).ToString.Remove(11, 7) & " ）"
@@ -256,7 +256,8 @@ Partial Public Class YosanControl
             End If
             Me.yosanYearGraph.Visible = False
             Me.yosanMonthGraph.Visible = False
-            dgYosanA.Visible = True
+            ' The [Ex] views (2 and above) show the tree grid, as the view button leaves them.
+            dgYosanA.Visible = cb_yosan_view.SelectedIndex < 2
         End If
         '完了メッセージ
         mainForm.progressBar.PerformStep()

@@ -111,11 +111,13 @@ Public Class BudgetTests
         Dim y As YosanControl = Main.YosanControl
         Dim goods As New Dictionary(Of Date, Integer) From {{m1, -800}, {m2, 0}}
         goods(cur) -= 700
+        '合計の実績は予算のない費目の支出も数え、残額は予算のある費目だけを数える
+        Dim total = Function(food As Integer, d As Date) "合計 10000 " & (food + goods(d)) & " " & (10000 + food) & " " & (-(food + goods(d)) \ 100) & "%"
         Dim expect As New Dictionary(Of Date, String()) From {
-            {m1, {"01 食費 10000 -5000 5000 50%", "02 日用品 0 " & goods(m1) & " 0 ", "合計 10000 -5000 5000 50%"}},
-            {m2, {"01 食費 10000 -1500 8500 15%", "02 日用品 0 " & goods(m2) & " 0 ", "合計 10000 -1500 8500 15%"}}}
+            {m1, {"01 食費 10000 -5000 5000 50%", "02 日用品 0 " & goods(m1) & " 0 ", total(-5000, m1)}},
+            {m2, {"01 食費 10000 -1500 8500 15%", "02 日用品 0 " & goods(m2) & " 0 ", total(-1500, m2)}}}
 
-        'タブを開くと今月の一覧。予算のない費目は残額 0 で、合計は予算のある費目だけを数える
+        'タブを開くと今月の一覧。予算のない費目は残額 0
         Assert.That(Headers(y.dgYosanA), [Is].EqualTo({"費目", "予算", "実績", "残額", "消化率", "備考"}))
         Assert.That(Monthly(), [Is].EqualTo(expect(cur)))
         Assert.That(y.lb_yosan_index.Text, [Is].EqualTo(Period(cur)))
@@ -194,8 +196,10 @@ Public Class BudgetTests
         y.bt_yosan_preview.PerformClick()
         Assert.That(y.lb_yosan_index.Text, [Is].EqualTo("[Extra] - 年間収支一覧（ 表示期間：" & T.Year - 1 & "年 ）"))
         Assert.That(NodeRows(tree), [Is].EqualTo({"01 食費", "  外食", "  自炊", "02 日用品", "  洗剤", "10 給料", "  本給"}.Select(Function(h) Year(h, 0, 0))))
+        Assert.That(tree.Visible And Not y.dgYosanA.Visible, [Is].True)
         y.bt_yosan_next.PerformClick()
         Assert.That(Rows(y.dgYosanB), [Is].EqualTo({Year("合計", 194200, 208500)}))
+        Assert.That(tree.Visible And Not y.dgYosanA.Visible, [Is].True)
     End Sub
 
     '---------------------------------------------------- 規則

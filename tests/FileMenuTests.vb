@@ -2,7 +2,7 @@ Imports System.Xml
 
 Public Class FileMenuTests
 
-    ' 収入・支出・口座間移動 (二行) の入力を数日前の日付で。CSV 出力は項目を引用符で囲まないので、備考の " はそのまま書かれる
+    ' 収入・支出・口座間移動 (二行) の入力を数日前の日付で (CSV 出力の形、備考の " だけは囲まずに)
     Private ReadOnly day As String = Today.AddDays(-2).ToString("yyyy/MM/dd")
     Private ReadOnly Entries As String() = {
         day & " 12:00:00,01 食費,昼食,財布,-800,""カフェ"" ラテ",
@@ -87,9 +87,11 @@ Public Class FileMenuTests
         StartWithEntries()
         Dim target As String = TempFile("account.csv")
         AnswerSaveDialog(target)
+        ' カンマや " を含む項目は引用符で囲み、中の " は二つにする
+        Main.cdc.exec_param_sql("UPDATE 収支 SET comment_area = ? WHERE category_division = ?", "ケーキ,コーヒー", "収入")
         Main.データのcsv出力ToolStripMenuItem.PerformClick()
         Dim lines As String() = File.ReadAllLines(target, Text.Encoding.GetEncoding("Shift_JIS"))
-        Assert.That(lines, [Is].EqualTo({"入力日,費目,内訳,口座名称,収支,備考"}.Concat(Entries)))
+        Assert.That(lines, [Is].EqualTo({"入力日,費目,内訳,口座名称,収支,備考", Entries(0).Replace("""カフェ"" ラテ", """""""カフェ"""" ラテ"""), Entries(1) & """ケーキ,コーヒー""", Entries(2), Entries(3)}))
         Assert.That(Messages, [Is].Empty)
     End Sub
 
@@ -114,7 +116,7 @@ Public Class FileMenuTests
     <Test>
     Public Sub ExportedCsvImportedIntoFreshDataRecreatesTheEntries()
         StartWithEntries()
-        ' 備考のカンマは区切りのまま出力されるが、取り込みで備考に戻る
+        ' 引用符で囲んで出力された備考のカンマと " は、取り込みで備考に戻る
         Main.cdc.exec_param_sql("UPDATE 収支 SET comment_area = ? WHERE category_division = ?", "ケーキ,コーヒー", "収入")
         Dim exported As List(Of String) = EntryRows()
         Dim csv As String = TempFile("account.csv")
@@ -137,7 +139,7 @@ Public Class FileMenuTests
         NewUserData()
         StartMain()
         Dim csv As String = TempFile("bad.csv")
-        File.WriteAllLines(csv, {"入力日,費目,内訳,口座名称,収支,備考", Entries(0), "2026/13/40 12:00:00,01 食費,昼食,財布,-800,月が無い", day & " 12:00:00,01 食費,昼食,財布,八百,金額が字", Entries(1)},
+        File.WriteAllLines(csv, {"入力日,費目,内訳,口座名称,収支,備考", Entries(2), "2026/13/40 12:00:00,01 食費,昼食,財布,-800,月が無い", day & " 12:00:00,01 食費,昼食,財布,八百,金額が字", Entries(1)},
                            Text.Encoding.GetEncoding("Shift_JIS"))
         Import(csv)
         Assert.That(Messages.Count, [Is].EqualTo(1))

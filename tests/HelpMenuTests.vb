@@ -106,11 +106,14 @@ Public Class HelpMenuTests
             Assert.That(r.Item1, Does.Contain("最新バージョンの取得をしますか？"))
             Assert.That(r.Item2, [Is].True)
         End Using
-        Using same As New SiteStandIn(SiteForAllTests.RunningVersion)
-            Dim r = MenuCheck()
-            Assert.That(r.Item1, [Is].EqualTo("最新のバージョンを使用しています。"))
-            Assert.That(r.Item2, [Is].False)
-        End Using
+        ' 版は部分ごとに比べる (数字をつなげると 0.9.9.10 が新しく見える)
+        For Each v As String In {SiteForAllTests.RunningVersion, "0.9.9.10"}
+            Using same As New SiteStandIn(v)
+                Dim r = MenuCheck()
+                Assert.That(r.Item1, [Is].EqualTo("最新のバージョンを使用しています。"), v)
+                Assert.That(r.Item2, [Is].False)
+            End Using
+        Next
         Assert.That(Messages, [Is].Empty)
     End Sub
 

@@ -88,13 +88,32 @@ Public Class HomeTests
         Assert.That(BarItems(), [Is].EqualTo({"食費 1200", "日用品 800", "給料 250000"}))
         Assert.That(h.bar_graph.Image, [Is].Not.Null)
 
-        '他で入力された支出が、更新ボタンで反映される
+        '他で入力された支出が、更新ボタンで反映される。明日の0時の支出は今日までの額に入らない
         Entry(T, -500, "銀行", "日用品", "支出")
+        Entry(T.AddDays(1), -700, "財布", "食費", "支出")
         h.home_refresh.PerformClick()
         Assert.That(h.lb_out.Text, [Is].EqualTo("-2,500 円"))
-        Assert.That(h.dg_inout.Rows.Count, [Is].EqualTo(8))
+        Assert.That(h.lb_yosan.Text, [Is].EqualTo("8,800 円"))
+        Assert.That(h.dg_inout.Rows.Count, [Is].EqualTo(9))
         Assert.That(AccountRows()(1), [Is].EqualTo("銀行 524500 521500"))
         Assert.That(BarItems(), [Is].EqualTo({"日用品 1300", "食費 1200", "給料 250000"}))
+        Assert.That(Messages, [Is].Empty)
+    End Sub
+
+    <Test>
+    Public Sub Graphs_ScaleBetweenTheLowestAndHighestTotals()
+        '総資産額は 111,000 → 0 → 50,000 (口座の開始残高 110,000 を含む)
+        Entry(T.AddMonths(-2), 1000, "財布", "給料", "収入")
+        Entry(T.AddMonths(-1), -111000, "銀行", "食費", "支出")
+        Entry(T, 50000, "財布", "給料", "収入")
+        StartHome()
+        Assert.That(Main.line_graph_list.Select(Function(p) p.relative), [Is].EqualTo({100, 0, 45}))
+
+        '2千万円を超える額もグラフに描ける
+        Entry(T, 30000000, "銀行", "給料", "収入")
+        Main.HomeControl.home_refresh.PerformClick()
+        Assert.That(Main.line_graph_list.Last().relative, [Is].EqualTo(100))
+        Assert.That(BarItems().First(), [Is].EqualTo("給料 30050000"))
         Assert.That(Messages, [Is].Empty)
     End Sub
 

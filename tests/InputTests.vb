@@ -204,7 +204,11 @@ Public Class InputTests
         SelectGridRows(0, 2)
         OnDialog(Of caldelix.inputedUpdate)(
             Sub(f)
+                ' 金額が 0 のままなら、他の欄を選んでも更新できない
                 f.chMoney.Checked = True
+                f.chCom.Checked = True
+                Assert.That(f.bt_update.Enabled, [Is].False)
+                f.chCom.Checked = False
                 f.tx_money.Text = "500"
                 f.bt_update.PerformClick()
             End Sub)

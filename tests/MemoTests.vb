@@ -165,6 +165,10 @@ Public Class MemoTests
         Assert.That(Messages.Last(), [Is].EqualTo("旅行を削除します。よろしいですか？"))
         Assert.That(File.Exists(MemoFile("旅行")), [Is].False)
         Assert.That(Memo.lv_index.Items.Cast(Of ListViewItem)().Select(Function(it) it.Text), [Is].EqualTo({"買い物リスト"}))
+        ' 選んでいないときの名前の変更は何もしない
+        Memo.lv_index.SelectedItems.Clear()
+        Memo.名前の変更ToolStripMenuItem.PerformClick()
+        Assert.That(Messages.Count, [Is].EqualTo(2))
     End Sub
 
     ''' <summary>一覧の右クリックメニューの名前の変更で開いた編集欄 (Mono では ListView の ItemControl が持つ) に名前を入れて Enter で確定する</summary>
