@@ -6,7 +6,7 @@ Public Class HomeControl
     ''' <summary>
     ''' Initial setup of the home tab.
     ''' </summary>
-    Public Sub setHomeTaba()
+    Public Sub setHomeTab()
 
         '初期設定
 
@@ -63,11 +63,11 @@ Public Class HomeControl
         mainForm.progressBar.Step = 100 / (4 + count)
 
 
-        Dim ForumInstance1 As account_add
-        ForumInstance1 = New account_add
+        Dim FormInstance1 As account_add
+        FormInstance1 = New account_add
         ' ShowDialog blocks until the dialog closes. The account list is reloaded after it, before
         ' the grid is redrawn from mainForm.account_list.
-        ForumInstance1.ShowDialog()
+        FormInstance1.ShowDialog()
         mainForm.cic.set_account_list()
         mainForm.dc.set_account_grid(mainForm.account_list, dg_account)
         mainForm.progressBar.PerformStep()
@@ -104,11 +104,11 @@ Public Class HomeControl
         mainForm.progressBar.Step = 33
 
 
-        Dim ForumInstance2 As category_detail_edit
-        ForumInstance2 = New category_detail_edit
+        Dim FormInstance2 As category_detail_edit
+        FormInstance2 = New category_detail_edit
         ' The category list is reloaded after the dialog closes. The input and budget tabs are
         ' rebuilt after that reload.
-        ForumInstance2.ShowDialog()
+        FormInstance2.ShowDialog()
         mainForm.progressBar.PerformStep()
 
         mainForm.progressBar.PerformStep()
@@ -144,9 +144,9 @@ Public Class HomeControl
         ' An error in the colour dialog is shown as a message, and the status and progress bar are
         ' still reset below.
         Try
-            Dim ForumInstance2 As color_setting
-            ForumInstance2 = New color_setting
-            ForumInstance2.ShowDialog()
+            Dim FormInstance2 As color_setting
+            FormInstance2 = New color_setting
+            FormInstance2.ShowDialog()
         Catch ex As Exception
             MsgBox("表の配色の設定時にエラーが発生しました" & vbCrLf & "エラー内容：" & ex.Message())
         End Try
@@ -191,7 +191,7 @@ Public Class HomeControl
 
         mainForm.progressBar.PerformStep()
 
-        Cdn_calendar1.today = mainForm.cic.getTodayDataa(Today.Date)
+        Cdn_calendar1.today = mainForm.cic.getTodayData(Today.Date)
         mainForm.HomeControl.home_account_edit.Enabled = False
         mainForm.HomeControl.home_category_edit.Enabled = False
         mainForm.HomeControl.home_user_edit.Enabled = False
@@ -232,7 +232,7 @@ Public Class HomeControl
     End Sub
 
 
-    Public Sub refreshDgDashAccounta()
+    Public Sub refreshDgDashAccount()
         mainForm.dc.set_account_grid(mainForm.account_list, dg_account)
         ds.Dispose()
     End Sub

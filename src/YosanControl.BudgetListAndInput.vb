@@ -188,7 +188,7 @@ Partial Public Class YosanControl
             TreeGridView1.Visible = False
             lb_yosan_index.Text = "予算設定一覧"
             ' This throws if cb_yosan_cat has no items, so the category combo must already be
-            ' filled, as setComboboxYosana does.
+            ' filled, as setComboboxYosan does.
             cb_yosan_cat.SelectedIndex = 0
         Else
             tb_yosan.Enabled = False
@@ -263,7 +263,7 @@ Partial Public Class YosanControl
         End If
     End Sub
 
-    Sub setComboboxYosana()
+    Sub setComboboxYosan()
         cb_yosan_cat.Items.Clear()
         'SQL文
         mainForm.sqlStr = "SELECT category_name FROM 費目設定テーブル where category_division = '支出' ORDER BY category_name ASC"

@@ -458,7 +458,7 @@ Public Class cdn_initial_class
     ''' <param name="targetDate"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function getTodayDataa(ByVal targetDate As Date) As String
+    Public Function getTodayData(ByVal targetDate As Date) As String
 
         Dim nengGo As String
 

@@ -36,7 +36,7 @@ Public Class cdn_set_tab
 
         Dim tdy As Date = Date.Today.Date
 
-        Dim todayStr As String = mainForm.cic.getGengoYear(tdy) + mainForm.cic.getTodayDataa(tdy)
+        Dim todayStr As String = mainForm.cic.getGengoYear(tdy) + mainForm.cic.getTodayData(tdy)
 
     End Sub
 
@@ -55,7 +55,7 @@ Public Class cdn_set_tab
         'カレンダー
         mainForm.HomeControl.Cdn_calendar1.CalendarInitial()
         mainForm.HomeControl.Cdn_calendar1.ForeColor = mainForm.ccd.table_text
-        mainForm.HomeControl.Cdn_calendar1.today = mainForm.cic.getTodayDataa(Today.Date)
+        mainForm.HomeControl.Cdn_calendar1.today = mainForm.cic.getTodayData(Today.Date)
         mainForm.HomeControl.Cdn_calendar1.ButtonForeColor = Color.Black
         mainForm.HomeControl.Cdn_calendar1.sunday_color = mainForm.ccd.table_text_sunday
         mainForm.HomeControl.Cdn_calendar1.saturday_color = mainForm.ccd.table_text_saturday

@@ -235,7 +235,7 @@ Public Class mainForm
             '起動時の状態チェック
             set_system_info()
             HomeControl.Cdn_calendar1.CalendarInitial()
-            HomeControl.Cdn_calendar1.today = cic.getTodayDataa(Today().Date)
+            HomeControl.Cdn_calendar1.today = cic.getTodayData(Today().Date)
 
 
             tab_home.BackgroundImage = My.Resources.tab_back2
